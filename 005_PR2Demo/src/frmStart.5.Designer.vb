@@ -1,0 +1,750 @@
+Partial Class frmStart
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponentPart2()
+        Me._optRColor_2.AutoSize = True
+        Me._optRColor_2.BackColor = System.Drawing.Color.Transparent
+        Me._optRColor_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optRColor_2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optRColor_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optRColor.SetIndex(Me._optRColor_2, CType(2, Short))
+        Me._optRColor_2.Location = New System.Drawing.Point(16, 48)
+        Me._optRColor_2.Name = "_optRColor_2"
+        Me._optRColor_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optRColor_2.Size = New System.Drawing.Size(121, 20)
+        Me._optRColor_2.TabIndex = 73
+        Me._optRColor_2.TabStop = True
+        Me._optRColor_2.Tag = "G256"
+        Me._optRColor_2.Text = "Grayscale 256"
+        Me._optRColor_2.UseVisualStyleBackColor = False
+        Me._optRColor_1.AutoSize = True
+        Me._optRColor_1.BackColor = System.Drawing.Color.Transparent
+        Me._optRColor_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optRColor_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optRColor_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optRColor.SetIndex(Me._optRColor_1, CType(1, Short))
+        Me._optRColor_1.Location = New System.Drawing.Point(16, 32)
+        Me._optRColor_1.Name = "_optRColor_1"
+        Me._optRColor_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optRColor_1.Size = New System.Drawing.Size(113, 20)
+        Me._optRColor_1.TabIndex = 72
+        Me._optRColor_1.TabStop = True
+        Me._optRColor_1.Tag = "G16"
+        Me._optRColor_1.Text = "Grayscale 16"
+        Me._optRColor_1.UseVisualStyleBackColor = False
+        Me._optRColor_0.AutoSize = True
+        Me._optRColor_0.BackColor = System.Drawing.Color.Transparent
+        Me._optRColor_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optRColor_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optRColor_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optRColor.SetIndex(Me._optRColor_0, CType(0, Short))
+        Me._optRColor_0.Location = New System.Drawing.Point(16, 16)
+        Me._optRColor_0.Name = "_optRColor_0"
+        Me._optRColor_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optRColor_0.Size = New System.Drawing.Size(60, 20)
+        Me._optRColor_0.TabIndex = 71
+        Me._optRColor_0.TabStop = True
+        Me._optRColor_0.Tag = "BW"
+        Me._optRColor_0.Text = "B&&W"
+        Me._optRColor_0.UseVisualStyleBackColor = False
+        Me.frmRBrightness.BackColor = System.Drawing.Color.Transparent
+        Me.frmRBrightness.Controls.Add(Me.udRBrightness)
+        Me.frmRBrightness.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmRBrightness.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmRBrightness.Location = New System.Drawing.Point(24, 145)
+        Me.frmRBrightness.Name = "frmRBrightness"
+        Me.frmRBrightness.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmRBrightness.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmRBrightness.Size = New System.Drawing.Size(161, 46)
+        Me.frmRBrightness.TabIndex = 59
+        Me.frmRBrightness.TabStop = False
+        Me.frmRBrightness.Text = "Brightness (1-255)"
+        Me.udRBrightness.Location = New System.Drawing.Point(40, 20)
+        Me.udRBrightness.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.udRBrightness.Name = "udRBrightness"
+        Me.udRBrightness.Size = New System.Drawing.Size(81, 23)
+        Me.udRBrightness.TabIndex = 66
+        Me.frmRThreshold.BackColor = System.Drawing.Color.Transparent
+        Me.frmRThreshold.Controls.Add(Me.udRThreshold)
+        Me.frmRThreshold.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmRThreshold.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmRThreshold.Location = New System.Drawing.Point(24, 95)
+        Me.frmRThreshold.Name = "frmRThreshold"
+        Me.frmRThreshold.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmRThreshold.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmRThreshold.Size = New System.Drawing.Size(161, 46)
+        Me.frmRThreshold.TabIndex = 62
+        Me.frmRThreshold.TabStop = False
+        Me.frmRThreshold.Text = "Threshold (1-255)"
+        Me.udRThreshold.Location = New System.Drawing.Point(40, 20)
+        Me.udRThreshold.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.udRThreshold.Name = "udRThreshold"
+        Me.udRThreshold.Size = New System.Drawing.Size(81, 23)
+        Me.udRThreshold.TabIndex = 65
+        Me.ChkSlowMotion.AutoSize = True
+        Me.ChkSlowMotion.BackColor = System.Drawing.Color.Transparent
+        Me.ChkSlowMotion.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ChkSlowMotion.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ChkSlowMotion.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ChkSlowMotion.Location = New System.Drawing.Point(208, 440)
+        Me.ChkSlowMotion.Name = "ChkSlowMotion"
+        Me.ChkSlowMotion.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ChkSlowMotion.Size = New System.Drawing.Size(105, 20)
+        Me.ChkSlowMotion.TabIndex = 225
+        Me.ChkSlowMotion.Text = "Slow Motion"
+        Me.ChkSlowMotion.UseVisualStyleBackColor = False
+        Me.ChkTransparent.AutoSize = True
+        Me.ChkTransparent.BackColor = System.Drawing.Color.Transparent
+        Me.ChkTransparent.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ChkTransparent.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ChkTransparent.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ChkTransparent.Location = New System.Drawing.Point(211, 423)
+        Me.ChkTransparent.Name = "ChkTransparent"
+        Me.ChkTransparent.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ChkTransparent.Size = New System.Drawing.Size(107, 20)
+        Me.ChkTransparent.TabIndex = 224
+        Me.ChkTransparent.Text = "Transparent"
+        Me.ChkTransparent.UseVisualStyleBackColor = False
+        Me.frmResolution.BackColor = System.Drawing.Color.Transparent
+        Me.frmResolution.Controls.Add(Me.cmbResolution)
+        Me.frmResolution.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmResolution.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmResolution.Location = New System.Drawing.Point(446, 435)
+        Me.frmResolution.Name = "frmResolution"
+        Me.frmResolution.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmResolution.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmResolution.Size = New System.Drawing.Size(124, 64)
+        Me.frmResolution.TabIndex = 38
+        Me.frmResolution.TabStop = False
+        Me.frmResolution.Text = "Resolution (DPI)"
+        Me.cmbResolution.BackColor = System.Drawing.SystemColors.Window
+        Me.cmbResolution.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmbResolution.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cmbResolution.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmbResolution.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.cmbResolution.Location = New System.Drawing.Point(16, 24)
+        Me.cmbResolution.Name = "cmbResolution"
+        Me.cmbResolution.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmbResolution.Size = New System.Drawing.Size(90, 24)
+        Me.cmbResolution.TabIndex = 39
+        Me.frmScanMode.BackColor = System.Drawing.Color.Transparent
+        Me.frmScanMode.Controls.Add(Me._optScanMode_0)
+        Me.frmScanMode.Controls.Add(Me._optScanMode_1)
+        Me.frmScanMode.Controls.Add(Me._optScanMode_2)
+        Me.frmScanMode.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmScanMode.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmScanMode.Location = New System.Drawing.Point(16, 8)
+        Me.frmScanMode.Name = "frmScanMode"
+        Me.frmScanMode.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmScanMode.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmScanMode.Size = New System.Drawing.Size(410, 49)
+        Me.frmScanMode.TabIndex = 34
+        Me.frmScanMode.TabStop = False
+        Me.frmScanMode.Text = "Scanning mode"
+        Me._optScanMode_0.AutoSize = True
+        Me._optScanMode_0.BackColor = System.Drawing.Color.Transparent
+        Me._optScanMode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanMode_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanMode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanMode.SetIndex(Me._optScanMode_0, CType(0, Short))
+        Me._optScanMode_0.Location = New System.Drawing.Point(56, 22)
+        Me._optScanMode_0.Name = "_optScanMode_0"
+        Me._optScanMode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanMode_0.Size = New System.Drawing.Size(63, 20)
+        Me._optScanMode_0.TabIndex = 37
+        Me._optScanMode_0.TabStop = True
+        Me._optScanMode_0.Tag = "F"
+        Me._optScanMode_0.Text = "Front"
+        Me._optScanMode_0.UseVisualStyleBackColor = False
+        Me._optScanMode_1.AutoSize = True
+        Me._optScanMode_1.BackColor = System.Drawing.Color.Transparent
+        Me._optScanMode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanMode_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanMode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanMode.SetIndex(Me._optScanMode_1, CType(1, Short))
+        Me._optScanMode_1.Location = New System.Drawing.Point(164, 22)
+        Me._optScanMode_1.Name = "_optScanMode_1"
+        Me._optScanMode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanMode_1.Size = New System.Drawing.Size(60, 20)
+        Me._optScanMode_1.TabIndex = 36
+        Me._optScanMode_1.TabStop = True
+        Me._optScanMode_1.Tag = "R"
+        Me._optScanMode_1.Text = "Rear"
+        Me._optScanMode_1.UseVisualStyleBackColor = False
+        Me._optScanMode_2.AutoSize = True
+        Me._optScanMode_2.BackColor = System.Drawing.Color.Transparent
+        Me._optScanMode_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanMode_2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanMode_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanMode.SetIndex(Me._optScanMode_2, CType(2, Short))
+        Me._optScanMode_2.Location = New System.Drawing.Point(272, 22)
+        Me._optScanMode_2.Name = "_optScanMode_2"
+        Me._optScanMode_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanMode_2.Size = New System.Drawing.Size(111, 20)
+        Me._optScanMode_2.TabIndex = 35
+        Me._optScanMode_2.TabStop = True
+        Me._optScanMode_2.Tag = "FR"
+        Me._optScanMode_2.Text = "Front && Rear"
+        Me._optScanMode_2.UseVisualStyleBackColor = False
+        Me.cmdApply.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdApply.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdApply.Enabled = False
+        Me.cmdApply.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdApply.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdApply.Location = New System.Drawing.Point(200, 488)
+        Me.cmdApply.Name = "cmdApply"
+        Me.cmdApply.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdApply.Size = New System.Drawing.Size(73, 25)
+        Me.cmdApply.TabIndex = 29
+        Me.cmdApply.Text = "Apply"
+        Me.cmdApply.UseVisualStyleBackColor = False
+        Me.cmdCancel.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdCancel.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdCancel.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdCancel.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdCancel.Location = New System.Drawing.Point(112, 480)
+        Me.cmdCancel.Name = "cmdCancel"
+        Me.cmdCancel.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdCancel.Size = New System.Drawing.Size(73, 25)
+        Me.cmdCancel.TabIndex = 28
+        Me.cmdCancel.Text = "Cancel"
+        Me.cmdCancel.UseVisualStyleBackColor = False
+        Me.cmdOK.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdOK.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdOK.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdOK.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdOK.Location = New System.Drawing.Point(8, 480)
+        Me.cmdOK.Name = "cmdOK"
+        Me.cmdOK.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdOK.Size = New System.Drawing.Size(73, 25)
+        Me.cmdOK.TabIndex = 27
+        Me.cmdOK.Text = "OK"
+        Me.cmdOK.UseVisualStyleBackColor = False
+        Me.frmScanArea.BackColor = System.Drawing.Color.Transparent
+        Me.frmScanArea.Controls.Add(Me.udH)
+        Me.frmScanArea.Controls.Add(Me.udW)
+        Me.frmScanArea.Controls.Add(Me.udT)
+        Me.frmScanArea.Controls.Add(Me.udL)
+        Me.frmScanArea.Controls.Add(Me._optScanAreaMode_3)
+        Me.frmScanArea.Controls.Add(Me._optScanAreaMode_2)
+        Me.frmScanArea.Controls.Add(Me._optScanAreaMode_1)
+        Me.frmScanArea.Controls.Add(Me._optScanAreaMode_0)
+        Me.frmScanArea.Controls.Add(Me.lblH)
+        Me.frmScanArea.Controls.Add(Me.lblW)
+        Me.frmScanArea.Controls.Add(Me.lblT)
+        Me.frmScanArea.Controls.Add(Me.lblL)
+        Me.frmScanArea.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmScanArea.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmScanArea.Location = New System.Drawing.Point(16, 64)
+        Me.frmScanArea.Name = "frmScanArea"
+        Me.frmScanArea.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmScanArea.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmScanArea.Size = New System.Drawing.Size(410, 113)
+        Me.frmScanArea.TabIndex = 10
+        Me.frmScanArea.TabStop = False
+        Me.frmScanArea.Text = "Scanning area (mm)"
+        Me.udH.Location = New System.Drawing.Point(349, 81)
+        Me.udH.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.udH.Name = "udH"
+        Me.udH.Size = New System.Drawing.Size(50, 23)
+        Me.udH.TabIndex = 30
+        Me.udW.Location = New System.Drawing.Point(236, 81)
+        Me.udW.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.udW.Name = "udW"
+        Me.udW.Size = New System.Drawing.Size(50, 23)
+        Me.udW.TabIndex = 29
+        Me.udT.Location = New System.Drawing.Point(132, 81)
+        Me.udT.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.udT.Name = "udT"
+        Me.udT.Size = New System.Drawing.Size(50, 23)
+        Me.udT.TabIndex = 28
+        Me.udL.Location = New System.Drawing.Point(38, 81)
+        Me.udL.Maximum = New Decimal(New Integer() {10, 0, 0, 0})
+        Me.udL.Name = "udL"
+        Me.udL.Size = New System.Drawing.Size(50, 23)
+        Me.udL.TabIndex = 27
+        Me._optScanAreaMode_3.AutoSize = True
+        Me._optScanAreaMode_3.BackColor = System.Drawing.Color.Transparent
+        Me._optScanAreaMode_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanAreaMode_3.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanAreaMode_3.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanAreaMode.SetIndex(Me._optScanAreaMode_3, CType(3, Short))
+        Me._optScanAreaMode_3.Location = New System.Drawing.Point(176, 48)
+        Me._optScanAreaMode_3.Name = "_optScanAreaMode_3"
+        Me._optScanAreaMode_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanAreaMode_3.Size = New System.Drawing.Size(182, 20)
+        Me._optScanAreaMode_3.TabIndex = 14
+        Me._optScanAreaMode_3.TabStop = True
+        Me._optScanAreaMode_3.Tag = "MPC"
+        Me._optScanAreaMode_3.Text = "EvneVo (166x102)"
+        Me._optScanAreaMode_3.UseVisualStyleBackColor = False
+        Me._optScanAreaMode_2.AutoSize = True
+        Me._optScanAreaMode_2.BackColor = System.Drawing.Color.Transparent
+        Me._optScanAreaMode_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanAreaMode_2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanAreaMode_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanAreaMode.SetIndex(Me._optScanAreaMode_2, CType(2, Short))
+        Me._optScanAreaMode_2.Location = New System.Drawing.Point(176, 24)
+        Me._optScanAreaMode_2.Name = "_optScanAreaMode_2"
+        Me._optScanAreaMode_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanAreaMode_2.Size = New System.Drawing.Size(183, 20)
+        Me._optScanAreaMode_2.TabIndex = 13
+        Me._optScanAreaMode_2.TabStop = True
+        Me._optScanAreaMode_2.Tag = "OC"
+        Me._optScanAreaMode_2.Text = "Midetia cheque (180x72)"
+        Me._optScanAreaMode_2.UseVisualStyleBackColor = False
+        Me._optScanAreaMode_1.AutoSize = True
+        Me._optScanAreaMode_1.BackColor = System.Drawing.Color.Transparent
+        Me._optScanAreaMode_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanAreaMode_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanAreaMode_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanAreaMode.SetIndex(Me._optScanAreaMode_1, CType(1, Short))
+        Me._optScanAreaMode_1.Location = New System.Drawing.Point(24, 48)
+        Me._optScanAreaMode_1.Name = "_optScanAreaMode_1"
+        Me._optScanAreaMode_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanAreaMode_1.Size = New System.Drawing.Size(93, 20)
+        Me._optScanAreaMode_1.TabIndex = 12
+        Me._optScanAreaMode_1.TabStop = True
+        Me._optScanAreaMode_1.Tag = "FP"
+        Me._optScanAreaMode_1.Text = "Full paper"
+        Me._optScanAreaMode_1.UseVisualStyleBackColor = False
+        Me._optScanAreaMode_0.AutoSize = True
+        Me._optScanAreaMode_0.BackColor = System.Drawing.Color.Transparent
+        Me._optScanAreaMode_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optScanAreaMode_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optScanAreaMode_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optScanAreaMode.SetIndex(Me._optScanAreaMode_0, CType(0, Short))
+        Me._optScanAreaMode_0.Location = New System.Drawing.Point(24, 24)
+        Me._optScanAreaMode_0.Name = "_optScanAreaMode_0"
+        Me._optScanAreaMode_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optScanAreaMode_0.Size = New System.Drawing.Size(58, 20)
+        Me._optScanAreaMode_0.TabIndex = 11
+        Me._optScanAreaMode_0.TabStop = True
+        Me._optScanAreaMode_0.Tag = "U"
+        Me._optScanAreaMode_0.Text = "User"
+        Me._optScanAreaMode_0.UseVisualStyleBackColor = False
+        Me.lblH.AutoSize = True
+        Me.lblH.BackColor = System.Drawing.Color.Transparent
+        Me.lblH.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblH.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblH.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblH.Location = New System.Drawing.Point(304, 88)
+        Me.lblH.Name = "lblH"
+        Me.lblH.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblH.Size = New System.Drawing.Size(52, 16)
+        Me.lblH.TabIndex = 18
+        Me.lblH.Text = "Bottom"
+        Me.lblW.AutoSize = True
+        Me.lblW.BackColor = System.Drawing.Color.Transparent
+        Me.lblW.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblW.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblW.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblW.Location = New System.Drawing.Point(198, 88)
+        Me.lblW.Name = "lblW"
+        Me.lblW.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblW.Size = New System.Drawing.Size(41, 16)
+        Me.lblW.TabIndex = 17
+        Me.lblW.Text = "Right"
+        Me.lblT.AutoSize = True
+        Me.lblT.BackColor = System.Drawing.Color.Transparent
+        Me.lblT.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblT.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblT.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblT.Location = New System.Drawing.Point(102, 88)
+        Me.lblT.Name = "lblT"
+        Me.lblT.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblT.Size = New System.Drawing.Size(31, 16)
+        Me.lblT.TabIndex = 16
+        Me.lblT.Text = "Top"
+        Me.lblL.AutoSize = True
+        Me.lblL.BackColor = System.Drawing.Color.Transparent
+        Me.lblL.Cursor = System.Windows.Forms.Cursors.Default
+        Me.lblL.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblL.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.lblL.Location = New System.Drawing.Point(8, 88)
+        Me.lblL.Name = "lblL"
+        Me.lblL.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.lblL.Size = New System.Drawing.Size(32, 16)
+        Me.lblL.TabIndex = 15
+        Me.lblL.Text = "Left"
+        Me.frmMICRPos.BackColor = System.Drawing.Color.Transparent
+        Me.frmMICRPos.Controls.Add(Me._optMICRPos_0)
+        Me.frmMICRPos.Controls.Add(Me._optMICRPos_1)
+        Me.frmMICRPos.Controls.Add(Me._optMICRPos_2)
+        Me.frmMICRPos.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmMICRPos.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmMICRPos.Location = New System.Drawing.Point(316, 421)
+        Me.frmMICRPos.Name = "frmMICRPos"
+        Me.frmMICRPos.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmMICRPos.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmMICRPos.Size = New System.Drawing.Size(124, 86)
+        Me.frmMICRPos.TabIndex = 192
+        Me.frmMICRPos.TabStop = False
+        Me.frmMICRPos.Text = "MICR position"
+        Me._optMICRPos_0.AutoSize = True
+        Me._optMICRPos_0.BackColor = System.Drawing.Color.Transparent
+        Me._optMICRPos_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optMICRPos_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optMICRPos_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optMICRPos.SetIndex(Me._optMICRPos_0, CType(0, Short))
+        Me._optMICRPos_0.Location = New System.Drawing.Point(24, 16)
+        Me._optMICRPos_0.Name = "_optMICRPos_0"
+        Me._optMICRPos_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optMICRPos_0.Size = New System.Drawing.Size(87, 20)
+        Me._optMICRPos_0.TabIndex = 195
+        Me._optMICRPos_0.TabStop = True
+        Me._optMICRPos_0.Tag = "STD"
+        Me._optMICRPos_0.Text = "Standard"
+        Me._optMICRPos_0.UseVisualStyleBackColor = False
+        Me._optMICRPos_1.AutoSize = True
+        Me._optMICRPos_1.BackColor = System.Drawing.Color.Transparent
+        Me._optMICRPos_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optMICRPos_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optMICRPos_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optMICRPos.SetIndex(Me._optMICRPos_1, CType(1, Short))
+        Me._optMICRPos_1.Location = New System.Drawing.Point(24, 38)
+        Me._optMICRPos_1.Name = "_optMICRPos_1"
+        Me._optMICRPos_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optMICRPos_1.Size = New System.Drawing.Size(56, 20)
+        Me._optMICRPos_1.TabIndex = 194
+        Me._optMICRPos_1.TabStop = True
+        Me._optMICRPos_1.Tag = "B"
+        Me._optMICRPos_1.Text = "BPU"
+        Me._optMICRPos_1.UseVisualStyleBackColor = False
+        Me._optMICRPos_2.AutoSize = True
+        Me._optMICRPos_2.BackColor = System.Drawing.Color.Transparent
+        Me._optMICRPos_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optMICRPos_2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optMICRPos_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optMICRPos.SetIndex(Me._optMICRPos_2, CType(2, Short))
+        Me._optMICRPos_2.Location = New System.Drawing.Point(24, 60)
+        Me._optMICRPos_2.Name = "_optMICRPos_2"
+        Me._optMICRPos_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optMICRPos_2.Size = New System.Drawing.Size(108, 20)
+        Me._optMICRPos_2.TabIndex = 193
+        Me._optMICRPos_2.TabStop = True
+        Me._optMICRPos_2.Tag = "V"
+        Me._optMICRPos_2.Text = "Vertical front"
+        Me._optMICRPos_2.UseVisualStyleBackColor = False
+        Me.frmMICRType.BackColor = System.Drawing.Color.Transparent
+        Me.frmMICRType.Controls.Add(Me._optMICRType_0)
+        Me.frmMICRType.Controls.Add(Me._optMICRType_1)
+        Me.frmMICRType.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmMICRType.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmMICRType.Location = New System.Drawing.Point(10, 400)
+        Me.frmMICRType.Name = "frmMICRType"
+        Me.frmMICRType.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmMICRType.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmMICRType.Size = New System.Drawing.Size(123, 64)
+        Me.frmMICRType.TabIndex = 91
+        Me.frmMICRType.TabStop = False
+        Me.frmMICRType.Text = "MICR type"
+        Me._optMICRType_0.AutoSize = True
+        Me._optMICRType_0.BackColor = System.Drawing.Color.Transparent
+        Me._optMICRType_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optMICRType_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optMICRType_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optMICRType.SetIndex(Me._optMICRType_0, CType(0, Short))
+        Me._optMICRType_0.Location = New System.Drawing.Point(70, 28)
+        Me._optMICRType_0.Name = "_optMICRType_0"
+        Me._optMICRType_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optMICRType_0.Size = New System.Drawing.Size(63, 20)
+        Me._optMICRType_0.TabIndex = 93
+        Me._optMICRType_0.TabStop = True
+        Me._optMICRType_0.Tag = "E13B"
+        Me._optMICRType_0.Text = "E13B"
+        Me._optMICRType_0.UseVisualStyleBackColor = False
+        Me._optMICRType_1.AutoSize = True
+        Me._optMICRType_1.BackColor = System.Drawing.Color.Transparent
+        Me._optMICRType_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optMICRType_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optMICRType_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optMICRType.SetIndex(Me._optMICRType_1, CType(1, Short))
+        Me._optMICRType_1.Location = New System.Drawing.Point(12, 28)
+        Me._optMICRType_1.Name = "_optMICRType_1"
+        Me._optMICRType_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optMICRType_1.Size = New System.Drawing.Size(68, 20)
+        Me._optMICRType_1.TabIndex = 92
+        Me._optMICRType_1.TabStop = True
+        Me._optMICRType_1.Tag = "CMC7"
+        Me._optMICRType_1.Text = "CMC7"
+        Me._optMICRType_1.UseVisualStyleBackColor = False
+        Me._picLayer_3.BackColor = System.Drawing.Color.FromArgb(CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me._picLayer_3.Controls.Add(Me.frmMagWrite)
+        Me._picLayer_3.Controls.Add(Me.frmMagRead)
+        Me._picLayer_3.Controls.Add(Me.frmPassbookRun)
+        Me._picLayer_3.Cursor = System.Windows.Forms.Cursors.Default
+        Me._picLayer_3.Font = New System.Drawing.Font("Verdana", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._picLayer_3.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.picLayer.SetIndex(Me._picLayer_3, CType(3, Short))
+        Me._picLayer_3.Location = New System.Drawing.Point(152, 40)
+        Me._picLayer_3.Name = "_picLayer_3"
+        Me._picLayer_3.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._picLayer_3.Size = New System.Drawing.Size(449, 525)
+        Me._picLayer_3.TabIndex = 124
+        Me._picLayer_3.Tag = "MAG_REC"
+        Me._picLayer_3.Visible = False
+        Me.frmMagWrite.BackColor = System.Drawing.Color.Transparent
+        Me.frmMagWrite.Controls.Add(Me.Magnetic_Write)
+        Me.frmMagWrite.Controls.Add(Me.Magn_Numbers)
+        Me.frmMagWrite.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmMagWrite.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmMagWrite.Location = New System.Drawing.Point(192, 8)
+        Me.frmMagWrite.Name = "frmMagWrite"
+        Me.frmMagWrite.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmMagWrite.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmMagWrite.Size = New System.Drawing.Size(249, 57)
+        Me.frmMagWrite.TabIndex = 146
+        Me.frmMagWrite.TabStop = False
+        Me.frmMagWrite.Text = "Magnetic stripe writing"
+        Me.Magnetic_Write.BackColor = System.Drawing.SystemColors.Control
+        Me.Magnetic_Write.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Magnetic_Write.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Magnetic_Write.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Magnetic_Write.Location = New System.Drawing.Point(8, 24)
+        Me.Magnetic_Write.Name = "Magnetic_Write"
+        Me.Magnetic_Write.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Magnetic_Write.Size = New System.Drawing.Size(73, 25)
+        Me.Magnetic_Write.TabIndex = 148
+        Me.Magnetic_Write.Text = "Write"
+        Me.Magnetic_Write.UseVisualStyleBackColor = False
+        Me.Magn_Numbers.AcceptsReturn = True
+        Me.Magn_Numbers.BackColor = System.Drawing.SystemColors.Window
+        Me.Magn_Numbers.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Magn_Numbers.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Magn_Numbers.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Magn_Numbers.Location = New System.Drawing.Point(88, 24)
+        Me.Magn_Numbers.MaxLength = 0
+        Me.Magn_Numbers.Name = "Magn_Numbers"
+        Me.Magn_Numbers.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Magn_Numbers.Size = New System.Drawing.Size(153, 23)
+        Me.Magn_Numbers.TabIndex = 147
+        Me.frmMagRead.BackColor = System.Drawing.Color.Transparent
+        Me.frmMagRead.Controls.Add(Me.Magnetic_Read)
+        Me.frmMagRead.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmMagRead.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmMagRead.Location = New System.Drawing.Point(8, 8)
+        Me.frmMagRead.Name = "frmMagRead"
+        Me.frmMagRead.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmMagRead.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmMagRead.Size = New System.Drawing.Size(177, 57)
+        Me.frmMagRead.TabIndex = 144
+        Me.frmMagRead.TabStop = False
+        Me.frmMagRead.Text = "Magnetic stripe reading"
+        Me.Magnetic_Read.BackColor = System.Drawing.SystemColors.Control
+        Me.Magnetic_Read.Cursor = System.Windows.Forms.Cursors.Default
+        Me.Magnetic_Read.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Magnetic_Read.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.Magnetic_Read.Location = New System.Drawing.Point(48, 24)
+        Me.Magnetic_Read.Name = "Magnetic_Read"
+        Me.Magnetic_Read.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Magnetic_Read.Size = New System.Drawing.Size(73, 25)
+        Me.Magnetic_Read.TabIndex = 145
+        Me.Magnetic_Read.Text = "Read"
+        Me.Magnetic_Read.UseVisualStyleBackColor = False
+        Me.frmPassbookRun.BackColor = System.Drawing.Color.Transparent
+        Me.frmPassbookRun.Controls.Add(Me.cmdRun)
+        Me.frmPassbookRun.Controls.Add(Me.frmPassbookStr)
+        Me.frmPassbookRun.Controls.Add(Me.frmPassbookSetup)
+        Me.frmPassbookRun.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmPassbookRun.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmPassbookRun.Location = New System.Drawing.Point(8, 72)
+        Me.frmPassbookRun.Name = "frmPassbookRun"
+        Me.frmPassbookRun.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmPassbookRun.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmPassbookRun.Size = New System.Drawing.Size(433, 448)
+        Me.frmPassbookRun.TabIndex = 125
+        Me.frmPassbookRun.TabStop = False
+        Me.frmPassbookRun.Text = "Read/Write  Magnetic Stripe  + Passbook Write"
+        Me.cmdRun.BackColor = System.Drawing.SystemColors.Control
+        Me.cmdRun.Cursor = System.Windows.Forms.Cursors.Default
+        Me.cmdRun.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cmdRun.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.cmdRun.Location = New System.Drawing.Point(352, 400)
+        Me.cmdRun.Name = "cmdRun"
+        Me.cmdRun.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.cmdRun.Size = New System.Drawing.Size(73, 25)
+        Me.cmdRun.TabIndex = 149
+        Me.cmdRun.Text = "Run"
+        Me.cmdRun.UseVisualStyleBackColor = False
+        Me.frmPassbookStr.BackColor = System.Drawing.Color.Transparent
+        Me.frmPassbookStr.Controls.Add(Me.Txt_Passbook_string)
+        Me.frmPassbookStr.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmPassbookStr.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmPassbookStr.Location = New System.Drawing.Point(8, 384)
+        Me.frmPassbookStr.Name = "frmPassbookStr"
+        Me.frmPassbookStr.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmPassbookStr.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmPassbookStr.Size = New System.Drawing.Size(337, 57)
+        Me.frmPassbookStr.TabIndex = 142
+        Me.frmPassbookStr.TabStop = False
+        Me.frmPassbookStr.Text = "Passbook string"
+        Me.Txt_Passbook_string.AcceptsReturn = True
+        Me.Txt_Passbook_string.BackColor = System.Drawing.SystemColors.Window
+        Me.Txt_Passbook_string.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.Txt_Passbook_string.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Txt_Passbook_string.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.Txt_Passbook_string.Location = New System.Drawing.Point(8, 24)
+        Me.Txt_Passbook_string.MaxLength = 0
+        Me.Txt_Passbook_string.Name = "Txt_Passbook_string"
+        Me.Txt_Passbook_string.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.Txt_Passbook_string.Size = New System.Drawing.Size(321, 24)
+        Me.Txt_Passbook_string.TabIndex = 143
+        Me.frmPassbookSetup.BackColor = System.Drawing.Color.Transparent
+        Me.frmPassbookSetup.Controls.Add(Me._optPassbookHorVert_2)
+        Me.frmPassbookSetup.Controls.Add(Me._picPassbook_0)
+        Me.frmPassbookSetup.Controls.Add(Me._picPassbook_1)
+        Me.frmPassbookSetup.Controls.Add(Me.frmLineNumber)
+        Me.frmPassbookSetup.Controls.Add(Me.chkNoMagStripe)
+        Me.frmPassbookSetup.Controls.Add(Me._optPassbookHorVert_1)
+        Me.frmPassbookSetup.Controls.Add(Me._optPassbookHorVert_0)
+        Me.frmPassbookSetup.Controls.Add(Me.frmPassbookW)
+        Me.frmPassbookSetup.Controls.Add(Me.frmLineH)
+        Me.frmPassbookSetup.Controls.Add(Me.frmTop)
+        Me.frmPassbookSetup.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmPassbookSetup.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmPassbookSetup.Location = New System.Drawing.Point(8, 24)
+        Me.frmPassbookSetup.Name = "frmPassbookSetup"
+        Me.frmPassbookSetup.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmPassbookSetup.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmPassbookSetup.Size = New System.Drawing.Size(417, 345)
+        Me.frmPassbookSetup.TabIndex = 126
+        Me.frmPassbookSetup.TabStop = False
+        Me.frmPassbookSetup.Text = "Passbook setup"
+        Me._optPassbookHorVert_2.AutoSize = True
+        Me._optPassbookHorVert_2.BackColor = System.Drawing.Color.Transparent
+        Me._optPassbookHorVert_2.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optPassbookHorVert_2.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optPassbookHorVert_2.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optPassbookHorVert.SetIndex(Me._optPassbookHorVert_2, CType(2, Short))
+        Me._optPassbookHorVert_2.Location = New System.Drawing.Point(344, 24)
+        Me._optPassbookHorVert_2.Name = "_optPassbookHorVert_2"
+        Me._optPassbookHorVert_2.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optPassbookHorVert_2.Size = New System.Drawing.Size(61, 20)
+        Me._optPassbookHorVert_2.TabIndex = 222
+        Me._optPassbookHorVert_2.TabStop = True
+        Me._optPassbookHorVert_2.Tag = "RFID"
+        Me._optPassbookHorVert_2.Text = "RFID"
+        Me._optPassbookHorVert_2.UseVisualStyleBackColor = False
+        Me._picPassbook_0.BackColor = System.Drawing.Color.Yellow
+        Me._picPassbook_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._picPassbook_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._picPassbook_0.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.picPassbook.SetIndex(Me._picPassbook_0, CType(0, Short))
+        Me._picPassbook_0.Location = New System.Drawing.Point(8, 103)
+        Me._picPassbook_0.Name = "_picPassbook_0"
+        Me._picPassbook_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._picPassbook_0.Size = New System.Drawing.Size(401, 190)
+        Me._picPassbook_0.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me._picPassbook_0.TabIndex = 127
+        Me._picPassbook_0.TabStop = False
+        Me._picPassbook_0.Tag = "V"
+        Me._picPassbook_1.BackColor = System.Drawing.Color.Yellow
+        Me._picPassbook_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._picPassbook_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._picPassbook_1.ForeColor = System.Drawing.SystemColors.WindowText
+        Me.picPassbook.SetIndex(Me._picPassbook_1, CType(1, Short))
+        Me._picPassbook_1.Location = New System.Drawing.Point(8, 103)
+        Me._picPassbook_1.Name = "_picPassbook_1"
+        Me._picPassbook_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._picPassbook_1.Size = New System.Drawing.Size(401, 190)
+        Me._picPassbook_1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
+        Me._picPassbook_1.TabIndex = 150
+        Me._picPassbook_1.TabStop = False
+        Me._picPassbook_1.Tag = "H"
+        Me.frmLineNumber.BackColor = System.Drawing.Color.Transparent
+        Me.frmLineNumber.Controls.Add(Me.udLineNumber)
+        Me.frmLineNumber.Enabled = False
+        Me.frmLineNumber.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmLineNumber.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmLineNumber.Location = New System.Drawing.Point(296, 296)
+        Me.frmLineNumber.Name = "frmLineNumber"
+        Me.frmLineNumber.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmLineNumber.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmLineNumber.Size = New System.Drawing.Size(113, 41)
+        Me.frmLineNumber.TabIndex = 140
+        Me.frmLineNumber.TabStop = False
+        Me.frmLineNumber.Text = "Line number"
+        Me.udLineNumber.Location = New System.Drawing.Point(20, 16)
+        Me.udLineNumber.Maximum = New Decimal(New Integer() {99, 0, 0, 0})
+        Me.udLineNumber.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.udLineNumber.Name = "udLineNumber"
+        Me.udLineNumber.Size = New System.Drawing.Size(73, 23)
+        Me.udLineNumber.TabIndex = 152
+        Me.udLineNumber.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.chkNoMagStripe.AutoSize = True
+        Me.chkNoMagStripe.BackColor = System.Drawing.Color.Transparent
+        Me.chkNoMagStripe.Cursor = System.Windows.Forms.Cursors.Default
+        Me.chkNoMagStripe.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkNoMagStripe.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.chkNoMagStripe.Location = New System.Drawing.Point(16, 312)
+        Me.chkNoMagStripe.Name = "chkNoMagStripe"
+        Me.chkNoMagStripe.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.chkNoMagStripe.Size = New System.Drawing.Size(240, 20)
+        Me.chkNoMagStripe.TabIndex = 139
+        Me.chkNoMagStripe.Text = "Passbook without magnetic stripe"
+        Me.chkNoMagStripe.UseVisualStyleBackColor = False
+        Me._optPassbookHorVert_1.AutoSize = True
+        Me._optPassbookHorVert_1.BackColor = System.Drawing.Color.Transparent
+        Me._optPassbookHorVert_1.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optPassbookHorVert_1.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optPassbookHorVert_1.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optPassbookHorVert.SetIndex(Me._optPassbookHorVert_1, CType(1, Short))
+        Me._optPassbookHorVert_1.Location = New System.Drawing.Point(168, 24)
+        Me._optPassbookHorVert_1.Name = "_optPassbookHorVert_1"
+        Me._optPassbookHorVert_1.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optPassbookHorVert_1.Size = New System.Drawing.Size(156, 20)
+        Me._optPassbookHorVert_1.TabIndex = 138
+        Me._optPassbookHorVert_1.TabStop = True
+        Me._optPassbookHorVert_1.Tag = "H"
+        Me._optPassbookHorVert_1.Text = "Horizontal passbook"
+        Me._optPassbookHorVert_1.UseVisualStyleBackColor = False
+        Me._optPassbookHorVert_0.AutoSize = True
+        Me._optPassbookHorVert_0.BackColor = System.Drawing.Color.Transparent
+        Me._optPassbookHorVert_0.Cursor = System.Windows.Forms.Cursors.Default
+        Me._optPassbookHorVert_0.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me._optPassbookHorVert_0.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.optPassbookHorVert.SetIndex(Me._optPassbookHorVert_0, CType(0, Short))
+        Me._optPassbookHorVert_0.Location = New System.Drawing.Point(16, 24)
+        Me._optPassbookHorVert_0.Name = "_optPassbookHorVert_0"
+        Me._optPassbookHorVert_0.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me._optPassbookHorVert_0.Size = New System.Drawing.Size(140, 20)
+        Me._optPassbookHorVert_0.TabIndex = 137
+        Me._optPassbookHorVert_0.TabStop = True
+        Me._optPassbookHorVert_0.Tag = "V"
+        Me._optPassbookHorVert_0.Text = "Vertical passbook"
+        Me._optPassbookHorVert_0.UseVisualStyleBackColor = False
+        Me.frmPassbookW.BackColor = System.Drawing.Color.Transparent
+        Me.frmPassbookW.Controls.Add(Me.udPassbookW)
+        Me.frmPassbookW.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmPassbookW.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmPassbookW.Location = New System.Drawing.Point(248, 48)
+        Me.frmPassbookW.Name = "frmPassbookW"
+        Me.frmPassbookW.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmPassbookW.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmPassbookW.Size = New System.Drawing.Size(161, 49)
+        Me.frmPassbookW.TabIndex = 134
+        Me.frmPassbookW.TabStop = False
+        Me.frmPassbookW.Text = "Passbook width (mm)"
+        Me.udPassbookW.Location = New System.Drawing.Point(40, 23)
+        Me.udPassbookW.Maximum = New Decimal(New Integer() {200, 0, 0, 0})
+        Me.udPassbookW.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.udPassbookW.Name = "udPassbookW"
+        Me.udPassbookW.Size = New System.Drawing.Size(73, 23)
+        Me.udPassbookW.TabIndex = 137
+        Me.udPassbookW.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.frmLineH.BackColor = System.Drawing.Color.Transparent
+        Me.frmLineH.Controls.Add(Me.udLineH)
+        Me.frmLineH.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.frmLineH.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.frmLineH.Location = New System.Drawing.Point(112, 48)
+        Me.frmLineH.Name = "frmLineH"
+        Me.frmLineH.Padding = New System.Windows.Forms.Padding(0)
+        Me.frmLineH.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.frmLineH.Size = New System.Drawing.Size(129, 49)
+        Me.frmLineH.TabIndex = 131
+        Me.frmLineH.TabStop = False
+        Me.frmLineH.Text = "Line height (mm/10)"
+    End Sub
+#End Region
+End Class

@@ -1,0 +1,36 @@
+Option Strict Off
+Option Explicit On
+Imports VB = Microsoft.VisualBasic
+Friend Class M_Progress
+	Inherits System.Windows.Forms.Form
+	
+    
+    Private Sub canale_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles canale.TextChanged
+        cha = canale.Text
+	End Sub
+	
+	Private Sub Cancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Cancel.Click
+		Me.Close()
+	End Sub
+	
+	Private Sub M_Progress_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+		canale.Text = cha
+		hwnd1.Text = CStr(m_rdscaFR.Handle.ToInt32)
+		xx.Text = CStr(150)
+		yy.Text = CStr(300)
+		wi.Text = CStr(100)
+		he.Text = CStr(20)
+	End Sub
+	
+	Private Sub OK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OK.Click
+		rc1.Text = ""
+		' Repaint now so the cleared reply box shows before the driver call runs on this thread.
+		Me.Refresh()
+		' CInt throws if any box holds non-numeric text; the brush passed is solid red.
+		rc = DrvProgressBar(cha, CInt(hwnd1.Text), CInt(xx.Text), CInt(yy.Text), CInt(wi.Text), CInt(he.Text), CreateSolidBrush(RGB(255, 0, 0)))
+		Dim vberror As New String(" "c, 20)
+		vberror = CStr(rc)
+        rc1.Text = vberror & "  " & Getrc(rc) ' Richiama l'errore
+
+    End Sub
+End Class

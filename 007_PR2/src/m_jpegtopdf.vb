@@ -1,0 +1,18 @@
+Public Class m_jpegtopdf
+	Inherits System.Windows.Forms.Form
+    Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK.Click
+        Dim str As String
+        rc1.Text = ""
+        ' Repaint now so the cleared reply shows while the conversion blocks.
+        Me.Refresh()
+        ' CInt throws on non-numeric page size text.
+        rc = Jpeg2Pdf(TxtJpegFolder.Text, TxtPDFName.Text, CInt(TxtPDFSize.Text))
+        str = New String(" ", 20)
+        str = rc
+        rc1.Text = str & "  " & Module1.Getrc(rc)
+    End Sub
+
+    Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click
+        Me.Close()
+    End Sub
+End Class

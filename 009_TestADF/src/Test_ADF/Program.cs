@@ -1,0 +1,60 @@
+namespace Test_ADF
+{
+    using System;
+    using System.Diagnostics;
+    using System.Windows.Forms;
+    using System.Xml;
+
+    internal static class Program
+    {
+        [STAThread]
+        private static void Main()
+        {
+            int num = 0;
+            string str = "";
+            foreach (Process process in Process.GetProcesses())
+            {
+                if (process.ProcessName.Contains("NETWrapperTest"))
+                {
+                    num++;
+                    // The count includes this process when its own name matches, so reaching two
+                    // means one other copy is running. Contains also matches longer names that
+                    // embed the text.
+                    if (num == 2)
+                    {
+                        MessageBox.Show("App already running!", "NETWrapperTest");
+                        return;
+                    }
+                }
+            }
+            Application.EnableVisualStyles();
+            Application.SetCompatibleTextRenderingDefault(false);
+            try
+            {
+                XmlDocument document = new XmlDocument();
+                // A null resolver keeps Load from fetching external DTDs or entities named in the
+                // settings file.
+                document.XmlResolver = null;
+                document.Load("demo_data.xml");
+                XmlNode node = document.SelectSingleNode("/configuration/IniForm");
+                if (node != null)
+                {
+                    str = node.InnerText.Trim();
+                }
+            }
+            catch (Exception exception)
+            {
+                Console.WriteLine("[ADF_DemoApp][GetString] Caught: {0}", exception.Message);
+            }
+            // An empty, missing or unreadable setting leaves str empty, which opens Demo_MPS.
+            if (str == "ADFTest1")
+            {
+                Application.Run(new ADFTest1());
+            }
+            else
+            {
+                Application.Run(new Demo_MPS());
+            }
+        }
+    }
+}
