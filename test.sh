@@ -1,0 +1,15 @@
+#!/bin/bash
+# Builds everything (native stand-ins, the solution) and runs all tests under Mono and Xvfb.
+set -e
+cd "$(dirname "$0")"
+make -s -C stubs/native
+dotnet build PR2Suite.sln -v q -nologo
+export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/native/out${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+RUNNER="$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+export RUNNER
+# The tests run in a network namespace that has only loopback: no packet leaves this machine.
+unshare -rn bash -c 'ip link set lo up; rc=0
+for t in bin/CSTests/CSTests.dll bin/VBTests/VBTests.dll; do
+  xvfb-run -a -s "-screen 0 1280x1024x24" mono "$RUNNER" "$t" -parallel none -noshadow || rc=1
+done
+exit $rc'
