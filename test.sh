@@ -5,8 +5,11 @@ cd "$(dirname "$0")"
 make -s -C stubs/native
 dotnet build PR2Suite.sln -v q -nologo
 export MONO_IOMAP=all LD_LIBRARY_PATH="$PWD/stubs/native/out${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
+export PR2W32_LOG="${PR2W32_LOG:-$PWD/bin/pr2w32.log}"
 RUNNER="$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 export RUNNER
+# Scan2File and the samples save to the user's Pictures folder, as a Windows profile has.
+mkdir -p "$HOME/Pictures"
 # The tests run in a network namespace that has only loopback: no packet leaves this machine.
 unshare -rn bash -c 'ip link set lo up; rc=0
 for t in bin/CSTests/CSTests.dll bin/VBTests/VBTests.dll; do

@@ -114,6 +114,7 @@ Module PublicFunc
                 ' A null system name looks the privilege up on the local machine.
                 If PublicVar.LookupPrivilegeValue(vbNullString, "SeShutdownPrivilege", LocalUid) Then  'get the locally unique id
                     With PrevTokenPriv
+                        .Initialize()
                         .PrivilegeCount = 1
                         .Privileges(0).pLuid = LocalUid  'add shutdown privileges
                         ' 2 is SE_PRIVILEGE_ENABLED.

@@ -84,6 +84,7 @@ Module PublicVar
 	Public Const SE_PRIVILEGE_ENABLED As Integer = &H2
 	
 	Public Const EWX_REBOOT As Short = 2
+	Public Const SW_SHOWNORMAL As Short = 1
 	
 
 
@@ -271,7 +272,7 @@ Module PublicVar
     ''' A result above 32 means success. A result of 32 or below is an error code such as the
     ''' SE_ERR_ values or ERROR_BAD_FORMAT.
     ''' </summary>
-    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
+    Public Declare Function ShellExecute Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hwnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpParameters As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     Public Declare Function GetVersionEx Lib "kernel32" Alias "GetVersionExA" (ByRef lpVersionInformation As OSVERSIONINFO) As Integer
 	''' <summary>
 	''' T_open and T_open_out go to the driver by reference, so their field order and widths form
@@ -281,7 +282,7 @@ Module PublicVar
 	Public Declare Function DrvCloseAndRestoreMode Lib "pr2w32.dll" (ByVal cha As String) As Short
 	Public Declare Function PrtGetstatus Lib "pr2w32.dll" (ByVal cha As String, ByRef Buf As PublicVar.t_bufr) As Short
 	Public Declare Function WaitForSingleObject Lib "kernel32" (ByVal hHandle As Integer, ByVal dwMilliseconds As Integer) As Integer
-	Public Declare Function CreateProcessA Lib "kernel32" (ByVal lpApplicationName As String, ByVal lpCommandLine As String, ByVal lpProcessAttributes As Integer, ByVal lpThreadAttributes As Integer, ByVal bInheritHandles As Integer, ByVal dwCreationFlags As Integer, ByVal lpEnvironment As Integer, ByVal lpCurrentDirectory As String, ByRef lpStartupInfo As PublicVar.STARTUPINFO, ByRef lpProcessInformation As PublicVar.PROCESS_INFORMATION) As Integer
+	Public Declare Function CreateProcessA Lib "kernel32" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpApplicationName As String, ByVal lpCommandLine As String, ByVal lpProcessAttributes As Integer, ByVal lpThreadAttributes As Integer, ByVal bInheritHandles As Integer, ByVal dwCreationFlags As Integer, ByVal lpEnvironment As Integer, ByVal lpCurrentDirectory As String, ByRef lpStartupInfo As PublicVar.STARTUPINFO, ByRef lpProcessInformation As PublicVar.PROCESS_INFORMATION) As Integer
 	Public Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Integer) As Integer
 	Public Declare Function IsWindowEnabled Lib "user32" (ByVal hwnd As Integer) As Integer
 	Public Declare Function EnumThreadWindows Lib "user32" (ByVal dwThreadId As Integer, ByVal lpfn As PublicFunc.EnumThreadDelegate, ByVal lParam As Integer) As Integer
@@ -290,7 +291,7 @@ Module PublicVar
 	Public Declare Function GetCursorPos Lib "user32" (ByRef lpPoint As PublicVar.POINTAPI) As Integer
 	Public Declare Function GetCurrentProcess Lib "kernel32" () As Integer
 	Public Declare Function OpenProcessToken Lib "advapi32.dll" (ByVal ProcessHandle As Integer, ByVal DesiredAccess As Integer, ByRef TokenHandle As Integer) As Integer
-	Public Declare Function LookupPrivilegeValue Lib "advapi32.dll" Alias "LookupPrivilegeValueA" (ByVal lpSystemName As String, ByVal lpName As String, ByRef lpLuid As PublicVar.LUID) As Integer
+	Public Declare Function LookupPrivilegeValue Lib "advapi32.dll" Alias "LookupPrivilegeValueA" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpSystemName As String, ByVal lpName As String, ByRef lpLuid As PublicVar.LUID) As Integer
 	''' <summary>
 	''' With EWX_REBOOT this only succeeds when the calling token has the shutdown privilege
 	''' enabled. TOKEN_ADJUST_PRIVILEGES, TOKEN_QUERY and SE_PRIVILEGE_ENABLED are the values used

@@ -401,7 +401,7 @@ Partial Friend Class frmStart
                 Dim ret As Integer
                 ' ExitWindowsEx needs the shutdown privilege on the process token.
                 PublicFunc.EnableShutdownPrivledges()
-                ret = PublicVar.ExitWindowsEx(PublicVar.EWX.EWX_REBOOT, 0)
+                ret = PublicVar.ExitWindowsEx(PublicVar.EWX_REBOOT, 0)
                 ' A zero return means the reboot was not started, and the form stays open.
                 If ret = 0 Then
                     MsgBox("ExitWindowsEx failed.")

@@ -39,13 +39,17 @@ Partial Friend Class frmStart
             Select Case picIcon(Index).Tag
                 Case "PRG_MANUAL" 'Program Guide
                     LaunchApp(MyPath & "PrgMan.pdf")
+                    Exit Sub
                 Case "SCAN_PRG_MAN" 'Scanner Program Manual
                     LaunchApp(MyPath & "PrgManScan.pdf")
+                    Exit Sub
                 Case "USER_MANUAL" 'User Manual
                     LaunchApp(MyPath & "UserMan.pdf")
+                    Exit Sub
                 Case "RES_KIT" 'Resource Kit
                     picLayer4.Visible = True
                     picLayer1.Visible = False
+                    Exit Sub
                 Case "SETUP"
                     seldir = VB.Space(200)
                     file = "COMPONENTS"

@@ -12,22 +12,22 @@ internal class Module1
     /// These entry points take a raw native object pointer and do no null check of their own, so
     /// each caller must pass a constructed CPortComm.
     /// </summary>
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_CheckSignals"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe void CPortComm_CheckSignals(CPortComm* portComm, [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)] bool action);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_CheckDeviceConnection"), System.Security.SuppressUnmanagedCodeSecurity]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
     public static extern unsafe bool CPortComm_CheckDeviceConnection(CPortComm* portComm, sbyte* port);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_GetSerialTimeouts"), System.Security.SuppressUnmanagedCodeSecurity]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
     public static extern unsafe bool CPortComm_GetSerialTimeouts(CPortComm* portComm, uint* readIntervalTimeout, uint* readTotalTimeoutMultiplier, uint* readTotalTimeoutConstant, uint* writeTotalTimeoutMultiplier, uint* writeTotalTimeoutConstant);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_SetSerialTimeouts"), System.Security.SuppressUnmanagedCodeSecurity]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
     public static extern unsafe bool CPortComm_SetSerialTimeouts(CPortComm* portComm, uint readIntervalTimeout, uint readTotalTimeoutMultiplier, uint readTotalTimeoutConstant, uint writeTotalTimeoutMultiplier, uint writeTotalTimeoutConstant);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_GetPortList"), System.Security.SuppressUnmanagedCodeSecurity]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
     public static extern unsafe bool CPortComm_GetPortList(CPortComm* portComm, int portType, sbyte* filter, PORT_INFO_LIST* portList);
 
@@ -35,13 +35,13 @@ internal class Module1
     /// Read and Write report the number of bytes actually moved through transferred, which can be
     /// fewer than length when the operation ends early.
     /// </summary>
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_Read"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe uint CPortComm_Read(CPortComm* portComm, uint length, uint* transferred, byte* buffer, uint timeout);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_Write"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe uint CPortComm_Write(CPortComm* portComm, uint length, uint* transferred, byte* buffer, uint timeout);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_ClosePort"), System.Security.SuppressUnmanagedCodeSecurity]
     [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)]
     public static extern unsafe bool CPortComm_ClosePort(CPortComm* portComm);
 
@@ -50,37 +50,35 @@ internal class Module1
     /// and the name-only form. All return a native error code that callers translate through
     /// ParseError.
     /// </summary>
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_OpenPortPid"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe uint CPortComm_OpenPort(CPortComm* portComm, sbyte* port, sbyte* pid);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_OpenPortNet"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe uint CPortComm_OpenPort(CPortComm* portComm, sbyte* address, uint tcpPort, uint addrFamily, uint socketType);
 
     /// <summary>
     /// bits, parity and stop are passed as plain uints, so the numeric values of the managed enums
     /// must match what the native side expects.
     /// </summary>
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_OpenPortSerial"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe uint CPortComm_OpenPort(CPortComm* portComm, sbyte* port, uint baud, uint bits, uint parity, uint stop, uint flowControl, [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.U1)] bool option);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_OpenPortName"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe uint CPortComm_OpenPort(CPortComm* portComm, sbyte* port);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_Destructor"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe void CPortComm_Destructor(CPortComm* portComm);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_ConstructorValue"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe CPortComm* CPortComm_Constructor(CPortComm* portComm, uint value);
 
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged | System.Runtime.CompilerServices.MethodImplOptions.PreserveSig), System.Security.SuppressUnmanagedCodeSecurity]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_Constructor"), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe CPortComm* CPortComm_Constructor(CPortComm* portComm);
 
-    [System.Runtime.InteropServices.DllImport("", EntryPoint = "", SetLastError = true, CallingConvention = System.Runtime.InteropServices.CallingConvention.Cdecl), System.Security.SuppressUnmanagedCodeSecurity]
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged)]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_delete", SetLastError = true, CallingConvention = System.Runtime.InteropServices.CallingConvention.Cdecl), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe void delete(void* pointer);
 
-    [System.Runtime.InteropServices.DllImport("", EntryPoint = "", SetLastError = true, CallingConvention = System.Runtime.InteropServices.CallingConvention.Cdecl), System.Security.SuppressUnmanagedCodeSecurity]
-    [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.Unmanaged)]
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_new", SetLastError = true, CallingConvention = System.Runtime.InteropServices.CallingConvention.Cdecl), System.Security.SuppressUnmanagedCodeSecurity]
     public static extern unsafe void* @new(uint size);
 
     /// <summary>

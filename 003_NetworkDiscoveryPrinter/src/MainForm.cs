@@ -114,6 +114,7 @@ namespace NetworkDiscoveryPrinter
             }
 			// Rows are created up front so each list entry can be written by index; row i matches
 			// list element i.
+			NetDataGridView.AllowUserToAddRows = false;
 			NetDataGridView.RowCount = LanDeviceInfo.Count;
 			int i = 0;
 			foreach (LanPrinterHelper.LANPPRINFO Element in LanDeviceInfo)
@@ -256,6 +257,7 @@ namespace NetworkDiscoveryPrinter
 				bool CheckPR = myNetClass.FindPrinter(BroadCast, LanDeviceInfo, Delay);
 				if (CheckPR)
 					this.CompilaTabella();
+				EnableButton();
 			}
 			else if (!m_oWorker.IsBusy)
 				m_oWorker.RunWorkerAsync(argument);
@@ -508,7 +510,8 @@ namespace NetworkDiscoveryPrinter
 			// Columns are read later both by name ("Ip Address", "Mac Address", "Printer Name",
 			// "TCP Port") and by position (1, 3, 5 in NetDataGridView_CellClick), so the names and
 			// order set here must stay as they are.
-			Controls.Add(NetDataGridView);
+			if (!Controls.Contains(NetDataGridView))
+				Controls.Add(NetDataGridView);
 			NetDataGridView.ColumnCount = 7;
 			NetDataGridView.Columns[0].Name = "Index";
 			NetDataGridView.Columns[1].Name = "Ip Address";
@@ -533,6 +536,7 @@ namespace NetworkDiscoveryPrinter
 			NetDataGridView.SelectionMode = DataGridViewSelectionMode.FullRowSelect;
 			NetDataGridView.MultiSelect = false;
 			NetDataGridView.ReadOnly = true;
+			NetDataGridView.CellClick -= new DataGridViewCellEventHandler(NetDataGridView_CellClick);
 			NetDataGridView.CellClick += new DataGridViewCellEventHandler(NetDataGridView_CellClick);
 		}
 		void NetDataGridView_CellClick(object sender, DataGridViewCellEventArgs e)
@@ -815,7 +819,7 @@ namespace NetworkDiscoveryPrinter
 				return;
 			}
 			string number = txtIPAdd.Text;
-			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9\u200C\u200B]{2}|2[0-4][0-9]|25[0-5])$";
+			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])$";
 			Regex reg = new Regex(validation, RegexOptions.IgnoreCase | RegexOptions.Singleline);
 			Match m = reg.Match(number);
 			if (!m.Success)
@@ -881,7 +885,7 @@ namespace NetworkDiscoveryPrinter
 				return;
 			}
 			string number = txtIPAdd_1.Text;
-			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9\u200C\u200B]{2}|2[0-4][0-9]|25[0-5])$";
+			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])$";
 			Regex reg = new Regex(validation, RegexOptions.IgnoreCase | RegexOptions.Singleline);
 			Match m = reg.Match(number);
 			if (!m.Success)
@@ -906,12 +910,12 @@ namespace NetworkDiscoveryPrinter
 				
 			if (Port_Change)
 			{
-				ValidatePort(TxtTCPPort.Text);
+				bool PortOk = ValidatePort(TxtTCPPort.Text);
 				int NewPort = 0;
 				Int32.TryParse(TxtTCPPort.Text, out NewPort);
-				// Only ports 1..32767 pass here, and this bound is what keeps the byte split below
-				// exact.
-				if (NewPort < 1 || NewPort > 32767)
+				// Only ports ValidatePort accepts within 1..32767 pass here, and this bound is what
+				// keeps the byte split below exact.
+				if (!PortOk || NewPort < 1 || NewPort > 32767)
 				{
 					toolStripStatusLabel1.BackColor = System.Drawing.Color.Red;
 					MessageBox.Show("Insert a valid TCP Port number");

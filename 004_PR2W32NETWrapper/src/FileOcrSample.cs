@@ -1,7 +1,7 @@
 using System;
 using System.Windows.Forms;
 using Midetia.Banking.WrapperPr2;
-using OLImageProc = Midetia.Banking.OLImageProc;
+using IMAGEPROCAPI = TabbedMDIChildForms.OL_ImageProc_Class;
 using System.ComponentModel;
 using System.Drawing;
 using System.Linq;
@@ -70,12 +70,12 @@ namespace PR2W32_NETWrapper
 
             // The model named in the read-only box is registered first and then made active for
             // recognition.
-            ret =OLImageProc.IMAGEPROCAPI.OL_Set_OCR_Type(txtOcrType.Text);
-            ret = OLImageProc.IMAGEPROCAPI.OL_Set_Active_OCR_Type(txtOcrType.Text);
+            ret =IMAGEPROCAPI.OL_Set_OCR_Type(txtOcrType.Text);
+            ret = IMAGEPROCAPI.OL_Set_Active_OCR_Type(txtOcrType.Text);
 
-            ret = OLImageProc.IMAGEPROCAPI.OL_Put_File(this.txtFileName.Text);
+            ret = IMAGEPROCAPI.OL_Put_File(this.txtFileName.Text);
 			int CodeLineCount = 0;
-            ret = OLImageProc.IMAGEPROCAPI.OL_Get_ExOCR(CodeLine, CodeLineConfidence,ref CodeLineCount);
+            ret = IMAGEPROCAPI.OL_Get_ExOCR(CodeLine, CodeLineConfidence,ref CodeLineCount);
 
             if (ret != 0)
                CodeLine.Append("");
@@ -90,7 +90,7 @@ namespace PR2W32_NETWrapper
         
             // The image library is released before closing. The form has no control box, so Exit
             // is the only close path in this form.
-            ret = OLImageProc.IMAGEPROCAPI.OL_Free();
+            ret = IMAGEPROCAPI.OL_Free();
             this.Close();
         }
         ////////////////////////////////////////////////////////////////////////////
@@ -115,7 +115,7 @@ namespace PR2W32_NETWrapper
                 string FileNameLoad = openFileDialog1.FileName;
                 // Only the last path segment is kept, cut at its first dot. "OCRB_NEW.tif" gives
                 // "OCRB_NEW", but "A.B.tif" gives only "A".
-                FileNameElems = FileNameLoad.Split('\\');
+                FileNameElems = FileNameLoad.Split('\\', '/');
                 int Offset = FileNameElems.Length;
                 string TifFileName = FileNameElems[Offset - 1];
                 Seperators[0] = '.';
@@ -141,14 +141,14 @@ namespace PR2W32_NETWrapper
 
                 string CopyRight = null;
                 // The library is initialised again on every file open.
-                ret = OLImageProc.IMAGEPROCAPI.OL_Init(CopyRight);
+                ret = IMAGEPROCAPI.OL_Init(CopyRight);
                 if (ret == 0)
                 {
                     // The models folder is resolved from the current working directory, not the
                     // executable folder. Starting the program elsewhere changes which models are
                     // found.
                     string ModelPath = System.Environment.CurrentDirectory + "\\Modelli";
-                    ret = OLImageProc.IMAGEPROCAPI.OL_Set_Models_Path(ModelPath);
+                    ret = IMAGEPROCAPI.OL_Set_Models_Path(ModelPath);
                     // On a models path error the method returns before Process is enabled.
                     if (ret != 0)
                     {
@@ -183,7 +183,7 @@ namespace PR2W32_NETWrapper
             {
                 // The opened file is loaded again on every save, before any rescale, DPI,
                 // conversion or rotation call, so these always act on the image just loaded.
-                ret = OLImageProc.IMAGEPROCAPI.OL_Put_File(this.txtFileName.Text);
+                ret = IMAGEPROCAPI.OL_Put_File(this.txtFileName.Text);
                 if (ret != 0)
                 {
                     TxtPrinterReplay.Text = "Put file error";
@@ -192,13 +192,13 @@ namespace PR2W32_NETWrapper
                 // The three rescale options and the 254 DPI option share one group box, so at most
                 // one of these calls runs per save.
                 if (rdbRescale25.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_Rescale(49152, 49152, 0);
+                    IMAGEPROCAPI.OL_Rescale(49152, 49152, 0);
                 if (rdbRescale50.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_Rescale(32768, 32768, 0);
+                    IMAGEPROCAPI.OL_Rescale(32768, 32768, 0);
                 if (rdbRescale75.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_Rescale(16384, 16384, 0);
+                    IMAGEPROCAPI.OL_Rescale(16384, 16384, 0);
                 if (rdb254DPI.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_SetDPI(254, 254);
+                    IMAGEPROCAPI.OL_SetDPI(254, 254);
 
                 // FilterIndex is 1-based and follows the order of the Filter entries above. Adding
                 // or reordering an entry means realigning these cases. The four TIFF entries share
@@ -206,43 +206,43 @@ namespace PR2W32_NETWrapper
                 switch(saveFileDialog1.FilterIndex)
                 {
                    case 1:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(-2, 75);	
+                      IMAGEPROCAPI.OL_Set_Conv_Type(-2, 75);	
                       break;
                     case 2:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(-10, 75);	
+                      IMAGEPROCAPI.OL_Set_Conv_Type(-10, 75);	
                       break;
                     case 3:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(-3, 75);
+                      IMAGEPROCAPI.OL_Set_Conv_Type(-3, 75);
                       break;
                     case 4:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(4, 75);	
+                      IMAGEPROCAPI.OL_Set_Conv_Type(4, 75);	
                       break;
                     case 5:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(7,75);
+                      IMAGEPROCAPI.OL_Set_Conv_Type(7,75);
                       break;
                     case 6:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(32773, 75);
+                      IMAGEPROCAPI.OL_Set_Conv_Type(32773, 75);
                       break;
                     case 7:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(5, 75);
+                      IMAGEPROCAPI.OL_Set_Conv_Type(5, 75);
                       break;
                     case 8:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(-6, 75);
+                      IMAGEPROCAPI.OL_Set_Conv_Type(-6, 75);
                       break;
                     case 9:
-                      OLImageProc.IMAGEPROCAPI.OL_Set_Conv_Type(-8, 75);
+                      IMAGEPROCAPI.OL_Set_Conv_Type(-8, 75);
                       break;
                  }
                  // The rotation options share their own group box, so at most one rotation is
                  // applied.
                  if (rdbRot90.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_Rotation(90);
+                    IMAGEPROCAPI.OL_Rotation(90);
                  if (rdbRot180.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_Rotation(180);
+                    IMAGEPROCAPI.OL_Rotation(180);
                  if (rdbRot270.Checked == true)
-                    OLImageProc.IMAGEPROCAPI.OL_Rotation(270);
+                    IMAGEPROCAPI.OL_Rotation(270);
 
-                 ret = OLImageProc.IMAGEPROCAPI.OL_Save_File(saveFileDialog1.FileName);
+                 ret = IMAGEPROCAPI.OL_Save_File(saveFileDialog1.FileName);
                  // Only codes 0 and 1 are reported. Any other code leaves the previous status text
                  // in place.
                  if (ret == 0)

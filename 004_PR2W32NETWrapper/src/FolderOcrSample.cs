@@ -5,7 +5,8 @@ using System.Drawing;
 using System.Text;
 using System.Windows.Forms;
 using Midetia.Banking.WrapperPr2;
-using Midetia.Banking.OLImageProc;
+using IMAGEPROCAPI = TabbedMDIChildForms.OL_ImageProc_Class;
+using OLERRORS = TabbedMDIChildForms.OLERRORS;
 using System.Xml.Linq;
 using System.IO;
 using System.Diagnostics;
@@ -291,7 +292,7 @@ namespace PR2W32_NETWrapper
                 NomeFile = openFileDialog1.FileName;
                 string NomeFile2 = NomeFile;
                 string[] TempString;
-                TempString = NomeFile2.Split('\\');
+                TempString = NomeFile2.Split('\\', '/');
 
                 int Len = TempString.Length;
                 string LastNameString = TempString[Len - 1];

@@ -4,7 +4,8 @@ using System.Drawing;
 using System.Text;
 using System.Windows.Forms;
 using Midetia.Banking.WrapperPr2;
-using Midetia.Banking.OLImageProc;
+using IMAGEPROCAPI = TabbedMDIChildForms.OL_ImageProc_Class;
+using OLERRORS = TabbedMDIChildForms.OLERRORS;
 
 namespace PR2W32_NETWrapper
 {

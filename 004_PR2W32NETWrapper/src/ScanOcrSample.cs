@@ -1,7 +1,7 @@
 using System;
 using System.Text;
 using System.Windows.Forms;
-using Midetia.Banking.OLImageProc;
+using IMAGEPROCAPI = TabbedMDIChildForms.OL_ImageProc_Class;
 
 namespace PR2W32_NETWrapper
 {
@@ -141,7 +141,7 @@ namespace PR2W32_NETWrapper
                         gScanProperty.Acquisition_Type,
                         chkAutomatic.Checked,
                         StartX, StartY,
-                        EndX, EndY);
+                        EndX, EndY, Midetia.Banking.WrapperPr2.PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);
 
                     if (result == 0)
                     {
@@ -222,7 +222,7 @@ namespace PR2W32_NETWrapper
                             StartX1, StartY1,
                             EndX1, EndY1,
                             db1, db2,
-                            db3, db4);
+                            db3, db4, Midetia.Banking.WrapperPr2.PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);
                     }
                     else
                     {
@@ -235,7 +235,7 @@ namespace PR2W32_NETWrapper
                         gScanProperty.Acquisition_Type,
                         chkAutomatic.Checked,
                         StartX1, StartY1,
-                        porzione1 / 10, EndY1);
+                        porzione1 / 10, EndY1, Midetia.Banking.WrapperPr2.PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);
                     }
                     if (result == 0)
                     {
@@ -457,7 +457,7 @@ namespace PR2W32_NETWrapper
                 string str = openFileDialog1.FileName;
                 // Only the text before the first dot of the last path part is kept. For example,
                 // C:\m\OCRB_NEW.tif gives OCRB_NEW, and a.b.tif gives a.
-                string[] arr1=str.Split('\\');
+                string[] arr1=str.Split('\\', '/');
 
                 int n = arr1.Length;
                 string s1 =arr1[n-1];

@@ -4,7 +4,7 @@ using System.Drawing;
 using System.Windows.Forms;
 
 using Midetia.Banking.WrapperPr2;
-using Midetia.Banking.OLImageProc;
+using IMAGEPROCAPI = TabbedMDIChildForms.OL_ImageProc_Class;
 
 namespace PR2W32_NETWrapper
 {
@@ -820,7 +820,7 @@ namespace PR2W32_NETWrapper
                                     gScanProperty.DPI,                                                                           //Scanning Dpi
                                     gScanProperty.Acquisition_Type,                                                              //Acquistion Mode
                                     chkAutomatic.Checked, //Document Eject mode
-                                    startx, starty, endx, endy);                                                                        //scanning window
+                                    startx, starty, endx, endy, PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);                                                                        //scanning window
 
                                 if (runerror == 0)
                                 {
@@ -920,7 +920,8 @@ namespace PR2W32_NETWrapper
                                             tmpx4,      //Second start point scan (x)
                                             tmpy0,      //Second start point scan (y)
                                             tmpx0,      //Second end point scan (x)
-                                            tmpy3);     //Second end point scan (y)                                                            
+                                            tmpy3,      //Second end point scan (y)
+                                            PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);                                                            
                                 }
                                 else
                                 {
@@ -936,7 +937,8 @@ namespace PR2W32_NETWrapper
                                                 startx,                                                                                         //Start point scan (x)
                                                 starty,                                                                                         //Start point scan (y)                
                                                 (float)(((float)dwidth * 25.4) / 240) / 10,                                                                //End point scan (x) (=A4 width)
-                                                endy);                                                                                          //End point scan (y) (=A4 height)
+                                                endy,                                                                                           //End point scan (y) (=A4 height)
+                                                PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);
                                 }
 
                                 if (runerror == 0)
@@ -1124,9 +1126,15 @@ namespace PR2W32_NETWrapper
             int move_offset = 0, size_object = 0;
             Form tmp_form;
 
-            // The rear view always runs the image library steps, each only when the previous one
-            // returned 0, and opens the viewer only after ScanPictureR.tiff is saved, even when
-            // the .bmp is the file shown.
+            // After a file scan the viewer opens ScanPictureR.bmp at once. In memory mode the image
+            // library steps run, each only when the previous one returned 0, and the viewer opens
+            // only after ScanPictureR.tiff is saved.
+            if (gPort.ScanToMem == false)
+            {
+                tmp_form = new PictureScanForm(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures) + "\\ScanPictureR.bmp");
+                tmp_form.Show();
+                return;
+            }
             ptr = IMAGEPROCAPI.OL_Init(name_file);
             if (ptr != 0)
                 TxtPrinterReplay.Text = "OL_Init failed";

@@ -785,7 +785,7 @@ Module Pr2_Tipo
     ''' parameters, so callers passing the module fields see Close_Application set and
     ''' Scan_Exit_Error cleared.
     ''' </summary>
-    Sub ManageError(ByRef Scan_Reply As System.Windows.Forms.StatusStrip, ByRef Form_Used As System.Windows.Forms.Form, ByRef Close_Application, ByRef Scan_Exit_Error)
+    Sub ManageError(ByRef Scan_Reply As System.Windows.Forms.StatusStrip, ByRef Form_Used As System.Windows.Forms.Form, ByRef Close_Application As Object, ByRef Scan_Exit_Error As Object)
 
         If Scan_Exit_Error = True Then
             If FInfo.Trace = 1 Then
@@ -812,8 +812,8 @@ Module Pr2_Tipo
 
     '################################################################################
     '########################## Pr2EScanner_Scan ####################################
-    Sub Pr2EScanner_Scan(ByRef Scan_Img_Type, ByRef Scan_Img_Type_Rear, ByRef Format_Type, ByRef Txt_Left As Control, ByRef Txt_Width As Control, _
-                         ByRef Txt_Top As Control, ByRef Txt_Height As Control, ByRef Scan_Reply As System.Windows.Forms.StatusStrip, ByRef Scan_Mode, ByRef Form_Used As System.Windows.Forms.Form)
+    Sub Pr2EScanner_Scan(ByRef Scan_Img_Type As Object, ByRef Scan_Img_Type_Rear As Object, ByRef Format_Type As Object, ByRef Txt_Left As Control, ByRef Txt_Width As Control, _
+                         ByRef Txt_Top As Control, ByRef Txt_Height As Control, ByRef Scan_Reply As System.Windows.Forms.StatusStrip, ByRef Scan_Mode As Object, ByRef Form_Used As System.Windows.Forms.Form)
         ' Sets up rdscaFR for the chosen sides, resolution and format. It then asks the device for
         ' document width and left margin, aligns the area and reads it, reporting through
         ' Scan_Reply and Close_Application. The Txt_ boxes hold centimetres, and Width and Height

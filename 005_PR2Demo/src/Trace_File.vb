@@ -124,6 +124,7 @@ Module Trace_File
 		' Len counts characters, but the Declare sends the string as ANSI, so this matches the
 		' byte count only while every character converts to one byte.
 		anArraylen = Len(messagg)
+		If fHandle2 = 0 Then Get_Handle_TraceFile(Fname)
 
 		If fHandle2 <> INVALID_HANDLE_VALUE Then
 			Outcome = WriteFile(fHandle2, messagg, anArraylen, lpWritten, 0)

@@ -74,7 +74,7 @@ Module Variabili
 	'**********************************
 	Public Scan_Img_Type As Object
 	Public Scan_Img_Type_Rear As Object
-	Public Scan_Mode As Short
+	Public Scan_Mode As SCAN_MODE_TYPE
 	Public Scan_Img_Type_Tmp As Object
 	Public Scan_Img_Type_Rear_Tmp As Short
 

@@ -36,7 +36,7 @@ Partial Friend Class frmStart
 				Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
 				' Result is the number of characters copied, not counting the terminator. Keeping
 				' only that many strips the null padding: "STD" gives Result 3 and Buff "STD".
-				Buff = Left(Buff, Result)
+				Buff = Microsoft.VisualBasic.Left(Buff, Result)
 				' Options are matched on their Tag. If no Tag matches, nothing is checked and the
 				' previous choice stays.
 				For	Each op In Me.optPNS
@@ -81,7 +81,7 @@ Partial Friend Class frmStart
                     BuffSize = Len(Buff)
                     iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                     Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
-                    Buff = Left(Buff, Result)
+                    Buff = Microsoft.VisualBasic.Left(Buff, Result)
                     ' The sorter options are plain radio buttons inside frmADF, not an option
                     ' array, so they are found by type.
                     For Each c In Me.frmADF.Controls
@@ -102,7 +102,7 @@ Partial Friend Class frmStart
 				BuffSize = Len(Buff)
                 iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                 Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
-				Buff = Left(Buff, Result)
+				Buff = Microsoft.VisualBasic.Left(Buff, Result)
 				For Each op In Me.optScanAreaMode
 					If op.Tag = Buff Then
 						op.Checked = True
@@ -126,7 +126,7 @@ Partial Friend Class frmStart
 				BuffSize = Len(Buff)
                 iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                 Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
-				Buff = Left(Buff, Result)
+				Buff = Microsoft.VisualBasic.Left(Buff, Result)
 				For Each op In Me.optScanMode
 					If op.Tag = Buff Then
 						op.Checked = True
@@ -146,7 +146,7 @@ Partial Friend Class frmStart
                     ' Here DefaultValue holds the key name and KeyName holds the fallback. So this
                     ' reads the key F_COLOR or R_COLOR, with G256 as the default.
                     Result = GetPrivateProfileString(SectName, DefaultValue, KeyName, Buff, BuffSize, iLib)
-					Buff = Left(Buff, Result)                    
+					Buff = Microsoft.VisualBasic.Left(Buff, Result)                    
 					Me.FindControl(Me, "frm" & Me.tsAdvSettings.TabPages(i).Tag & "Color").Enabled = True
 					Select Case Me.tsAdvSettings.TabPages(i).Tag
 						Case "F"
@@ -173,7 +173,7 @@ Partial Friend Class frmStart
                     iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                     ' The key is F_CIS or R_CIS, and the fallback is RG.
                     Result = GetPrivateProfileString(SectName, DefaultValue, KeyName, Buff, BuffSize, iLib)                    
-					Buff = Left(Buff, Result)                    
+					Buff = Microsoft.VisualBasic.Left(Buff, Result)                    
 					Select Case Me.tsAdvSettings.TabPages(i).Tag
 						Case "F"
 							opa = Me.optFCIS
@@ -205,7 +205,7 @@ Partial Friend Class frmStart
                         iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                         ' The key is F_MOVEMENT or R_MOVEMENT, and the fallback is RV.
                         Result = GetPrivateProfileString(SectName, DefaultValue, KeyName, Buff, BuffSize, iLib)
-						Buff = Left(Buff, Result)                        
+						Buff = Microsoft.VisualBasic.Left(Buff, Result)                        
 					End If
 
 					Select Case Me.tsAdvSettings.TabPages(i).Tag
@@ -239,7 +239,7 @@ Partial Friend Class frmStart
                 iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                 ' The fallback resolution comes from ScanDefRes, not a literal.
                 Result = GetPrivateProfileString(SectName, KeyName, ScanDefRes, Buff, BuffSize, iLib)
-				Buff = Left(Buff, Result)
+				Buff = Microsoft.VisualBasic.Left(Buff, Result)
 				Me.frmResolution.Enabled = True
 				
 				
@@ -306,7 +306,7 @@ Partial Friend Class frmStart
 						BuffSize = Len(Buff)
                         iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                         Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
-                        Buff = Left(Buff, Result)
+                        Buff = Microsoft.VisualBasic.Left(Buff, Result)
 						For Each op In Me.optMICRType
 							If op.Tag = Buff Then
 								op.Checked = True
@@ -321,7 +321,7 @@ Partial Friend Class frmStart
 						BuffSize = Len(Buff)
                         iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                         Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
-                        Buff = Left(Buff, Result)
+                        Buff = Microsoft.VisualBasic.Left(Buff, Result)
 						' The MICR position choice is shown only when the selected PNS is BPU. The
 						' PNS value is read again here because only the START mode loaded it
 						' above.
@@ -334,7 +334,7 @@ Partial Friend Class frmStart
 							BuffSize = Len(Buff)
                             iLib = MyPath & My.Application.Info.AssemblyName & ".INI"
                             Result = GetPrivateProfileString(SectName, KeyName, DefaultValue, Buff, BuffSize, iLib)
-                            Buff = Left(Buff, Result)                            
+                            Buff = Microsoft.VisualBasic.Left(Buff, Result)                            
 							For Each op In Me.optMICRPos
 								If op.Tag = Buff Then
 									op.Checked = True

@@ -16,7 +16,7 @@ Partial Class frmStart
         Dim rcdef As Short
         Dim optBtn As System.Windows.Forms.RadioButton
 
-        Dim prsts As t_bufr 'status
+        Dim prsts As Pr2E_Scan.t_bufr 'status
 
         Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -112,7 +112,7 @@ Partial Class frmStart
 
             ' Status is read before PrtSet. On a communication error the tick ends with the timer
             ' still stopped.
-            rcdef = PrtGetstatus(cha, prsts)
+            rcdef = Pr2E_Scan.PrtGetstatus(cha, prsts)
             If CheckCommErr(rcdef) Then
                 Cursor = System.Windows.Forms.Cursors.Default
                 Exit Sub

@@ -78,9 +78,9 @@ Partial Friend Class frmStart
                     ' Only a DOUBLE_FEED value of exactly 1 selects the first setup. Any other
                     ' value, including a missing key, selects the second.
                     Case 1
-                        PrtSetupDoubleFeed("USB01", 1, 0, 0, 0) 'ogni comando di scansione viene effettuato su di un foglio
+                        PrtSetupDoubleFeed(cha, 1, 0, 0, 0) 'ogni comando di scansione viene effettuato su di un foglio
                     Case Else
-                        PrtSetupDoubleFeed("USB01", 0, 0, 0, 0) 'ogni comando di scansione viene effettuato su due fogli
+                        PrtSetupDoubleFeed(cha, 0, 0, 0, 0) 'ogni comando di scansione viene effettuato su due fogli
                 End Select
             Else
 
@@ -257,11 +257,11 @@ Partial Friend Class frmStart
 
                             Case SCAN_MODE.PR_DUPLEX 'scanner a due lati
                                 'Carica Fronte e Retro
-                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbFront), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameF).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR_BmpName_PLUS.nameF, Chr(0)))))
+                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbFront), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameF).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameF, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbFront)) = True ' Enable MouseCrop
 
                                 'carica l'immagine scannerizzata del lato RETRO
-                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbRear), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameR).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR_BmpName_PLUS.nameR, Chr(0)))))
+                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbRear), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameR).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameR, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbRear)) = True ' Enable MouseCrop
 
 
@@ -273,14 +273,14 @@ Partial Friend Class frmStart
                                 End If
 
                             Case SCAN_MODE.PR_SINGLE_REAR 'scanner lato posteriore
-                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbRear), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameR).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR_BmpName_PLUS.nameR, Chr(0)))))
+                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbRear), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameR).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameR, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbRear)) = True ' Enable MouseCrop
 
                                 'seleziona il TAB da processare come primario
                                 tsImgAcq.SelectedTab = tbRear
 
                             Case SCAN_MODE.PR_SINGLE_FRONT 'scanner lato anteriore
-                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbFront), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameF).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR_BmpName_PLUS.nameF, Chr(0)))))
+                                LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbFront), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameF).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameF, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbFront)) = True ' Enable MouseCrop
 
                                 'seleziona il TAB da processare come primario

@@ -21,9 +21,9 @@ Partial Friend Class frmStart
         End If
 
 		MyPath = System.Windows.Forms.Application.StartupPath
-		' File names are appended directly to MyPath, so it must end with a backslash.
-		If MyPath.EndsWith("\") = False Then
-			MyPath = MyPath & "\"
+		' File names are appended directly to MyPath, so it must end with a path separator.
+		If MyPath.EndsWith(IO.Path.DirectorySeparatorChar) = False Then
+			MyPath = MyPath & IO.Path.DirectorySeparatorChar
 		End If
 		Me.Text = My.Application.Info.Title
 
@@ -82,10 +82,10 @@ Partial Friend Class frmStart
         X = GetUserDefaultUILanguage() And &H3FF
         If X = &H10 Then
             UserPrimaryLangID = &H10
-            hLangLibInst = LoadLibraryA(MyPath & "ITALang.dll")
+            hLangLibInst = LoadLibrary(MyPath & "ITALang.dll")
         Else
             UserPrimaryLangID = &H9
-            hLangLibInst = LoadLibraryA(MyPath & "USALang.dll")
+            hLangLibInst = LoadLibrary(MyPath & "USALang.dll")
 
         End If
 
@@ -340,6 +340,11 @@ Partial Friend Class frmStart
         frmStartLoaded = True
 
         Call frmStart_Resize(Me, New System.EventArgs())
+        ' Under Mono a window made before its container's lands outside it, so the picture boxes'
+        ' containers get their windows first, outermost first.
+        For Each Container As Control In New Control() {tsImgAcq.Parent, tsImgAcq, tbFront, tbRear}
+            Container.Handle.ToInt32()
+        Next
         Call mnuSelect_Click(mnuSelect, New System.EventArgs())
 
         Me.Cursor = Cursors.AppStarting
@@ -391,7 +396,7 @@ Partial Friend Class frmStart
 
         ' The driver is closed only when cha holds a non-empty value.
         If cha <> "" Then
-            DrvCloseAndRestoreMode(cha)
+            Pr2E_Scan.DrvCloseAndRestoreMode(cha)
         End If
         ' This pairs with the LoadLibraryA call in Load.
         FreeLibrary(hLangLibInst)

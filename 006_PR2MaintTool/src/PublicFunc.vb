@@ -71,7 +71,7 @@ Module PublicFunc
     Function GetErrMsg(ByRef ErrCode As PortCommError) As String
         Dim Buff As String
         Select Case ErrCode
-            Case PortCommError.ERROR_SUCCESS
+            Case PortCommError.SUCCESS
                 Buff = "SUCCESS"
             Case PortCommError.ERROR_WRITE
                 Buff = "ERROR_WRITE"
@@ -163,7 +163,7 @@ Module PublicFunc
     ''' </summary>
     Function PortWR(ByRef WriteBuff As String, ByRef ReadBuff() As Byte, ByVal ReadCycle As Boolean) As PortCommError
         Dim nPort As NETPortClass = New NETPortClass
-        Dim enc As New System.Text.UTF8Encoding
+        Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding(Globalization.CultureInfo.CurrentCulture.TextInfo.ANSICodePage)
         Dim writeBytes As Byte()
         Dim BytesRead As UInteger
         Dim BytesWrite As UInteger
@@ -173,7 +173,7 @@ Module PublicFunc
         Dim tParity As SERIAL_PARITY
         Dim tSize As SERIAL_BITS
         Dim tStop_ As SERIAL_STOP
-        PortWR = PortCommError.ERROR_SUCCESS
+        PortWR = PortCommError.SUCCESS
         frmStart.sbStart.Items!sbINFO.Text = "Detecting device..."
         frmStart.sbStart.Items!sbREPLY.Text = ""
         frmStart.sbStart.Refresh()
@@ -202,43 +202,43 @@ Module PublicFunc
                 ' be upper case.
                 Select Case Baud
                     Case 115200
-                        tBaud = SERIAL_BAUD.BAUD_115200
+                        tBaud = SERIAL_BAUD.S_BAUD_115200
                     Case 57600
-                        tBaud = SERIAL_BAUD.BAUD_57600
+                        tBaud = SERIAL_BAUD.S_BAUD_57600
                     Case 38400
-                        tBaud = SERIAL_BAUD.BAUD_38400
+                        tBaud = SERIAL_BAUD.S_BAUD_38400
                     Case 19200
-                        tBaud = SERIAL_BAUD.BAUD_19200
+                        tBaud = SERIAL_BAUD.S_BAUD_19200
                     Case 9600
-                        tBaud = SERIAL_BAUD.BAUD_9600
+                        tBaud = SERIAL_BAUD.S_BAUD_9600
                     Case 4800
-                        tBaud = SERIAL_BAUD.BAUD_4800
+                        tBaud = SERIAL_BAUD.S_BAUD_4800
                     Case 2400
-                        tBaud = SERIAL_BAUD.BAUD_2400
+                        tBaud = SERIAL_BAUD.S_BAUD_2400
                     Case 1200
-                        tBaud = SERIAL_BAUD.BAUD_1200
+                        tBaud = SERIAL_BAUD.S_BAUD_1200
                 End Select
                 Select Case Parity
                     Case "N"
-                        tParity = SERIAL_PARITY.PARITY_NONE
+                        tParity = SERIAL_PARITY.S_NOPARITY
                     Case "E"
-                        tParity = SERIAL_PARITY.PARITY_EVEN
+                        tParity = SERIAL_PARITY.S_EVENPARITY
                     Case "O"
-                        tParity = SERIAL_PARITY.PARITY_ODD
+                        tParity = SERIAL_PARITY.S_ODDPARITY
                 End Select
                 Select Case Size
                     Case 8
-                        tSize = SERIAL_BITS.BITS_8
+                        tSize = SERIAL_BITS.S_BITS_8
                     Case 7
-                        tSize = SERIAL_BITS.BITS_7
+                        tSize = SERIAL_BITS.S_BITS_7
                 End Select
                 Select Case Stop_
                     Case 1
-                        tStop_ = SERIAL_STOP.STOP_BITS_1_0
+                        tStop_ = SERIAL_STOP.S_ONESTOPBIT
                     Case 2
-                        tStop_ = SERIAL_STOP.STOP_BITS_2_0
+                        tStop_ = SERIAL_STOP.S_TWOSTOPBITS
                 End Select
-                PortWR = nPort.OpenPort(TBPort, tBaud, tParity, Size, tStop_, SERIAL_FLOWCONTROL.FLOWCONTROL_NONE, True)
+                PortWR = nPort.OpenPort(TBPort, tBaud, tParity, Size, tStop_, SERIAL_FLOWCONTROL.S_FLOW_NONE, True)
             Case "LPT"
                 PortWR = nPort.OpenPort(TBPort)
             Case "USB"
@@ -257,24 +257,24 @@ Module PublicFunc
             Case "LAN"
                 ' A TCP_PORT value that is not numeric makes CInt throw before any open is
                 ' attempted.
-                PortWR = nPort.OpenPort(TCP_Addr, CInt(TCP_Port), ADDR_FAMILY.AF_INET, SOCKET_TYPE.SOCK_CSTREAM)
+                PortWR = nPort.OpenPort(TCP_Addr, CInt(TCP_Port), ADDR_FAMILY.S_SOCKET_STREAM, SOCKET_TYPE.S_IPPROTO_TCP)
         End Select
         frmStart.sbStart.Items!sbREPLY.Text = GetErrMsg(PortWR)
         frmStart.sbStart.Refresh()
-        If PortWR = PortCommError.ERROR_SUCCESS Then
+        If PortWR = PortCommError.SUCCESS Then
             ' An empty WriteBuff skips the write, so a call can read only.
             If Len(WriteBuff) > 0 Then
                 frmStart.sbStart.Items!sbINFO.Text = "Writing..."
                 frmStart.sbStart.Items!sbREPLY.Text = ""
                 frmStart.sbStart.Refresh()
-                ' The buffer is encoded as UTF-8, so the length sent is in bytes. For example, "é"
-                ' sends 2 bytes.
+                ' The buffer is encoded in the ANSI code page that Chr uses, one byte per character,
+                ' so Chr(200) goes out as the byte 200.
                 writeBytes = enc.GetBytes(CStr(WriteBuff))
                 PortWR = nPort.WritePort(writeBytes.Length, BytesWrite, writeBytes, CommTimeout)
                 frmStart.sbStart.Items!sbREPLY.Text = GetErrMsg(PortWR)
                 frmStart.sbStart.Refresh()
             End If
-            If PortWR = PortCommError.ERROR_SUCCESS Then
+            If PortWR = PortCommError.SUCCESS Then
                 If ReadCycle Then
                     frmStart.sbStart.Items!sbINFO.Text = "Reading..."
                     frmStart.sbStart.Items!sbREPLY.Text = ""

@@ -56,7 +56,7 @@ Friend Class frmStart
         ' 69.
         ReDim RXBuff(69)
 
-        If PortWR(Chr(27) & "}RU", RXBuff, True) = PortCommError.PCE_Transfer_OK Then
+        If PortWR(Chr(27) & "}RU", RXBuff, True) = PortCommError.SUCCESS Then
             k = 0
             With MyMaintMem
                 ' Each counter is four bytes, most significant first. It is built in Double so no
@@ -138,7 +138,7 @@ Friend Class frmStart
         txtFactoryID.Refresh()
         ReDim RXBuff(11)
 
-        If PortWR(Chr(27) & "}ZF", RXBuff, True) = PortCommError.PCE_Transfer_OK Then
+        If PortWR(Chr(27) & "}ZF", RXBuff, True) = PortCommError.SUCCESS Then
             OutStr = ByteToStr.GetString(RXBuff)
             ' The field is 12 bytes padded with NUL. The text ends at the first NUL, or runs all
             ' 12 bytes when there is none.
@@ -160,7 +160,7 @@ Friend Class frmStart
         txtID.Refresh()
         ReDim RXBuff(11)
 
-        If PortWR(Chr(27) & "}ZU", RXBuff, True) = PortCommError.PCE_Transfer_OK Then
+        If PortWR(Chr(27) & "}ZU", RXBuff, True) = PortCommError.SUCCESS Then
             OutStr = ByteToStr.GetString(RXBuff)
             i = InStr(1, OutStr, vbNullChar)
             If i > 0 Then
@@ -198,7 +198,7 @@ Friend Class frmStart
                 ' The reset names the counter only by its box index, sent as one character after
                 ' the two version bytes in reverse order; no value is sent. The result is ignored
                 ' and the mark is cleared either way.
-                If PortWR(Chr(27) & "}WU" & Chr(MyMaintMem.Version(1)) & Chr(MyMaintMem.Version(0)) & Chr(A) & vbNullChar & vbNullChar & vbNullChar & vbNullChar & vbNullChar, TXBuff, False) = PortCommError.PCE_Transfer_OK Then
+                If PortWR(Chr(27) & "}WU" & Chr(MyMaintMem.Version(1)) & Chr(MyMaintMem.Version(0)) & Chr(A) & vbNullChar & vbNullChar & vbNullChar & vbNullChar & vbNullChar, TXBuff, False) = PortCommError.SUCCESS Then
                 End If
                 txtMaintMem(A).Tag = lblMaintMem(A).Tag
             End If
@@ -235,7 +235,7 @@ Friend Class frmStart
             TxtBuff = TxtBuff & vbNullChar
         Loop
 
-        If PortWR(Chr(27) & "}IF" & TxtBuff, TXBuff, False) = PortCommError.PCE_Transfer_OK Then
+        If PortWR(Chr(27) & "}IF" & TxtBuff, TXBuff, False) = PortCommError.SUCCESS Then
         End If
     End Sub
 
@@ -248,7 +248,7 @@ Friend Class frmStart
             TxtBuff = TxtBuff & vbNullChar
         Loop
 
-        If PortWR(Chr(27) & "}IU" & TxtBuff, TXBuff, False) = PortCommError.PCE_Transfer_OK Then
+        If PortWR(Chr(27) & "}IU" & TxtBuff, TXBuff, False) = PortCommError.SUCCESS Then
         End If
     End Sub
 
@@ -377,7 +377,7 @@ Friend Class frmStart
             Me.Refresh()
             ReDim RxBuff(11)
 
-            If PortWR(Chr(27) & "}ZF", RxBuff, True) = PortCommError.PCE_Transfer_OK Then
+            If PortWR(Chr(27) & "}ZF", RxBuff, True) = PortCommError.SUCCESS Then
 
                 rxstr = utfCnv.GetString(RxBuff)
                 If rxstr.IndexOf(ControlChars.NullChar) <> -1 Then rxstr = rxstr.Substring(0, rxstr.IndexOf(ControlChars.NullChar))
@@ -400,7 +400,7 @@ Friend Class frmStart
 
                 ReDim RxBuff(99)
 
-                If PortWR(Chr(27) & "} a", RxBuff, True) = PortCommError.PCE_Transfer_OK Then
+                If PortWR(Chr(27) & "}a", RxBuff, True) = PortCommError.SUCCESS Then
 
                     rxstr = utfCnv.GetString(RxBuff)
                     s.WriteLine()

@@ -71,7 +71,7 @@ Friend Class M_PrtSet
 		set1.mar = lm.Text
 		set1.inp = id.Text
 		set1.out = od.Text
-		rc = Module1.PrtSet(cha, set1)
+		rc = Pr2E_Scan.PrtSet(cha, set1)
 		buff2 = Space(20)
 		buff2 = rc
 		rc1.Text = buff2 & "  " & Getrc(rc)

@@ -175,7 +175,7 @@ Friend Class M_ScanReadFull_PlusEx
         End If
 
 
-        iniz = Timer
+        iniz = Microsoft.VisualBasic.Timer
         rc = DrvProgressBar(cha, Me.Handle.ToInt32, 480, 415, 100, 20, CreateSolidBrush(RGB(255, 0, 0)))
         ' The six sizes are primed with distinct non-zero values before the call. Afterwards the
         ' front and rear sizes are read back and shown as image length, and a non-zero length
@@ -187,7 +187,7 @@ Friend Class M_ScanReadFull_PlusEx
         rdscanf_FULL_PLUS_EX.dwUV_ImageSizeFront = 15
         rdscanf_FULL_PLUS_EX.dwUV_ImageSizeRear = 16
         rc = ScanReadFull_PlusEx(cha, rdscanf_FULL_PLUS_EX, modeselected)
-        fine = Timer
+        fine = Microsoft.VisualBasic.Timer
         ' Timer counts seconds since midnight. A 1.456 s scan shows as "1.46".
         tot.Text = VB6.Format(fine - iniz, "##0.##")
 

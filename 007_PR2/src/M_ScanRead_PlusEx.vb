@@ -207,12 +207,12 @@ Friend Class M_ScanRead_PlusEx
 
     ' Timer counts seconds since midnight. The difference is shown with up to two decimals, e.g.
     ' 3.456 s as "3.46".
-    iniz = Timer
+    iniz = Microsoft.VisualBasic.Timer
     rc = DrvProgressBar(cha, Me.Handle.ToInt32, 200, 520, 100, 20, CreateSolidBrush(RGB(255, 0, 0)))
     ' The mode index goes to the driver unchanged, so the CmbMode items must keep the order
     ' MEM_BMP, FILE_BMP, MEM_JPEG, FILE_JPEG, MEM_PDF, FILE_PDF.
     rc = ScanRead_PlusEx(cha, rdscanf_PLUS_EX, CmbMode.SelectedIndex)
-    fine = Timer
+    fine = Microsoft.VisualBasic.Timer
     tot.Text = VB6.Format(fine - iniz, "##0.##")
 
     stringa = New String(" ", 20)

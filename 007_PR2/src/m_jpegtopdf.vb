@@ -9,7 +9,7 @@ Public Class m_jpegtopdf
         rc = Jpeg2Pdf(TxtJpegFolder.Text, TxtPDFName.Text, CInt(TxtPDFSize.Text))
         str = New String(" ", 20)
         str = rc
-        rc1.Text = str & "  " & Module1.Getrc(rc)
+        rc1.Text = str & "  " & Pr2E_Scan.Getrc(rc)
     End Sub
 
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click

@@ -133,13 +133,13 @@ Friend Class m_rdscaFR
 			
 			' Timer counts seconds since midnight, so a scan that crosses midnight gives a
 			' negative time.
-			iniz = Timer
+			iniz = Microsoft.VisualBasic.Timer
 			
 			rc = DrvProgressBar(cha, Me.Handle.ToInt32, 480, 415, 100, 20, CreateSolidBrush(RGB(255, 0, 0)))
 			
 			
 			rc = ScanReadFR(cha, CInt(nw.Text), rdscaFR, CInt(fl.Text))
-			fine = Timer
+			fine = Microsoft.VisualBasic.Timer
 			' For example, 3.456 seconds is shown as "3.46".
 			tot.Text = VB6.Format(fine - iniz, "##0.##")
 			t = New String(" ", 20)

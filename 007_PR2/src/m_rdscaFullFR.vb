@@ -5,7 +5,7 @@ Partial Friend Class m_rdscaFullFR
     Inherits System.Windows.Forms.Form
 
     Private Sub canale_TextChanged(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles canale.TextChanged
-        Module1.cha = canale.Text
+        Pr2E_Scan.cha = canale.Text
     End Sub
 
     Private Sub Cancel_Click(ByVal eventSender As Object, ByVal eventArgs As System.EventArgs) Handles Cancel.Click
@@ -79,7 +79,7 @@ Partial Friend Class m_rdscaFullFR
             ' gets 472 nulls. nmF's MaxLength of 512 keeps the count from going negative, which
             ' Append would reject.
             par1.Append(Chr(0), 512 - nmF.Text.Length) 'fill with 0
-            rdscaFR_FULL.nameF = par1.ToString.ToCharArray
+            rdscaFR_FULL.BitmapNameF = par1.ToString.ToCharArray
         End If
 
         If CheckR.CheckState Then
@@ -93,12 +93,12 @@ Partial Friend Class m_rdscaFullFR
             par2.EnsureCapacity(512) 'set the capacity
             par2.Insert(0, nmR.Text, 1) 'Add the image path name
             par2.Append(Chr(0), 512 - nmR.Text.Length) ' fill with 0
-            rdscaFR_FULL.nameR = par2.ToString.ToCharArray
+            rdscaFR_FULL.BitmapNameR = par2.ToString.ToCharArray
             ' Scan mode is 0 for front only (set above), 1 for rear only and 2 for both sides.
             If CheckF.CheckState Then rdscaFR_FULL.ScanMode = 2 Else rdscaFR_FULL.ScanMode = 1
         End If
 
-        iniz = Timer
+        iniz = Microsoft.VisualBasic.Timer
         rc = DrvProgressBar(cha, Me.Handle.ToInt32, 480, 415, 100, 20, CreateSolidBrush(RGB(255, 0, 0)))
 
         ' Initialize acquisition variables
@@ -108,12 +108,12 @@ Partial Friend Class m_rdscaFullFR
         rdscaFR_FULL.llImageR = 0
 
         ' Restarted here so the time shown covers only the scan call, not the progress bar setup.
-        iniz = Timer
+        iniz = Microsoft.VisualBasic.Timer
 
         ' CInt throws if the flag box is empty or not numeric.
         rc = ScanReadFullPaperFR(cha, rdscaFR_FULL, CInt(Txt_Flag.Text))
 
-        fine = Timer
+        fine = Microsoft.VisualBasic.Timer
 
         tot.Text = VB6.Format(fine - iniz, "##0.##")
 

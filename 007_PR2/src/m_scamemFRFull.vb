@@ -46,8 +46,8 @@ Friend Class m_scamemFRFull
 		rdscaFR_FULL.llImageF = 0
 		rdscaFR_FULL.pImageR = 0
 		rdscaFR_FULL.llImageR = 0
-		rdscaFR_FULL.nameF = ""
-		rdscaFR_FULL.nameR = ""
+		rdscaFR_FULL.BitmapNameF = New String(Chr(0), 512)
+		rdscaFR_FULL.BitmapNameR = New String(Chr(0), 512)
 		Me.Refresh()
 		If CheckF.CheckState = 0 And CheckR.CheckState = 0 Then
 			MsgBox("Enable a scan option ( front/rear) !")
@@ -79,11 +79,11 @@ Friend Class m_scamemFRFull
 			End If
 			'*******************************
 			
-			iniz = Timer
+			iniz = Microsoft.VisualBasic.Timer
 			' The last argument comes from Txt_Flag, where 0 reads the document dimensions and 1
 			' does not. Each CInt here throws on non-numeric text.
 			rc = ScanReadMemFullPaperFR(cha, rdscaFR_FULL, CInt(Txt_Flag.Text))
-			fine = Timer
+			fine = Microsoft.VisualBasic.Timer
 			
 			memh1F.Text = CStr(CInt(rdscaFR_FULL.pImageF))
 			limg1F.Text = CStr(rdscaFR_FULL.llImageF)

@@ -231,13 +231,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS1.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS1.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS1.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS1.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS1.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS1.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -303,13 +303,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS2.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS2.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS2.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS2.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS2.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS2.BitsPerPixelR = 1
                     End If
 
@@ -365,13 +365,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS3.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS3.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS3.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS3.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS3.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS3.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -428,13 +428,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS4.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS4.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS4.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS4.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS4.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS4.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -489,13 +489,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS5.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS5.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS5.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS5.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS5.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS5.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -550,13 +550,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS6.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS6.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS6.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS6.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS6.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS6.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -613,13 +613,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS7.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS7.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS7.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS7.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS7.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS7.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -676,13 +676,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS8.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS8.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS8.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS8.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS8.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS8.BitsPerPixelR = 1
                     End If
                     If finla Then
@@ -737,13 +737,13 @@ Partial Friend Class m_scanPlus
                 If CheckR.CheckState Then
                     rdscaFR_PLUS9.SogliaR = (CInt(soR.Text))
                     rdscaFR_PLUS9.LuminR = (CInt(luR.Text))
-                    If CmbBPPFront.SelectedIndex = 0 Then
+                    If CmbBPPRear.SelectedIndex = 0 Then
                         rdscaFR_PLUS9.BitsPerPixelR = 8
-                    ElseIf CmbBPPFront.SelectedIndex = 1 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 1 Then
                         rdscaFR_PLUS9.BitsPerPixelR = 24
-                    ElseIf CmbBPPFront.SelectedIndex = 2 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 2 Then
                         rdscaFR_PLUS9.BitsPerPixelR = 4
-                    ElseIf CmbBPPFront.SelectedIndex = 3 Then
+                    ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS9.BitsPerPixelR = 1
                     End If
                     If finla Then

@@ -81,8 +81,8 @@ Partial Friend Class m_scanPlus
 		OpenFileDialog1.Filter = "Bitmap files (*.bmp)|*.bmp|JPEG files (*.jpg)|*.jpg"
 		Dim fNam As String = System.IO.Path.GetFileNameWithoutExtension(nmR.Text)
 		OpenFileDialog1.FileName = fNam
-		If System.IO.Path.GetExtension(nmF.Text) = ".bmp" Then OpenFileDialog1.FilterIndex = 1
-		If System.IO.Path.GetExtension(nmF.Text) = ".jpg" Then OpenFileDialog1.FilterIndex = 2
+		If System.IO.Path.GetExtension(nmR.Text) = ".bmp" Then OpenFileDialog1.FilterIndex = 1
+		If System.IO.Path.GetExtension(nmR.Text) = ".jpg" Then OpenFileDialog1.FilterIndex = 2
 		Dim rt As DialogResult = OpenFileDialog1.ShowDialog()
 		If rt = System.Windows.Forms.DialogResult.OK Then
 			If Not OpenFileDialog1.FileName Is Nothing Or OpenFileDialog1.FileName <> String.Empty Then

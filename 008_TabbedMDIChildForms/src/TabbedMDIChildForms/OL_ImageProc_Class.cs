@@ -55,6 +55,9 @@ namespace TabbedMDIChildForms
       [System.Runtime.InteropServices.DllImport("OLImageProc.dll", EntryPoint = "OL_Set_OCR_Type", CharSet = System.Runtime.InteropServices.CharSet.Ansi)]
       public static extern int OL_Set_OCR_Type([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)] string ocrtype);
 
+      [System.Runtime.InteropServices.DllImport("OLImageProc.dll", EntryPoint = "OL_Set_Active_OCR_Type", CharSet = System.Runtime.InteropServices.CharSet.Ansi)]
+      public static extern int OL_Set_Active_OCR_Type([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)] string ocrtype);
+
       /// <summary>
       /// The StringBuilder must be given enough capacity before the call, because the native side
       /// writes into its buffer and the marshaller cannot grow it.
@@ -98,5 +101,13 @@ namespace TabbedMDIChildForms
       /// </summary>
       [System.Runtime.InteropServices.DllImport("Kernel32", EntryPoint = "GetPrivateProfileString", CharSet = System.Runtime.InteropServices.CharSet.Ansi)]
       public static extern int GetPrivateProfileString(string section, string key, string def, StringBuilder retVal, int size, string filepath);
+   }
+
+   /// <summary>
+   /// Result codes of the image library.
+   /// </summary>
+   public class OLERRORS
+   {
+      public const int OL_NO_ERROR = 0;
    }
 }

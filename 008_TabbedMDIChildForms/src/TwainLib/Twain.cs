@@ -887,7 +887,7 @@ public class Twain {
                     else
                     {
                         // The next strip is placed right after the bytes already written.
-                        IntPtr i = new IntPtr(imagedata.ToInt32() + imagepic.BytesWritten);
+                        IntPtr i = new IntPtr(imagedata.ToInt64() + imagepic.BytesWritten);
                         memoria.TheMem = i;
                         imagepic.Memory = memoria;
                     }
@@ -936,7 +936,7 @@ public class Twain {
             }
             // The buffer can be freed right after this call, because CreateBitmapFromRawDataBuffer
             // copies the bytes into its own array first.
-            Bitmap img = CreateBitmapFromRawDataBuffer(imagepic.Memory.TheMem,
+            Bitmap img = CreateBitmapFromRawDataBuffer(imagedata,
                                                        imagepic.Memory.Length,
                                                        imagepic.Rows,
                                                        imagepic.Columns,
@@ -972,8 +972,7 @@ public class Twain {
         winmsg.x             = (short)(pos);
         winmsg.y             = (short)(pos >> 16);
         
-        Marshal.WriteInt16(evtmsg.EventPtr, 0 ,(short) pos);
-        Marshal.WriteInt32(evtmsg.EventPtr, 2, (short) (pos >> 16));
+        Marshal.StructureToPtr(winmsg, evtmsg.EventPtr, false);
         evtmsg.Message = 0;
 
         TwRC rc = DSevent(appid, srcds, TwDG.Control, TwDAT.Event, TwMSG.ProcessEvent, ref evtmsg);

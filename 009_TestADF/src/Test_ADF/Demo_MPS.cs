@@ -6,6 +6,7 @@ using Midetia.Banking.WrapperPr2;
 using System.Diagnostics;
 using System.IO;
 using System.Threading;
+using PR2W32_NETWrapper;
 
 namespace Test_ADF
 {
@@ -244,6 +245,7 @@ namespace Test_ADF
                 {
                     toolStripStatusLabel1.Text = "ReadDocLeftDistance error" + ret.ToString();
                     ExitStrategy(chk_ADF.Checked);
+                    return;
                 }
                 left_margin_mm = (float)(ScanLeftDist * 25.4 / 240.0);
 
@@ -433,6 +435,7 @@ namespace Test_ADF
             if (ret != 0)
             {
                 toolStripStatusLabel1.Text = "Errore comunicazione con la Stampante";
+                return;
             }
             chk_ADF.Checked = false;
             gScanProperty.Scan_Mode = PR2_ScanMode.SCAN_FRONT_REAR;
@@ -467,6 +470,7 @@ namespace Test_ADF
             if (ret != 0)
             {
                 toolStripStatusLabel1.Text = "Errore comunicazione con la Stampante";
+                return;
             }
             chk_ADF.Checked = false;
             gScanProperty.Scan_Mode = PR2_ScanMode.SCAN_FRONT_REAR;
@@ -514,6 +518,8 @@ namespace Test_ADF
             if (ret != 0)
             {
                 toolStripStatusLabel1.Text = "Errore comunicazione con la Stampante";
+                chk_ADF.Checked = false;
+                return;
             }
             gScanProperty.Scan_Mode = PR2_ScanMode.SCAN_FRONT_REAR;
             gScanProperty.Scan_Img_Type = PR2_ImageBPP.BITS_PER_PIXEL_8;

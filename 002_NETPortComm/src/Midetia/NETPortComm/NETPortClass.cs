@@ -82,6 +82,15 @@ namespace Midetia.NETPortComm
 
         #endregion
 
+        /// <summary>
+        /// Creates the native port object; OpenPort reports ERROR_GENERIC if it could not be made.
+        /// </summary>
+        public unsafe NETPortClass()
+        {
+            CPortComm* v0 = (CPortComm*)Module1.@new((uint)sizeof(CPortComm));
+            m_pCPortComm = v0 != null ? Module1.CPortComm_Constructor(v0) : null;
+        }
+
         #region Events
         public delegate void StatusEventHandler(Midetia.NETPortComm.StatusEventType status);
 
@@ -272,6 +281,50 @@ namespace Midetia.NETPortComm
                 v4 = ParseError(v2);
             }
             return v4;
+        }
+
+        public unsafe PortCommError OpenPort(string strPort)
+        {
+            if (m_pCPortComm == null)
+                return PortCommError.ERROR_GENERIC;
+            IntPtr v0 = Marshal.StringToHGlobalAnsi(strPort);
+            uint v1 = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)v0.ToPointer());
+            Marshal.FreeHGlobal(v0);
+            return ParseError(v1);
+        }
+
+        public unsafe PortCommError OpenPort(string strPort, SERIAL_BAUD Baud, SERIAL_PARITY Parity, SERIAL_BITS Bits, SERIAL_STOP Stop, SERIAL_FLOWCONTROL FlowControl, bool Option)
+        {
+            if (m_pCPortComm == null)
+                return PortCommError.ERROR_GENERIC;
+            IntPtr v0 = Marshal.StringToHGlobalAnsi(strPort);
+            uint v1 = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)v0.ToPointer(), (uint)Baud, (uint)Bits, (uint)Parity, (uint)Stop, (uint)FlowControl, Option);
+            Marshal.FreeHGlobal(v0);
+            return ParseError(v1);
+        }
+
+        /// <summary>
+        /// Writes Length bytes of Buffer; Transferred tells how many went out.
+        /// </summary>
+        public unsafe PortCommError WritePort(uint Length, ref uint Transferred, byte[] Buffer, uint Timeout)
+        {
+            if (m_pCPortComm == null)
+                return PortCommError.ERROR_GENERIC;
+            fixed (byte* v0 = Buffer)
+            fixed (uint* v1 = &Transferred)
+                return ParseError(Module1.CPortComm_Write(m_pCPortComm, Length, v1, v0, Timeout));
+        }
+
+        /// <summary>
+        /// Reads up to Length bytes into Buffer; Transferred tells how many came in.
+        /// </summary>
+        public unsafe PortCommError ReadPort(uint Length, ref uint Transferred, byte[] Buffer, uint Timeout)
+        {
+            if (m_pCPortComm == null)
+                return PortCommError.ERROR_GENERIC;
+            fixed (byte* v0 = Buffer)
+            fixed (uint* v1 = &Transferred)
+                return ParseError(Module1.CPortComm_Read(m_pCPortComm, Length, v1, v0, Timeout));
         }
 
         public unsafe PortCommError ClosePort()
