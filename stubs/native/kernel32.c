@@ -48,6 +48,9 @@ extern char **environ;
 #define ERROR_RESOURCE_TYPE_NOT_FOUND 1813
 #define ERROR_RESOURCE_NAME_NOT_FOUND 1814
 
+#define JOURNAL_LIB "kernel32"
+#include "winpath.h"
+
 static int win_error(int e)
 {
     switch (e) {
@@ -58,98 +61,6 @@ static int win_error(int e)
     case ENOMEM: return ERROR_NOT_ENOUGH_MEMORY;
     default: return ERROR_INVALID_PARAMETER;
     }
-}
-
-static void journal(const char *fmt, ...)
-{
-    const char *log = getenv("WIN32_LOG");
-    FILE *f;
-    va_list ap;
-    time_t t = time(NULL);
-    char ts[32];
-    if (!log || !*log || !(f = fopen(log, "a")))
-        return;
-    strftime(ts, sizeof ts, "%Y-%m-%d %H:%M:%S", localtime(&t));
-    fprintf(f, "%s kernel32 ", ts);
-    va_start(ap, fmt);
-    vfprintf(f, fmt, ap);
-    va_end(ap);
-    fputc('\n', f);
-    fclose(f);
-}
-
-/* ---- paths ---- */
-
-/* Finds each missing component of p by a case-blind match in its folder, as Windows would. */
-static void fix_case(char *p)
-{
-    struct stat st;
-    char *s;
-    if (p[0] != '/' || stat(p, &st) == 0)
-        return;
-    for (s = p + 1;; s++) {
-        if (*s == '/' || *s == 0) {
-            char save = *s, *name;
-            *s = 0;
-            if (s[-1] != '/' && lstat(p, &st) != 0) {
-                DIR *d;
-                struct dirent *e;
-                name = strrchr(p, '/');
-                *name = 0;
-                d = opendir(name == p ? "/" : p);
-                *name = '/';
-                while (d && (e = readdir(d)))
-                    if (strcasecmp(e->d_name, name + 1) == 0) {
-                        memcpy(name + 1, e->d_name, strlen(e->d_name));
-                        break;
-                    }
-                if (d)
-                    closedir(d);
-                if (lstat(p, &st) != 0) {
-                    *s = save;
-                    return;
-                }
-            }
-            *s = save;
-            if (!save)
-                return;
-        }
-    }
-}
-
-/* Turns a Windows path into one of this system. bare_dir: folder for a name without any folder. */
-static void winpath(const char *in, char *out, const char *bare_dir)
-{
-    const char *drive = getenv("WIN32_DRIVE");
-    char tmp[PATH_MAX], *c;
-    int rooted = 0;
-    if (!drive)
-        drive = "";
-    if (!in)
-        in = "";
-    if (isalpha((unsigned char)in[0]) && in[1] == ':') {
-        in += 2;
-        rooted = in[0] == '\\' || in[0] == '/';
-    } else if (in[0] == '\\' && in[1] != '\\')
-        rooted = 1;
-    snprintf(tmp, sizeof tmp, "%s", in);
-    for (c = tmp; *c; c++)
-        if (*c == '\\')
-            *c = '/';
-    if (rooted)
-        snprintf(out, PATH_MAX, "%s%s", drive, tmp);
-    else if (bare_dir && *tmp && !strchr(tmp, '/'))
-        snprintf(out, PATH_MAX, "%s/%s/%s", drive, bare_dir, tmp);
-    else
-        snprintf(out, PATH_MAX, "%s", tmp);
-    if (out[0] != '/') {
-        char cwd[PATH_MAX];
-        if (getcwd(cwd, sizeof cwd)) {
-            snprintf(tmp, sizeof tmp, "%s/%s", cwd, out);
-            snprintf(out, PATH_MAX, "%s", tmp);
-        }
-    }
-    fix_case(out);
 }
 
 static char *read_all(const char *path, size_t *len)
@@ -891,6 +802,8 @@ typedef struct {
     int count;
     char **name, **value;
     int *size;
+    int refs;           /* a file loaded again gets the same handle, as on Windows */
+    char path[PATH_MAX];
 } module_t;
 #define NMODULES 16
 static module_t modules[NMODULES];
@@ -910,6 +823,11 @@ void *LoadLibraryA(const char *file)
     module_t *m = NULL;
     int i;
     winpath(file, path, NULL);
+    for (i = 0; i < NMODULES; i++)
+        if (modules[i].block && strcmp(modules[i].path, path) == 0) {
+            modules[i].refs++;
+            return (void *)(intptr_t)((i + 1) << 20);
+        }
     text = read_all(path, &len);
     if (!text) {
         errno = ERROR_FILE_NOT_FOUND;
@@ -935,6 +853,8 @@ void *LoadLibraryA(const char *file)
         return NULL;
     }
     m->count = 0;
+    m->refs = 1;
+    snprintf(m->path, sizeof m->path, "%s", path);
     m->name = m->value = NULL;
     m->size = NULL;
     o = m->block;
@@ -979,6 +899,8 @@ int FreeLibrary(void *h)
         errno = ERROR_INVALID_HANDLE;
         return 0;
     }
+    if (--m->refs > 0)
+        return 1;
     munmap(m->block, m->blocklen);
     free(m->name);
     free(m->value);

@@ -16,6 +16,7 @@
 #include <strings.h>
 #include <sys/stat.h>
 #include <unistd.h>
+#include "winpath.h"
 
 typedef struct {
     unsigned char *p;
@@ -44,66 +45,8 @@ static void buf_printf(Buf *b, const char *fmt, ...)
     buf_put(b, tmp, n < (int)sizeof tmp ? (size_t)n : sizeof tmp - 1);
 }
 
-/* Finds each missing component of p by a case-blind match in its folder. */
-static void path_fix_case(char *p)
-{
-    struct stat st;
-    char *s;
-    if (p[0] != '/' || stat(p, &st) == 0)
-        return;
-    for (s = p + 1;; s++) {
-        if (*s == '/' || *s == 0) {
-            char save = *s;
-            *s = 0;
-            if (s[-1] != '/' && lstat(p, &st) != 0) {
-                char *name = strrchr(p, '/');
-                DIR *d;
-                struct dirent *e;
-                *name = 0;
-                d = opendir(name == p ? "/" : p);
-                *name = '/';
-                while (d && (e = readdir(d)))
-                    if (strcasecmp(e->d_name, name + 1) == 0 && strlen(e->d_name) == strlen(name + 1)) {
-                        memcpy(name + 1, e->d_name, strlen(e->d_name));
-                        break;
-                    }
-                if (d)
-                    closedir(d);
-            }
-            *s = save;
-            if (!save)
-                return;
-        }
-    }
-}
-
 /* A Windows path of the callers as a path here (out holds PATH_MAX bytes). */
-static void win_path(const char *in, char *out)
-{
-    const char *drive = getenv("WIN32_DRIVE");
-    char tmp[PATH_MAX], *c;
-    int rooted = 0;
-    if (!drive)
-        drive = "";
-    if (!in)
-        in = "";
-    if (isalpha((unsigned char)in[0]) && in[1] == ':') {
-        in += 2;
-        rooted = in[0] == '\\' || in[0] == '/';
-    } else if (in[0] == '\\' && in[1] != '\\')
-        rooted = 1;
-    snprintf(tmp, sizeof tmp, "%s", in);
-    for (c = tmp; *c; c++)
-        if (*c == '\\')
-            *c = '/';
-    if (rooted)
-        snprintf(out, PATH_MAX, "%s%s", drive, tmp);
-    else if (tmp[0] != '/' && tmp[0] && getcwd(out, PATH_MAX) && strlen(out) + strlen(tmp) + 2 <= PATH_MAX)
-        strcat(strcat(out, "/"), tmp);
-    else
-        snprintf(out, PATH_MAX, "%s", tmp);
-    path_fix_case(out);
-}
+#define win_path(in, out) winpath(in, out, NULL)
 
 static unsigned char *read_file(const char *path, size_t *len)
 {

@@ -22,72 +22,9 @@
 
 extern char **environ;
 
-static void journal(const char *fmt, ...)
-{
-    const char *log = getenv("WIN32_LOG");
-    FILE *f;
-    va_list ap;
-    time_t t = time(NULL);
-    char ts[32];
-    if (!log || !*log || !(f = fopen(log, "a")))
-        return;
-    strftime(ts, sizeof ts, "%Y-%m-%d %H:%M:%S", localtime(&t));
-    fprintf(f, "%s shell32 ", ts);
-    va_start(ap, fmt);
-    vfprintf(f, fmt, ap);
-    va_end(ap);
-    fputc('\n', f);
-    fclose(f);
-}
+#define JOURNAL_LIB "shell32"
+#include "winpath.h"
 
-/* Windows path: '\' as '/', each missing component matched without regard to case. */
-static void winpath(const char *in, char *out)
-{
-    const char *drive = getenv("WIN32_DRIVE");
-    char *c, *s;
-    struct stat st;
-    int rooted = 0;
-    if (isalpha((unsigned char)in[0]) && in[1] == ':') {
-        in += 2;
-        rooted = 1;
-    } else if (in[0] == '\\' && in[1] != '\\')
-        rooted = 1;
-    snprintf(out, PATH_MAX, "%s%s", rooted && drive ? drive : "", in);
-    for (c = out; *c; c++)
-        if (*c == '\\')
-            *c = '/';
-    if (!*out)
-        return;
-    for (s = out + 1; stat(out, &st) != 0; s++) {
-        char save;
-        if (*s != '/' && *s)
-            continue;
-        save = *s;
-        *s = 0;
-        if (s[-1] != '/' && stat(out, &st) != 0) {
-            char *name = strrchr(out, '/');
-            DIR *d;
-            struct dirent *e;
-            if (!name) {
-                *s = save;
-                return;
-            }
-            *name = 0;
-            d = opendir(name == out ? "/" : out);
-            *name = '/';
-            while (d && (e = readdir(d)))
-                if (strcasecmp(e->d_name, name + 1) == 0) {
-                    memcpy(name + 1, e->d_name, strlen(e->d_name));
-                    break;
-                }
-            if (d)
-                closedir(d);
-        }
-        *s = save;
-        if (!save)
-            return;
-    }
-}
 
 static int on_path(const char *prog)
 {
@@ -113,13 +50,13 @@ int ShellExecuteA(int hwnd, const char *op, const char *file, const char *params
     struct stat st;
     int rc = 42;
     if (dir && *dir) {
-        winpath(dir, wd);
+        winpath(dir, wd, NULL);
         if (stat(wd, &st) != 0 || !S_ISDIR(st.st_mode)) {
             journal("ShellExecuteA %s \"%s\" dir \"%s\" -> 3 (no such folder)", op ? op : "(default)", file ? file : "", dir);
             return 3;
         }
     }
-    winpath(file ? file : "", path);
+    winpath(file ? file : "", path, NULL);
     if (path[0] != '/' && wd[0])
         snprintf(full, sizeof full, "%s/%s", wd, path);
     else

@@ -31,23 +31,8 @@
 #define ERROR_INVALID_WINDOW_HANDLE 1400
 #define ERROR_CLIPBOARD_NOT_OPEN 1418
 
-static void journal(const char *fmt, ...)
-{
-    const char *log = getenv("WIN32_LOG");
-    FILE *f;
-    va_list ap;
-    time_t t = time(NULL);
-    char ts[32];
-    if (!log || !*log || !(f = fopen(log, "a")))
-        return;
-    strftime(ts, sizeof ts, "%Y-%m-%d %H:%M:%S", localtime(&t));
-    fprintf(f, "%s user32 ", ts);
-    va_start(ap, fmt);
-    vfprintf(f, fmt, ap);
-    va_end(ap);
-    fputc('\n', f);
-    fclose(f);
-}
+#define JOURNAL_LIB "user32"
+#include "winpath.h"
 
 /* ---- the X display ---- */
 
@@ -213,54 +198,6 @@ int ExitWindowsEx(int flags, int reserved)
 
 /* ---- cursors ---- */
 
-/* Windows path: '\' as '/', each missing component matched without regard to case. */
-static void winpath(const char *in, char *out)
-{
-    const char *drive = getenv("WIN32_DRIVE");
-    char *c, *s;
-    struct stat st;
-    int rooted = 0;
-    if (isalpha((unsigned char)in[0]) && in[1] == ':') {
-        in += 2;
-        rooted = 1;
-    } else if (in[0] == '\\' && in[1] != '\\')
-        rooted = 1;
-    snprintf(out, PATH_MAX, "%s%s", rooted && drive ? drive : "", in);
-    for (c = out; *c; c++)
-        if (*c == '\\')
-            *c = '/';
-    if (!*out)
-        return;
-    for (s = out + 1; stat(out, &st) != 0; s++) {
-        char save;
-        if (*s != '/' && *s)
-            continue;
-        save = *s;
-        *s = 0;
-        if (s[-1] != '/' && stat(out, &st) != 0) {
-            char *name = strrchr(out, '/');
-            DIR *d;
-            struct dirent *e;
-            if (!name) {
-                *s = save;
-                return;
-            }
-            *name = 0;
-            d = opendir(name == out ? "/" : out);
-            *name = '/';
-            while (d && (e = readdir(d)))
-                if (strcasecmp(e->d_name, name + 1) == 0) {
-                    memcpy(name + 1, e->d_name, strlen(e->d_name));
-                    break;
-                }
-            if (d)
-                closedir(d);
-        }
-        *s = save;
-        if (!save)
-            return;
-    }
-}
 
 static unsigned rd16(const unsigned char *p) { return p[0] | p[1] << 8; }
 static unsigned rd32(const unsigned char *p) { return p[0] | p[1] << 8 | p[2] << 16 | (unsigned)p[3] << 24; }
@@ -279,7 +216,7 @@ intptr_t LoadCursorFromFileA(const char *file)
 
     if (!file)
         return 0;
-    winpath(file, path);
+    winpath(file, path, NULL);
     if (!(f = fopen(path, "rb"))) {
         errno = ERROR_FILE_NOT_FOUND;
         return 0;

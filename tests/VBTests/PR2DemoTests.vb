@@ -193,7 +193,7 @@ Public Class PR2DemoTests
         For Each o As RadioButton In CType(Member("optScanMode"), IEnumerable)
             o.Checked = (o.Tag = "R")
         Next
-        CType(Member("cmdApply"), Button).Enabled = True
+        Assert.True(CType(Member("cmdApply"), Button).Enabled)
         Handler("cmdOK_Click", Member("cmdOK"))
         Assert.Contains("SCAN_MODE=R", File.ReadAllText(Path.Combine(Tmp, "PR2Demo.INI")))
         For Each o As RadioButton In CType(Member("optScanMode"), IEnumerable)
