@@ -24,7 +24,7 @@ Module Pr2E_Scan
 	End Structure
 	Public Structure t_usbportsinfo
 		Public NumUsbPorts As Byte
-		<VBFixedArray(MAX_USB_PORTS - 1)> Public usbinfo() As t_usbinfo
+		<VBFixedArray(MAX_USB_PORTS - 1), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValArray, SizeConst:=MAX_USB_PORTS)> Public usbinfo() As t_usbinfo
 		''' <summary>
 		''' A structure's array field is Nothing until Initialize runs. The upper bound
 		''' MAX_USB_PORTS - 1 gives 10 elements, indexes 0 to 9.

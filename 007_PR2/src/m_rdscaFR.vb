@@ -153,7 +153,7 @@ Friend Class m_rdscaFR
 	Sub viewF_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles viewF.Click
 		Dim nomefile, bec As Object
 		Dim fils As String
-		bec = InputBox("Bitmap name", "View", nmF.Text)
+		bec = InputBox("Bitmap name", "View", nmF.Text).Replace("\"c, IO.Path.DirectorySeparatorChar)
 		' InputBox returns "" on Cancel.
 		If bec <> "" Then 
 			nomefile = bec
@@ -173,7 +173,7 @@ Friend Class m_rdscaFR
 	Sub viewR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles viewR.Click
 		Dim nomefile, bec As Object
 		Dim fils As String
-		bec = InputBox("Bitmap name", "View", nmR.Text)
+		bec = InputBox("Bitmap name", "View", nmR.Text).Replace("\"c, IO.Path.DirectorySeparatorChar)
 		If bec <> "" Then 
 			nomefile = bec
 			fils = Dir(nomefile)

@@ -225,7 +225,7 @@ Partial Friend Class m_rdscaFullFR
         Dim fname As String
         Dim fname1 As Object
 
-        fname1 = InputBox("Bitmap name", "View", nmF.Text)
+        fname1 = InputBox("Bitmap name", "View", nmF.Text).Replace("\"c, IO.Path.DirectorySeparatorChar)
 
         If fname1 <> "" Then
             ' Dir returns an empty string when no file matches.
@@ -249,7 +249,7 @@ Partial Friend Class m_rdscaFullFR
         Dim fname As String
         Dim fname1 As Object
 
-        fname1 = InputBox("Bitmap name", "View", nmR.Text)
+        fname1 = InputBox("Bitmap name", "View", nmR.Text).Replace("\"c, IO.Path.DirectorySeparatorChar)
 
         If fname1 <> "" Then
             fname = Dir(CStr(fname1))

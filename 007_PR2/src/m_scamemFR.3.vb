@@ -8,7 +8,7 @@ Partial Friend Class m_scamemFR
 	
 	Private Sub View_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles view.Click
         Dim p As Object
-        p = InputBox("Bitmap name", "View", ApplicationData & "\pr2mem1F.bmp")
+        p = InputBox("Bitmap name", "View", ApplicationData & "\pr2mem1F.bmp").Replace("\"c, IO.Path.DirectorySeparatorChar)
         ' Cancel and an emptied box both return an empty string.
         If p <> "" Then
             Dim s As String

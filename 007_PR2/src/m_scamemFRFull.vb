@@ -187,7 +187,7 @@ Friend Class m_scamemFRFull
 		Dim lpNBFFF As Object
 		Dim fil As String
 		
-		lpNBFFF = InputBox("Bitmap name", "View", ApplicationData & "\pr2memF.bmp")
+		lpNBFFF = InputBox("Bitmap name", "View", ApplicationData & "\pr2memF.bmp").Replace("\"c, IO.Path.DirectorySeparatorChar)
 		If lpNBFFF <> "" Then
 			fil = Dir(lpNBFFF)
 			If fil = "" Then
@@ -206,7 +206,7 @@ Friend Class m_scamemFRFull
 	Private Sub viewR_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles viewR.Click
 		Dim lpNBFFR As Object
 		Dim fil As String
-        lpNBFFR = InputBox("Bitmap name", "View", ApplicationData & "\pr2memR.bmp")
+        lpNBFFR = InputBox("Bitmap name", "View", ApplicationData & "\pr2memR.bmp").Replace("\"c, IO.Path.DirectorySeparatorChar)
 		If lpNBFFR <> "" Then
 			fil = Dir(lpNBFFR)
 			If fil = "" Then
