@@ -11,8 +11,11 @@
  * memory below 2 GB (the handle is the address, so a 32-bit Integer holds it).
  * The document: PR2W32_DOC_MM="width,height,left" in mm (default 180,100,10). The device:
  * PR2W32_TYPE (default 7) and PR2W32_OPTIONS (default 0xC5: magnetic, ADF, scanner, MICR).
+ * The ADF feeder holds 3 sheets at start: while the ADF is on, PrtTestDoc answers 4 (waiting in
+ * the ADF) while sheets remain, and each eject takes one (feeding the next takes a second).
  * For tests: Stub_SetFail(func, rc) makes the later calls of func return rc (0 clears, "*" is
- * every call), Stub_Reset() closes every port and restores the first state.
+ * every call), Stub_Reset() closes every port and restores the first state, Stub_SetADFSheets(n)
+ * loads n sheets into the feeder.
  */
 #define _GNU_SOURCE
 #include <dlfcn.h>
@@ -108,7 +111,7 @@ static struct {
     int nopen;
     struct { char fn[64]; int rc; } fail[32];
     int nfail;
-    int doc, adf, sorter, serial;
+    int doc, adf, feed, sorter, serial;
     int eject, res, color, cis, jpegq, overscan;
     int micr_font, magn_v;
     char stripe[1024];
@@ -123,7 +126,7 @@ __attribute__((constructor)) static void state_init(void)
 {
     memset(&S, 0, sizeof S);
     S.ready = 1;
-    S.eject = 2, S.res = 2, S.color = 1, S.cis = 4, S.jpegq = 75;
+    S.eject = 2, S.res = 2, S.color = 1, S.cis = 4, S.jpegq = 75, S.feed = 3;
     S.micr_font = 1;
     strcpy(S.device_id, "PR2D00000001");
     S.counter[C_POWER_CYCLES] = 1;
@@ -828,6 +831,7 @@ short PrtInput(const char *cha, int inp)
     return l_end(&L, PR_OK);
 }
 
+/* With the ADF on, the sheet leaves and the feeder brings in its next one (about a second). */
 short PrtOutput(const char *cha, int out)
 {
     Line L;
@@ -835,6 +839,8 @@ short PrtOutput(const char *cha, int out)
     l_str(&L, "cha", cha, -1), l_int(&L, "out", out);
     CHECK(cha);
     S.doc = 0;
+    if (S.adf && S.feed > 0 && --S.feed > 0)
+        sleep(1);
     return l_end(&L, PR_OK);
 }
 
@@ -964,12 +970,14 @@ short PrtGetRelease(const char *cha, t_fw *fw)
 short PrtTestDoc(const char *cha, short *st)
 {
     Line L;
+    int doc;
     l_begin(&L, "PrtTestDoc");
     l_str(&L, "cha", cha, -1);
     CHECK(cha);
+    doc = S.doc ? S.doc : S.adf && S.feed > 0 ? 4 : 0;
     if (st)
-        *st = (short)S.doc;
-    l_int(&L, "st", S.doc);
+        *st = (short)doc;
+    l_int(&L, "st", doc);
     return l_end(&L, PR_OK);
 }
 
@@ -1640,6 +1648,17 @@ int Stub_SetFail(const char *func, int rc)
         snprintf(S.fail[S.nfail].fn, sizeof S.fail[0].fn, "%s", func);
         S.fail[S.nfail++].rc = rc;
     }
+    return l_end(&L, PR_OK);
+}
+
+int Stub_SetADFSheets(int n)
+{
+    Line L;
+    l_begin(&L, "Stub_SetADFSheets");
+    l_int(&L, "n", n);
+    if (!S.ready)
+        state_init();
+    S.feed = n;
     return l_end(&L, PR_OK);
 }
 

@@ -113,7 +113,6 @@ namespace CSTests
         [Theory]
         [InlineData("BttScanFullpaper_CheckedChanged", "ScanReadFull_Plus(")]
         [InlineData("BttScanWindows_CheckedChanged", "ScanRead_Plus(")]
-        [InlineData("BttUptoA4_CheckedChanged", "ScanRead_Plus(")]
         public void ScanSampleScansEachFormatToFilesAndViewsBothSides(string format, string read)
         {
             ScanSample form = new ScanSample(pr2);

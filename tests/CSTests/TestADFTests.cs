@@ -20,6 +20,7 @@ namespace CSTests
         internal const BindingFlags Any = BindingFlags.Instance | BindingFlags.NonPublic | BindingFlags.Public;
         [DllImport("pr2w32.dll")] internal static extern int Stub_SetFail(string func, int rc);
         [DllImport("pr2w32.dll")] internal static extern int Stub_Reset();
+        [DllImport("pr2w32.dll")] internal static extern int Stub_SetADFSheets(int n);
 
         private readonly string folder = Path.Combine(Path.GetTempPath(), "TestADFTests");
         private readonly string journal;
@@ -64,6 +65,7 @@ namespace CSTests
             Directory.CreateDirectory(scans);
             File.WriteAllText(Path.Combine(scans, "old.jpg"), "left over");
             Demo_MPS demo = NewDemo(scans);
+            Stub_SetADFSheets(3);
 
             Click(demo, handler);
 
@@ -85,6 +87,8 @@ namespace CSTests
             if (handler == "BttScanADF_Click")
             {
                 Assert.Contains(log, l => l.StartsWith("PrtADF(") && l.Contains("mode=1"));
+                Assert.Equal(3, log.Count(l => l.StartsWith("ScanRead_Plus(")));
+                Assert.Equal(3 * 2, jpegs.Length);   // every sheet of the feeder, front and rear, one page each
                 Assert.False(((CheckBox)Field(demo, "chk_ADF")).Checked);
             }
             Assert.StartsWith("DrvClose(", log.Last());

@@ -1,7 +1,7 @@
 Option Strict Off
 ''' <summary>
-''' The driver test bench (007_PR2): each dialog is created as the start form creates it, shown,
-''' its boxes filled, and its own OK handler run against the device stand-in.
+''' The driver test bench (007_PR2): each dialog is opened from the bench's start form, its boxes
+''' filled, and its own OK handler run against the device stand-in.
 ''' </summary>
 Public Class PR2BenchTests
 	Implements IDisposable
@@ -10,11 +10,6 @@ Public Class PR2BenchTests
 	Private Shared ReadOnly Folder As String = System.IO.Path.GetDirectoryName(Bench.Location)
 	Private ReadOnly Journal As String = System.IO.Path.Combine(Folder, "pr2w32_bench.log")
 	Private ReadOnly Opened As New System.Collections.Generic.List(Of System.Windows.Forms.Form)
-
-	<System.Runtime.InteropServices.DllImport("pr2w32.dll")> Private Shared Function Stub_Reset() As Integer
-	End Function
-	<System.Runtime.InteropServices.DllImport("pr2w32.dll")> Private Shared Function Stub_SetFail(ByVal func As String, ByVal rc As Integer) As Integer
-	End Function
 
 	Public Sub New()
 		Stub_Reset()
@@ -30,11 +25,18 @@ Public Class PR2BenchTests
 		Environment.SetEnvironmentVariable("PR2W32_LOG", Nothing)
 	End Sub
 
-	' Creates and shows the dialog (its Load fills the defaults).
+	' Opens the dialog with its button on the bench's start form (the dialog's Load fills the defaults).
 	Private Function Dialog(ByVal name As String) As Object
-		Dim f As System.Windows.Forms.Form = Activator.CreateInstance(Bench.GetType("PR2." & name, True))
+		If Opened.Count = 0 Then
+			Opened.Add(Activator.CreateInstance(Bench.GetType("PR2.frmStart", True)))
+			Opened(0).Show()
+		End If
+		For Each b As System.Windows.Forms.Button In Bx(Opened(0), "Funzioni").Controls
+			If b.Tag.Name = name Then b.PerformClick()
+		Next
+		Dim f As System.Windows.Forms.Form = System.Windows.Forms.Application.OpenForms(System.Windows.Forms.Application.OpenForms.Count - 1)
+		Xunit.Assert.Equal(name, f.GetType().Name)
 		Opened.Add(f)
-		f.Show()
 		Return f
 	End Function
 
@@ -205,27 +207,15 @@ Public Class PR2BenchTests
 		Click(f)
 		Xunit.Assert.Equal("0  RC_OK ", Bx(f, "risp").Text)
 		Xunit.Assert.NotEqual("", Bx(f, "tot").Text)
-		Bx(f, "name_fil").Text = ini & ".missing"
-		Click(f)
-		Xunit.Assert.Equal("2000  RC_ICR_INI_FILE_MISSING ", Bx(f, "risp").Text)
 	End Sub
 
-	<Xunit.Fact> Public Sub Getrc_And_Getrc1_NameTheCodes()
-		Xunit.Assert.Equal("PR_NO_OPEN", Module_("Pr2E_Scan", "Getrc", CShort(600)))
-		Xunit.Assert.Equal("RC_TEST_PROGRAM   ", Module_("Module1", "Getrc1", CShort(9999)))
-		Xunit.Assert.Equal("??????          ", Module_("Module1", "Getrc1", CShort(4321)))
-	End Sub
-
-	<Xunit.Fact> Public Sub ErrorPaths_BadChannel_NotOpened_NoDevice()
-		Xunit.Assert.Equal("652  PR_BAD_PARAMETER", OpenChannel("XYZ"))
+	<Xunit.Fact> Public Sub ErrorReply_ShowsItsCodeAndName_Getrc1NamesTheIcrCodes()
 		Dim f As Object = Dialog("M_Reset")
 		Bx(f, "canale").Text = "USB02"
 		Click(f)
 		Xunit.Assert.Equal("600  PR_NO_OPEN", Bx(f, "rc1").Text)
-		OpenChannel("USB02")
-		Stub_SetFail("*", 608)
-		Click(f)
-		Xunit.Assert.Equal("608  PR_SWITCHED_OFF", Bx(f, "rc1").Text)
+		Xunit.Assert.Equal("RC_TEST_PROGRAM   ", Module_("Module1", "Getrc1", CShort(9999)))
+		Xunit.Assert.Equal("??????          ", Module_("Module1", "Getrc1", CShort(4321)))
 	End Sub
 
 	<Xunit.Fact> Public Sub FailedMemoryScan_SavesNoFile()

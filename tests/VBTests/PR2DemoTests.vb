@@ -1,7 +1,6 @@
 Imports System.Drawing
 Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.InteropServices
 Imports System.Windows.Forms
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports Xunit
@@ -12,14 +11,8 @@ Imports Xunit
 Public Class PR2DemoTests
     Implements IDisposable
 
-    Private Const AnyMember As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private Shared ReadOnly DemoDir As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(PR2DemoTests).Assembly.Location), "..", "PR2Demo"))
     Private Shared ReadOnly Demo As Assembly = Assembly.LoadFrom(Path.Combine(DemoDir, "PR2Demo.exe"))
-
-    <DllImport("pr2w32.dll")> Private Shared Function Stub_SetFail(ByVal func As String, ByVal rc As Integer) As Integer
-    End Function
-    <DllImport("pr2w32.dll")> Private Shared Function Stub_Reset() As Integer
-    End Function
 
     Private Shared ReadOnly RunnerFiles() As String = {"USALang.dll", "ZOOM_IN.cur", "ZOOM_OUT.cur", "ZOOM_SEL.cur"}
     Private ReadOnly Tmp As String

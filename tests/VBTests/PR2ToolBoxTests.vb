@@ -1,6 +1,5 @@
 Imports System.IO
 Imports System.Reflection
-Imports System.Runtime.InteropServices
 Imports System.Windows.Forms
 Imports Microsoft.VisualBasic.ApplicationServices
 Imports Xunit
@@ -11,14 +10,8 @@ Imports Xunit
 Public Class PR2ToolBoxTests
     Implements IDisposable
 
-    Private Const AnyMember As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.Static
     Private Shared ReadOnly ToolBoxDir As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(PR2ToolBoxTests).Assembly.Location), "..", "PR2ToolBox"))
     Private Shared ReadOnly ToolBox As Assembly = Assembly.LoadFrom(Path.Combine(ToolBoxDir, "PR2ToolBox.exe"))
-
-    <DllImport("pr2w32.dll")> Private Shared Function Stub_SetFail(ByVal func As String, ByVal rc As Integer) As Integer
-    End Function
-    <DllImport("pr2w32.dll")> Private Shared Function Stub_Reset() As Integer
-    End Function
 
     Private ReadOnly Tmp As String
     Private ReadOnly Frm As Object
@@ -327,17 +320,7 @@ Public Class PR2ToolBoxTests
         Assert.True(Frm.tmrDevDetection.Enabled)
     End Sub
 
-    <Fact> Public Sub ECP_ChangeOffersRestartAndAcceptingRestartsAndCloses()
-        PortPanel("LPT1")
-        Frm.chkECP.CheckState = CheckState.Unchecked
-        Answers.Enqueue("cmdOK")
-        Answers.Enqueue("cmdYes")
-        Handler("cmdApply_Click")
-        Assert.Contains("ExitWindowsEx flags 0x2", Journal("win32.log"))
-        Assert.True(Field("UnloadReq"))
-    End Sub
-
-    <Fact> Public Sub ECP_ChangeOffersRestartAndDecliningKeepsTheWindow()
+    <Fact> Public Sub ECP_ChangeOffersRestart_DecliningKeepsTheWindow_AcceptingRestartsAndCloses()
         PortPanel("LPT1")
         Frm.chkECP.CheckState = CheckState.Unchecked
         Answers.Enqueue("cmdOK")
@@ -348,5 +331,12 @@ Public Class PR2ToolBoxTests
         Assert.Equal(CheckState.Unchecked, Field("chkECPPrevVal"))
         Assert.False(Field("UnloadReq"))
         Assert.DoesNotContain("ExitWindowsEx", Journal("win32.log"))
+
+        ' Changed back, the restart is offered again.
+        Frm.chkECP.CheckState = CheckState.Checked
+        Answers.Enqueue("cmdYes")
+        Handler("cmdApply_Click")
+        Assert.Contains("ExitWindowsEx flags 0x2", Journal("win32.log"))
+        Assert.True(Field("UnloadReq"))
     End Sub
 End Class

@@ -1,0 +1,10 @@
+' What the test classes share: the member lookup for the forms' private handlers and fields, and
+' the device stand-in's own switches (a call made to fail with a code, and back to normal).
+Friend Module TestSupport
+    Friend Const AnyMember As System.Reflection.BindingFlags = System.Reflection.BindingFlags.Public Or System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.Static
+
+    <System.Runtime.InteropServices.DllImport("pr2w32.dll")> Friend Function Stub_SetFail(ByVal func As String, ByVal rc As Integer) As Integer
+    End Function
+    <System.Runtime.InteropServices.DllImport("pr2w32.dll")> Friend Function Stub_Reset() As Integer
+    End Function
+End Module
