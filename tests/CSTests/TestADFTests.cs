@@ -54,6 +54,30 @@ namespace CSTests
 
         private static string Status(Demo_MPS demo) => ((ToolStripStatusLabel)Field(demo, "toolStripStatusLabel1")).Text;
 
+        [Fact]
+        public void StartOpensTheFormThatDemoDataNames()
+        {
+            string cwd = Environment.CurrentDirectory;
+            try
+            {
+                Environment.CurrentDirectory = folder;
+                foreach (var (setting, expected) in new[] { ("ADFTest1", "ADFTest1"), ("", "Demo_MPS") })
+                {
+                    File.WriteAllText("demo_data.xml", "<configuration><IniForm>" + setting + "</IniForm></configuration>");
+                    string shown = null;
+                    EventHandler idle = null;
+                    idle = (s, e) => { Application.Idle -= idle; Form f = Application.OpenForms[0]; shown = f.GetType().Name; f.Close(); };
+                    Application.Idle += idle;
+                    typeof(Demo_MPS).Assembly.GetType("Test_ADF.Program").GetMethod("Main", BindingFlags.Static | BindingFlags.NonPublic).Invoke(null, null);
+                    Assert.Equal(expected, shown);
+                }
+            }
+            finally
+            {
+                Environment.CurrentDirectory = cwd;
+            }
+        }
+
         [Theory]
         [InlineData("bttScan_Documenti_Click", 8, 2, 2)]     // Pagina Singola: 8 bpp, 200 dpi, auto eject
         [InlineData("bttScan_Badge_Click", 24, 3, 1)]        // Badge: 24 bpp, 300 dpi
