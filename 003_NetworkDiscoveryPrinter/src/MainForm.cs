@@ -258,6 +258,7 @@ namespace NetworkDiscoveryPrinter
 				if (CheckPR)
 					this.CompilaTabella();
 				EnableButton();
+				toolStripStatusLabel1.Text = "Task Completed...";
 			}
 			else if (!m_oWorker.IsBusy)
 				m_oWorker.RunWorkerAsync(argument);
@@ -305,7 +306,7 @@ namespace NetworkDiscoveryPrinter
 			IPAddress GatewayAdd = null;
 			NetworkInterface[] adapters = NetworkInterface.GetAllNetworkInterfaces();
 			// Every non-loopback, non-tunnel adapter is visited and each one overwrites the shown
-			// settings. The last qualifying adapter and its last unicast address therefore end up
+			// settings. The last qualifying adapter and its last IPv4 unicast address therefore end up
 			// in myNetClass.TCPAdd and the configuration box. A DHCP adapter counts only if it
 			// reports at least one DHCP server.
 			foreach (NetworkInterface adapter in adapters)
@@ -330,7 +331,7 @@ namespace NetworkDiscoveryPrinter
 						foreach (IPAddress dhcpInfo in dhcpServers)
 						{
 							UnicastIPAddressInformationCollection uniCast = adapter.GetIPProperties().UnicastAddresses;
-							foreach (UnicastIPAddressInformation uni in uniCast)
+							foreach (UnicastIPAddressInformation uni in uniCast.Where(u => u.Address.AddressFamily == System.Net.Sockets.AddressFamily.InterNetwork))
 							{
 								groupBox1.Text = "Configuration: "+adapter.Description;
 								txtGateway.Text = (GatewayAdd != null) ? GatewayAdd.ToString() : "0.0.0.0";
@@ -343,7 +344,7 @@ namespace NetworkDiscoveryPrinter
 				else
 				{
 					UnicastIPAddressInformationCollection uniCast = properties.UnicastAddresses;
-					foreach (UnicastIPAddressInformation uni in uniCast)
+					foreach (UnicastIPAddressInformation uni in uniCast.Where(u => u.Address.AddressFamily == System.Net.Sockets.AddressFamily.InterNetwork))
 					{
 						groupBox1.Text = "Configuration: " + adapter.Description;
 						txtGateway.Text = (GatewayAdd != null) ? GatewayAdd.ToString() : "0.0.0.0";

@@ -538,13 +538,16 @@ static short deliver(const Shot *s, int kind, int dpi, int tofile, const char *n
 
 static int bpp_of_sc(int sc) { return sc == 0 ? 1 : sc == 1 ? 4 : sc == 24 ? 24 : 8; }
 
-/* After the last read of a document (fl 0) it leaves when the eject is automatic or the ADF runs. */
+/* After the last read of a document (fl 0) it leaves when the eject is automatic or the ADF runs;
+ * with the ADF on, that sheet was the feeder's, and the next one comes in (about a second). */
 static void scan_end(int fl)
 {
     S.serial++;
-    if (fl == 0 && (S.eject == 2 || S.adf))
+    if (fl == 0 && (S.eject == 2 || S.adf)) {
         S.doc = 0;
-    else
+        if (S.adf && S.feed > 0 && --S.feed > 0)
+            sleep(1);
+    } else
         S.doc = 2;
 }
 
@@ -838,9 +841,9 @@ short PrtOutput(const char *cha, int out)
     l_begin(&L, "PrtOutput");
     l_str(&L, "cha", cha, -1), l_int(&L, "out", out);
     CHECK(cha);
-    S.doc = 0;
-    if (S.adf && S.feed > 0 && --S.feed > 0)
+    if (S.adf && S.doc && S.feed > 0 && --S.feed > 0)
         sleep(1);
+    S.doc = 0;
     return l_end(&L, PR_OK);
 }
 

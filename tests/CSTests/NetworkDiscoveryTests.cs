@@ -111,6 +111,7 @@ namespace CSTests
             Assert.Equal("NOT INITIALIZED", row.Cells["Status"].Value);
             Assert.Equal("PR2-LAN-0001", row.Cells["Printer ID"].Value);
             Assert.True(Get<Button>("bttRefresh").Visible);
+            Assert.Equal("Task Completed...", Status);
 
             Refresh();
             Assert.Equal("Task Completed...", Status);
