@@ -543,7 +543,8 @@ int CreateFileA(const char *name, unsigned int access, int share, int sec, int d
     return h;
 }
 
-int ReadFile(int h, void *buf, int n, int *done, int ovl)
+/* ReadFile and WriteFile: one transfer on a file handle; done gets the bytes moved. */
+static int file_io(int h, void *buf, int n, int *done, int writing)
 {
     handle_t *e = handle_get(h);
     ssize_t r;
@@ -553,7 +554,7 @@ int ReadFile(int h, void *buf, int n, int *done, int ovl)
         errno = ERROR_INVALID_HANDLE;
         return 0;
     }
-    r = read(e->fd, buf, n);
+    r = writing ? write(e->fd, buf, n) : read(e->fd, buf, n);
     if (r < 0) {
         errno = win_error(errno);
         return 0;
@@ -563,24 +564,14 @@ int ReadFile(int h, void *buf, int n, int *done, int ovl)
     return 1;
 }
 
+int ReadFile(int h, void *buf, int n, int *done, int ovl)
+{
+    return file_io(h, buf, n, done, 0);
+}
+
 int WriteFile(int h, const void *buf, int n, int *done, int ovl)
 {
-    handle_t *e = handle_get(h);
-    ssize_t r;
-    if (done)
-        *done = 0;
-    if (!e || e->type != H_FILE) {
-        errno = ERROR_INVALID_HANDLE;
-        return 0;
-    }
-    r = write(e->fd, buf, n);
-    if (r < 0) {
-        errno = win_error(errno);
-        return 0;
-    }
-    if (done)
-        *done = (int)r;
-    return 1;
+    return file_io(h, (void *)buf, n, done, 1);
 }
 
 /* Written at once; the completion routine is not queued (the callers pass none). */
