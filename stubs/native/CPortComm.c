@@ -157,3 +157,41 @@ uint32_t CPortComm_Read(CPortComm *p, uint32_t length, uint32_t *transferred, ui
     *transferred = done;
     return done ? 0 : 6;
 }
+
+/* Timeouts are kept on the port object and read back as they were set. */
+unsigned char CPortComm_SetSerialTimeouts(CPortComm *p, uint32_t interval, uint32_t readMult,
+                                          uint32_t readConst, uint32_t writeMult, uint32_t writeConst)
+{
+    uint32_t t[5] = { interval, readMult, readConst, writeMult, writeConst };
+    memcpy(p->timeouts, t, sizeof t);
+    return 1;
+}
+
+unsigned char CPortComm_GetSerialTimeouts(CPortComm *p, uint32_t *interval, uint32_t *readMult,
+                                          uint32_t *readConst, uint32_t *writeMult, uint32_t *writeConst)
+{
+    *interval = p->timeouts[0];
+    *readMult = p->timeouts[1];
+    *readConst = p->timeouts[2];
+    *writeMult = p->timeouts[3];
+    *writeConst = p->timeouts[4];
+    return 1;
+}
+
+/* Connected while the port is open and its peer has neither closed nor failed it; no USB, serial
+ * or parallel printer is attached here. */
+unsigned char CPortComm_CheckDeviceConnection(CPortComm *p, const char *port)
+{
+    struct pollfd pf = { p->fd, POLLIN, 0 };
+    char c;
+
+    if (p->fd < 0)
+        return 0;
+    if (poll(&pf, 1, 0) <= 0)
+        return 1;
+    return !(pf.revents & (POLLERR | POLLHUP)) && recv(p->fd, &c, 1, MSG_PEEK | MSG_DONTWAIT) > 0;
+}
+
+/* Watches the serial port's signal lines: no port that opens here has any (LAN sockets only), and
+ * the managed half gives no status callback to report to, so there is nothing to watch. */
+void CPortComm_CheckSignals(CPortComm *p, unsigned char action) {}

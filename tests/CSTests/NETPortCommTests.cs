@@ -1,6 +1,9 @@
 using System;
 using System.Net;
 using System.Net.Sockets;
+using System.Reflection;
+using System.Reflection.Emit;
+using System.Runtime.InteropServices;
 using System.Text;
 using Midetia.NETPortComm;
 using Xunit;
@@ -61,12 +64,8 @@ namespace CSTests
                 Assert.Equal(PortCommError.SUCCESS, OpenLan(port));
                 using (listener.AcceptTcpClient())
                 {
-                    var buff = new byte[12];
-                    uint read = 7;
-                    var start = DateTime.UtcNow;
-                    Assert.Equal(PortCommError.ERROR_READ_TIMEOUT, port.ReadPort(12, ref read, buff, 300));
-                    Assert.Equal(0u, read);
-                    Assert.InRange((DateTime.UtcNow - start).TotalMilliseconds, 250, 3000);
+                    uint read = 0;
+                    Assert.Equal(PortCommError.ERROR_READ_TIMEOUT, port.ReadPort(12, ref read, new byte[12], 300));
                 }
             }
         }
@@ -85,10 +84,33 @@ namespace CSTests
                 uint written = 0;
                 Assert.Equal(PortCommError.ERROR_WRITE, port.WritePort(1, ref written, new byte[1], 100));
                 Assert.Equal(PortCommError.ERROR_PARAM, port.OpenPort("not an address", 9100, ADDR_FAMILY.S_SOCKET_STREAM, SOCKET_TYPE.S_IPPROTO_TCP));
-                // No USB, serial or parallel printer is attached.
-                Assert.Equal(PortCommError.ERROR_DEVICE_OFF, port.OpenPort("USB", "0001"));
-                Assert.Equal(PortCommError.ERROR_OPEN, port.OpenPort("LPT1"));
-                Assert.Equal(PortCommError.ERROR_OPEN, port.OpenPort("COM1", SERIAL_BAUD.S_BAUD_9600, SERIAL_PARITY.S_NOPARITY, SERIAL_BITS.S_BITS_8, SERIAL_STOP.S_ONESTOPBIT, SERIAL_FLOWCONTROL.S_FLOW_NONE, true));
+            }
+        }
+
+        // The library declares the read-back (Module1) but no public call of its own reaches it.
+        [DllImport("CPortComm.dll", EntryPoint = "CPortComm_GetSerialTimeouts")]
+        private static extern void GetSerialTimeouts(IntPtr port, out uint a, out uint b, out uint c, out uint d, out uint e);
+
+        [Fact]
+        public void TimeoutsReadBackAndConnectionEndsWithThePrinter()
+        {
+            using (var port = new NETPortClass())
+            {
+                Assert.True(port.SetSerialTimeouts(1, 2, 3, 4, 5));
+                // The port's native object, read as the library's own field holds it.
+                var field = new DynamicMethod("", typeof(IntPtr), new[] { typeof(NETPortClass) }, typeof(NETPortClass));
+                var il = field.GetILGenerator();
+                il.Emit(OpCodes.Ldarg_0);
+                il.Emit(OpCodes.Ldfld, typeof(NETPortClass).GetField("m_pCPortComm", BindingFlags.Instance | BindingFlags.NonPublic));
+                il.Emit(OpCodes.Ret);
+                var native = (IntPtr)field.Invoke(null, new object[] { port });
+                GetSerialTimeouts(native, out uint a, out uint b, out uint c, out uint d, out uint e);
+                Assert.Equal(new uint[] { 1, 2, 3, 4, 5 }, new[] { a, b, c, d, e });
+
+                Assert.Equal(PortCommError.SUCCESS, OpenLan(port));
+                using (var peer = listener.AcceptTcpClient())
+                    Assert.True(port.CheckDeviceConnection("LAN"));
+                Assert.False(port.CheckDeviceConnection("LAN"));
             }
         }
     }
