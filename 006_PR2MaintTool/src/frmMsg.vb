@@ -62,6 +62,7 @@ Friend Class frmMsg
                 Me.cmdNo.Visible = False
                 Me.txtInput.BackColor = FromOle(RGB(252, 252, 253))
                 SendMessage(Me.txtInput.Handle, &HCC, 42, 0) ' password character "*"
+                Me.txtInput.PasswordChar = "*"c ' the same where no native message reaches the box (Mono)
                 Me.txtInput.Visible = True
 
                 Me.cmdOK.BackColor = FromOle(RGB(252, 252, 253))
