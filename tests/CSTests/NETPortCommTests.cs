@@ -97,7 +97,7 @@ namespace CSTests
             using (var port = new NETPortClass())
             {
                 Assert.True(port.SetSerialTimeouts(1, 2, 3, 4, 5));
-                // The port's native object, read as the library's own field holds it.
+                // The port's native object, read with IL: Mono's FieldInfo.GetValue misreads a pointer field.
                 var field = new DynamicMethod("", typeof(IntPtr), new[] { typeof(NETPortClass) }, typeof(NETPortClass));
                 var il = field.GetILGenerator();
                 il.Emit(OpCodes.Ldarg_0);
@@ -108,7 +108,7 @@ namespace CSTests
                 Assert.Equal(new uint[] { 1, 2, 3, 4, 5 }, new[] { a, b, c, d, e });
 
                 Assert.Equal(PortCommError.SUCCESS, OpenLan(port));
-                using (var peer = listener.AcceptTcpClient())
+                using (listener.AcceptTcpClient())
                     Assert.True(port.CheckDeviceConnection("LAN"));
                 Assert.False(port.CheckDeviceConnection("LAN"));
             }
