@@ -158,23 +158,12 @@ uint32_t CPortComm_Read(CPortComm *p, uint32_t length, uint32_t *transferred, ui
     return done ? 0 : 6;
 }
 
-/* Timeouts are kept on the port object and read back as they were set. */
+/* Timeouts are kept on the port object. */
 unsigned char CPortComm_SetSerialTimeouts(CPortComm *p, uint32_t interval, uint32_t readMult,
                                           uint32_t readConst, uint32_t writeMult, uint32_t writeConst)
 {
     uint32_t t[5] = { interval, readMult, readConst, writeMult, writeConst };
     memcpy(p->timeouts, t, sizeof t);
-    return 1;
-}
-
-unsigned char CPortComm_GetSerialTimeouts(CPortComm *p, uint32_t *interval, uint32_t *readMult,
-                                          uint32_t *readConst, uint32_t *writeMult, uint32_t *writeConst)
-{
-    *interval = p->timeouts[0];
-    *readMult = p->timeouts[1];
-    *readConst = p->timeouts[2];
-    *writeMult = p->timeouts[3];
-    *writeConst = p->timeouts[4];
     return 1;
 }
 

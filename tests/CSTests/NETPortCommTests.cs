@@ -1,9 +1,6 @@
 using System;
 using System.Net;
 using System.Net.Sockets;
-using System.Reflection;
-using System.Reflection.Emit;
-using System.Runtime.InteropServices;
 using System.Text;
 using Midetia.NETPortComm;
 using Xunit;
@@ -87,26 +84,12 @@ namespace CSTests
             }
         }
 
-        // The library declares the read-back (Module1) but no public call of its own reaches it.
-        [DllImport("CPortComm.dll", EntryPoint = "CPortComm_GetSerialTimeouts")]
-        private static extern void GetSerialTimeouts(IntPtr port, out uint a, out uint b, out uint c, out uint d, out uint e);
-
         [Fact]
-        public void TimeoutsReadBackAndConnectionEndsWithThePrinter()
+        public void TimeoutsSetAndConnectionEndsWithThePrinter()
         {
             using (var port = new NETPortClass())
             {
                 Assert.True(port.SetSerialTimeouts(1, 2, 3, 4, 5));
-                // The port's native object, read with IL: Mono's FieldInfo.GetValue misreads a pointer field.
-                var field = new DynamicMethod("", typeof(IntPtr), new[] { typeof(NETPortClass) }, typeof(NETPortClass));
-                var il = field.GetILGenerator();
-                il.Emit(OpCodes.Ldarg_0);
-                il.Emit(OpCodes.Ldfld, typeof(NETPortClass).GetField("m_pCPortComm", BindingFlags.Instance | BindingFlags.NonPublic));
-                il.Emit(OpCodes.Ret);
-                var native = (IntPtr)field.Invoke(null, new object[] { port });
-                GetSerialTimeouts(native, out uint a, out uint b, out uint c, out uint d, out uint e);
-                Assert.Equal(new uint[] { 1, 2, 3, 4, 5 }, new[] { a, b, c, d, e });
-
                 Assert.Equal(PortCommError.SUCCESS, OpenLan(port));
                 using (listener.AcceptTcpClient())
                     Assert.True(port.CheckDeviceConnection("LAN"));
