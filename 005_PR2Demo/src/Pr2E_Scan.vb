@@ -1199,7 +1199,7 @@ Module Pr2E_Scan
 
 	'************************************
 	'
-	Public Function Gettype_Renamed(ByRef typ As Short) As String
+	Public Function Gettype_Renamed(ByVal typ As Short) As String
 		' Only 0, 5 and 7 have names; the Cases need not be in order.
 		Select Case typ
 			Case 0
@@ -1212,139 +1212,142 @@ Module Pr2E_Scan
 	End Function
 
 	'************************************
+	' The ICR result that Getshow reads and the form it fills, set where the result is fetched,
+	' and the field shown last.
+	Public scamem, fin As Object
+	Public ind_campo As Short
 	Public Function Getshow(ByRef ind As Short) As Object
 		' fin and scamem are Object, so every member access below is resolved at run time. This
 		' needs Option Strict Off, and a mistyped member name fails only when its Case runs.
 		Dim s As String
-		Dim scamem As Object
 		Dim idx As Object
-		Dim fin As Object
 		' Each Case repeats the same copy for field info1 to info10, and idx records which one was
 		' taken.
 		Select Case ind
 			Case 1
-				fin.id_cam = scamem.info1.field_id
+				fin.id_cam.Text = scamem.info1.field_id
 				s = Space(20)
 				s = scamem.info1.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info1.field_type)
-				fin.ll_cam = scamem.info1.string_lenght
-				fin.lin_count = scamem.info1.line_count
-				fin.lin_num = scamem.info1.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info1.field_type)
+				fin.ll_cam.Text = scamem.info1.string_lenght
+				fin.lin_count.Text = scamem.info1.line_count
+				fin.lin_num.Text = scamem.info1.Line_Number
 				idx = 1
-				fin.ind = idx
-				fin.str_read = scamem.info1.string_read
-				fin.str_rej = scamem.info1.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info1.string_read
+				fin.str_rej.Text = scamem.info1.string_reject
 			Case 2
-				fin.id_cam = scamem.info2.field_id
+				fin.id_cam.Text = scamem.info2.field_id
 				s = Space(20)
 				s = scamem.info2.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info2.field_type)
-				fin.ll_cam = scamem.info2.string_lenght
-				fin.lin_count = scamem.info2.line_count
-				fin.lin_num = scamem.info2.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info2.field_type)
+				fin.ll_cam.Text = scamem.info2.string_lenght
+				fin.lin_count.Text = scamem.info2.line_count
+				fin.lin_num.Text = scamem.info2.Line_Number
 				idx = 2
-				fin.ind = idx
-				fin.str_read = scamem.info2.string_read
-				fin.str_rej = scamem.info2.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info2.string_read
+				fin.str_rej.Text = scamem.info2.string_reject
 			Case 3
-				fin.id_cam = scamem.info3.field_id
+				fin.id_cam.Text = scamem.info3.field_id
 				s = Space(20)
 				s = scamem.info3.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info3.field_type)
-				fin.ll_cam = scamem.info3.string_lenght
-				fin.lin_count = scamem.info3.line_count
-				fin.lin_num = scamem.info3.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info3.field_type)
+				fin.ll_cam.Text = scamem.info3.string_lenght
+				fin.lin_count.Text = scamem.info3.line_count
+				fin.lin_num.Text = scamem.info3.Line_Number
 				idx = 3
-				fin.ind = idx
-				fin.str_read = scamem.info3.string_read
-				fin.str_rej = scamem.info3.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info3.string_read
+				fin.str_rej.Text = scamem.info3.string_reject
 			Case 4
-				fin.id_cam = scamem.info4.field_id
+				fin.id_cam.Text = scamem.info4.field_id
 				s = Space(20)
 				' Cases 4 and 5 convert field_type with CStr; the others rely on the implicit
 				' conversion Option Strict Off allows.
 				s = CStr(scamem.info4.field_type)
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info4.field_type)
-				fin.ll_cam = scamem.info4.string_lenght
-				fin.lin_count = scamem.info4.line_count
-				fin.lin_num = scamem.info4.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info4.field_type)
+				fin.ll_cam.Text = scamem.info4.string_lenght
+				fin.lin_count.Text = scamem.info4.line_count
+				fin.lin_num.Text = scamem.info4.Line_Number
 				idx = 4
-				fin.ind = idx
-				fin.str_read = scamem.info4.string_read
-				fin.str_rej = scamem.info4.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info4.string_read
+				fin.str_rej.Text = scamem.info4.string_reject
 			Case 5
-				fin.id_cam = scamem.info5.field_id
+				fin.id_cam.Text = scamem.info5.field_id
 				s = Space(20)
 				s = CStr(scamem.info5.field_type)
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info5.field_type)
-				fin.ll_cam = scamem.info5.string_lenght
-				fin.lin_count = scamem.info5.line_count
-				fin.lin_num = scamem.info5.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info5.field_type)
+				fin.ll_cam.Text = scamem.info5.string_lenght
+				fin.lin_count.Text = scamem.info5.line_count
+				fin.lin_num.Text = scamem.info5.Line_Number
 				idx = 5
-				fin.ind = idx
-				fin.str_read = scamem.info5.string_read
-				fin.str_rej = scamem.info5.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info5.string_read
+				fin.str_rej.Text = scamem.info5.string_reject
 			Case 6
-				fin.id_cam = scamem.info6.field_id
+				fin.id_cam.Text = scamem.info6.field_id
 				s = Space(20)
 				s = scamem.info6.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info6.field_type)
-				fin.ll_cam = scamem.info6.string_lenght
-				fin.lin_count = scamem.info6.line_count
-				fin.lin_num = scamem.info6.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info6.field_type)
+				fin.ll_cam.Text = scamem.info6.string_lenght
+				fin.lin_count.Text = scamem.info6.line_count
+				fin.lin_num.Text = scamem.info6.Line_Number
 				idx = 6
-				fin.ind = idx
-				fin.str_read = scamem.info6.string_read
-				fin.str_rej = scamem.info6.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info6.string_read
+				fin.str_rej.Text = scamem.info6.string_reject
 			Case 7
-				fin.id_cam = scamem.info7.field_id
+				fin.id_cam.Text = scamem.info7.field_id
 				s = Space(20)
 				s = scamem.info7.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info7.field_type)
-				fin.ll_cam = scamem.info7.string_lenght
-				fin.lin_count = scamem.info7.line_count
-				fin.lin_num = scamem.info7.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info7.field_type)
+				fin.ll_cam.Text = scamem.info7.string_lenght
+				fin.lin_count.Text = scamem.info7.line_count
+				fin.lin_num.Text = scamem.info7.Line_Number
 				idx = 7
-				fin.ind = idx
-				fin.str_read = scamem.info7.string_read
-				fin.str_rej = scamem.info7.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info7.string_read
+				fin.str_rej.Text = scamem.info7.string_reject
 			Case 8
-				fin.id_cam = scamem.info8.field_id
+				fin.id_cam.Text = scamem.info8.field_id
 				s = Space(20)
 				s = scamem.info8.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info8.field_type)
-				fin.ll_cam = scamem.info8.string_lenght
-				fin.lin_count = scamem.info8.line_count
-				fin.lin_num = scamem.info8.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info8.field_type)
+				fin.ll_cam.Text = scamem.info8.string_lenght
+				fin.lin_count.Text = scamem.info8.line_count
+				fin.lin_num.Text = scamem.info8.Line_Number
 				idx = 8
-				fin.ind = idx
-				fin.str_read = scamem.info8.string_read
-				fin.str_rej = scamem.info8.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info8.string_read
+				fin.str_rej.Text = scamem.info8.string_reject
 			Case 9
-				fin.id_cam = scamem.info9.field_id
+				fin.id_cam.Text = scamem.info9.field_id
 				s = Space(20)
 				s = scamem.info9.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info9.field_type)
-				fin.ll_cam = scamem.info9.string_lenght
-				fin.lin_count = scamem.info9.line_count
-				fin.lin_num = scamem.info9.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info9.field_type)
+				fin.ll_cam.Text = scamem.info9.string_lenght
+				fin.lin_count.Text = scamem.info9.line_count
+				fin.lin_num.Text = scamem.info9.Line_Number
 				idx = 9
-				fin.ind = idx
-				fin.str_read = scamem.info9.string_read
-				fin.str_rej = scamem.info9.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info9.string_read
+				fin.str_rej.Text = scamem.info9.string_reject
 			Case 10
-				fin.id_cam = scamem.info10.field_id
+				fin.id_cam.Text = scamem.info10.field_id
 				s = Space(20)
 				s = scamem.info10.field_type
-				fin.ty_cam = s & "  " & Gettype_Renamed(scamem.info10.field_type)
-				fin.ll_cam = scamem.info10.string_lenght
-				fin.lin_count = scamem.info10.line_count
-				fin.lin_num = scamem.info10.Line_Number
+				fin.ty_cam.Text = s & "  " & Gettype_Renamed(scamem.info10.field_type)
+				fin.ll_cam.Text = scamem.info10.string_lenght
+				fin.lin_count.Text = scamem.info10.line_count
+				fin.lin_num.Text = scamem.info10.Line_Number
 				idx = 10
-				fin.ind = idx
-				fin.str_read = scamem.info10.string_read
-				fin.str_rej = scamem.info10.string_reject
+				fin.ind.Text = idx
+				fin.str_read.Text = scamem.info10.string_read
+				fin.str_rej.Text = scamem.info10.string_reject
 		End Select
+		ind_campo = idx
 	End Function
 
 End Module

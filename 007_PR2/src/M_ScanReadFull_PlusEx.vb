@@ -136,10 +136,10 @@ Friend Class M_ScanReadFull_PlusEx
                 rdscanf_FULL_PLUS_EX.ImageNameFront = sb1.ToString.ToCharArray
 
                 'ImageNameIR
-                rcx = sb1.ToString.IndexOf(".")
-                ' "IR" is inserted two characters before the first "." in the whole path, so the
-                ' IR name array is 514 characters long.
-                sb1.Insert(rcx - 2, "IR")
+                rcx = sb1.ToString.LastIndexOf(".")
+                ' "IR" is inserted before the extension's dot, so the IR name array is 514
+                ' characters long.
+                sb1.Insert(rcx, "IR")
                 rdscanf_FULL_PLUS_EX.IR_ImageNameFront = sb1.ToString.ToCharArray
             End If
             rdscanf_FULL_PLUS_EX.ScanMode = 0 'front

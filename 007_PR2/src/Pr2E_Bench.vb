@@ -3,7 +3,7 @@ Option Explicit On
 ''' <summary>
 ''' Declarations the test bench needs beyond Pr2E_Scan: the newer driver calls and their
 ''' structures, the per-slot scan buffers, the Windows memory and file calls used to save
-''' memory scans, and the ICR engine entry point.
+''' memory scans, and the ICR engine's entry points.
 ''' </summary>
 Module Pr2E_Bench
 
@@ -173,7 +173,20 @@ Module Pr2E_Bench
 		Public field_count As Short
 	End Structure
 	Public info As t_icrinfo
-	Public ind_campo As Short
+	' One field of the engine's current result; the result holds the first ten fields.
+	Public Structure t_icrfield
+		Public field_id As Short
+		Public field_type As Short
+		Public string_lenght As Short
+		Public line_count As Short
+		Public Line_Number As Short
+		<VBFixedString(256), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=256)> Public string_read As String
+		<VBFixedString(256), System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.ByValTStr, SizeConst:=256)> Public string_reject As String
+	End Structure
+	Public Structure t_icrresult
+		Public info1, info2, info3, info4, info5, info6, info7, info8, info9, info10 As t_icrfield
+	End Structure
+	Declare Function ICRXI_GetCurrentResult Lib "ICRXI" (ByRef info As t_icrinfo, ByRef result As t_icrresult) As Short
 
 	''' <summary>
 	''' Channel "loop" in the scanner settings: sends every resolution in turn to each USB port

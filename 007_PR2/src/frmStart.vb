@@ -39,5 +39,19 @@ Friend Class frmStart
 	Private Sub Dialog_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
 		Dim f As Form = Activator.CreateInstance(CType(eventSender, Button).Tag)
 		f.Show()
+		If TypeOf f Is m_result Then ShowResult(f)
+	End Sub
+
+	''' <summary>ICRXI_GetCurrentResult: the engine's current result, shown from its first field.</summary>
+	Private Sub ShowResult(ByVal f As m_result)
+		Dim r As t_icrresult
+		reply = ICRXI_GetCurrentResult(info, r)
+		f.risp.Text = reply & "  " & Getrc1(reply)
+		f.num_cam.Text = info.field_count
+		scamem = r
+		fin = f
+		If info.field_count > 0 Then Getshow(1)
+		f.Command2.Enabled = info.field_count > 1
+		f.Command3.Enabled = False
 	End Sub
 End Class

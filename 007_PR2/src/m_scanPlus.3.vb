@@ -209,6 +209,7 @@ Partial Friend Class m_scanPlus
                     End If
                     If finla Then
 
+                        nmF.Text = ApplicationData & "\pr2fileFront_1" & cmmgid
                         ' This builds a fixed 512-character buffer: the box text followed by NUL
                         ' characters to fill it. For example, a 40-character path gets 472 NULs.
                         ' Text longer than 512 characters makes the Append count negative, which
@@ -218,10 +219,6 @@ Partial Friend Class m_scanPlus
                         Slicef.Insert(0, nmF.Text, 1)
                         Slicef.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS1.nameF = Slicef.ToString().ToCharArray
-                        ' The buffer above was built from the box text before this line ran. The
-                        ' driver therefore receives the previous name, and the name set here is
-                        ' what the next click sends.
-                        nmF.Text = ApplicationData & "\pr2fileFront_1" & cmmgid
 
                     End If
                     ' This front-only value is overwritten by the rear block when the rear side is
@@ -241,12 +238,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS1.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_1" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS1.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_1" & cmmgid
                     End If
                     ' 2 means both sides and 1 means rear only. Together with the 0 set above,
                     ' these are the only three values ScanMode can take.
@@ -290,12 +287,12 @@ Partial Friend Class m_scanPlus
 
                     If finla Then
 
+                        nmF.Text = ApplicationData & "\pr2fileFront_2" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS2.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_2" & cmmgid
 
                     End If
                     rdscaFR_PLUS2.ScanMode = 0
@@ -314,12 +311,12 @@ Partial Friend Class m_scanPlus
                     End If
 
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_2" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS2.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_2" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS2.ScanMode = 2
@@ -353,12 +350,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS3.BitsPerPixelF = 1
                     End If
                     If finla Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_3" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS3.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_3" & cmmgid
                     End If
                     rdscaFR_PLUS3.ScanMode = 0
                 End If
@@ -375,12 +372,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS3.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_3" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS3.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_3" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS3.ScanMode = 2
@@ -415,12 +412,12 @@ Partial Friend Class m_scanPlus
                     End If
 
                     If finla Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_4" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS4.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_4" & cmmgid
                     End If
 
                     rdscaFR_PLUS4.ScanMode = 0
@@ -438,12 +435,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS4.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_4" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS4.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_4" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS4.ScanMode = 2
@@ -477,12 +474,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS5.BitsPerPixelF = 1
                     End If
                     If finla Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_5" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS5.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_5" & cmmgid
                     End If
                     rdscaFR_PLUS5.ScanMode = 0
                 End If
@@ -499,12 +496,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS5.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_5" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS5.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_5" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS5.ScanMode = 2
@@ -538,12 +535,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS6.BitsPerPixelF = 1
                     End If
                     If finla Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_6" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS6.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_6" & cmmgid
                     End If
                     rdscaFR_PLUS6.ScanMode = 0
                 End If
@@ -560,12 +557,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS6.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_6" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS6.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_6" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS6.ScanMode = 2
@@ -600,12 +597,12 @@ Partial Friend Class m_scanPlus
                     End If
                     If finla Then
 
+                        nmF.Text = ApplicationData & "\pr2fileFront_7" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS7.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_7" & cmmgid
 
                     End If
                     rdscaFR_PLUS7.ScanMode = 0
@@ -624,12 +621,12 @@ Partial Friend Class m_scanPlus
                     End If
                     If finla Then
 
+                        nmR.Text = ApplicationData & "\pr2fileRear_7" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS7.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_7" & cmmgid
 
                     End If
                     If CheckF.CheckState Then
@@ -664,12 +661,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS8.BitsPerPixelF = 1
                     End If
                     If finla Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_8" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS8.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_8" & cmmgid
                     End If
                     rdscaFR_PLUS8.ScanMode = 0
                 End If
@@ -686,12 +683,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS8.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_8" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS8.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_8" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS8.ScanMode = 2
@@ -725,12 +722,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS9.BitsPerPixelF = 1
                     End If
                     If finla Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_9" & cmmgid
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
                         SliceF.Append(Chr(0), 512 - nmF.Text.Length)
                         rdscaFR_BmpName_PLUS9.nameF = SliceF.ToString().ToCharArray
-                        nmF.Text = ApplicationData & "\pr2fileFront_9" & cmmgid
                     End If
                     rdscaFR_PLUS9.ScanMode = 0
                 End If
@@ -747,12 +744,12 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS9.BitsPerPixelR = 1
                     End If
                     If finla Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_9" & cmmgid
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
                         SliceR.Append(Chr(0), 512 - nmR.Text.Length)
                         rdscaFR_BmpName_PLUS9.nameR = SliceR.ToString().ToCharArray
-                        nmR.Text = ApplicationData & "\pr2fileRear_9" & cmmgid
                     End If
                     If CheckF.CheckState Then
                         rdscaFR_PLUS9.ScanMode = 2

@@ -126,11 +126,17 @@ Public Class PR2BenchTests
 		Xunit.Assert.Contains("MntReadCounter(cha=""USB01"", index=13", Logged())
 	End Sub
 
-	<Xunit.Fact> Public Sub ScanSetPlusEx_OK_SendsTheChosenSettings_AndKeepsTheDpi()
+	' Sends ScanSet_PlusEx through its dialog, one of its lists set to the given entry.
+	Private Function ScanSetPlusEx(ByVal list As String, ByVal index As Integer) As Object
 		OpenChannel("USB01")
 		Dim f As Object = Dialog("m_ScanSet_PlusEx")
-		CType(Bx(f, "CmbResolution"), System.Windows.Forms.ComboBox).SelectedIndex = 1
+		CType(Bx(f, list), System.Windows.Forms.ComboBox).SelectedIndex = index
 		Click(f)
+		Return f
+	End Function
+
+	<Xunit.Fact> Public Sub ScanSetPlusEx_OK_SendsTheChosenSettings_AndKeepsTheDpi()
+		Dim f As Object = ScanSetPlusEx("CmbResolution", 1)
 		Xunit.Assert.Equal("0  PR_OK", Bx(f, "rc1").Text)
 		Xunit.Assert.Equal(3, CInt(Bench.GetType("PR2.Pr2E_Bench").GetField("Scanner_DPI").GetValue(Nothing)))
 		Xunit.Assert.Contains("ScanSet_PlusEx(cha=""USB01""", Logged())
@@ -153,13 +159,19 @@ Public Class PR2BenchTests
 		Xunit.Assert.True(System.IO.File.Exists(rear))
 	End Sub
 
+	' Deletes the file, then scans the front side with the dialog's OK.
+	Private Function ScanFront(ByVal name As String, ByVal file As String) As Object
+		System.IO.File.Delete(file)
+		Dim f As Object = Dialog(name)
+		CType(Bx(f, "CheckF"), System.Windows.Forms.CheckBox).Checked = True
+		Click(f)
+		Return f
+	End Function
+
 	<Xunit.Fact> Public Sub ScanReadMemFullPaperFR_OK_SavesTheImageMemoryToAFile()
 		OpenChannel("USB01")
 		Dim front As String = System.IO.Path.Combine(Folder, "pr2memF.bmp")
-		System.IO.File.Delete(front)
-		Dim f As Object = Dialog("m_scamemFRFull")
-		CType(Bx(f, "CheckF"), System.Windows.Forms.CheckBox).Checked = True
-		Click(f)
+		Dim f As Object = ScanFront("m_scamemFRFull", front)
 		Xunit.Assert.Equal("0  PR_OK", Bx(f, "rc1").Text)
 		Dim bytes As Byte() = System.IO.File.ReadAllBytes(front)
 		Xunit.Assert.Equal(CInt(Bx(f, "limg1F").Text), bytes.Length)
@@ -181,6 +193,33 @@ Public Class PR2BenchTests
 		Using b As New System.Drawing.Bitmap(front)
 			Xunit.Assert.Equal(1400, b.Width)
 		End Using
+	End Sub
+
+	<Xunit.Fact> Public Sub ScanReadPlus_ThreeDocuments_WriteThreeFilePairs()
+		OpenChannel("USB01")
+		Dim f As Object = Dialog("m_scanPlus")
+		Bx(f, "nw").Text = "3"
+		Bx(f, "fl").Text = "1"
+		CType(Bx(f, "CheckF"), System.Windows.Forms.CheckBox).Checked = True
+		CType(Bx(f, "CheckR"), System.Windows.Forms.CheckBox).Checked = True
+		For d As Integer = 1 To 3
+			System.IO.File.Delete(System.IO.Path.Combine(Folder, "pr2fileFront_" & d & ".bmp"))
+			System.IO.File.Delete(System.IO.Path.Combine(Folder, "pr2fileRear_" & d & ".bmp"))
+			Click(f)
+			Xunit.Assert.Equal("0  PR_OK", Bx(f, "rc1").Text)
+		Next
+		For d As Integer = 1 To 3
+			Xunit.Assert.True(System.IO.File.Exists(System.IO.Path.Combine(Folder, "pr2fileFront_" & d & ".bmp")))
+			Xunit.Assert.True(System.IO.File.Exists(System.IO.Path.Combine(Folder, "pr2fileRear_" & d & ".bmp")))
+		Next
+	End Sub
+
+	<Xunit.Fact> Public Sub ScanReadFullPlusEx_InfraredCis_WritesTheIrFileBeforeTheExtension()
+		ScanSetPlusEx("CmbCisType", 5)
+		Dim ir As String = System.IO.Path.Combine(Folder, "pr2fileFrontIR.bmp")
+		Dim f As Object = ScanFront("M_ScanReadFull_PlusEx", ir)
+		Xunit.Assert.Equal("0  PR_OK", Bx(f, "rc1").Text)
+		Xunit.Assert.True(System.IO.File.Exists(ir))
 	End Sub
 
 	<Xunit.Fact> Public Sub Jpeg2Pdf_OK_MakesAPdfOfTheFolder()
@@ -209,6 +248,28 @@ Public Class PR2BenchTests
 		Xunit.Assert.NotEqual("", Bx(f, "tot").Text)
 	End Sub
 
+	<Xunit.Fact> Public Sub IcrResult_NextAndPrevious_StepThroughTheFieldsOfTheConfiguration()
+		Dim ini As String = System.IO.Path.Combine(Folder, "ICRXI_fields.INI")
+		System.IO.File.WriteAllText(ini, "[ICRXI]" & vbCrLf & "[F1]" & vbCrLf & "ID=11" & vbCrLf & "TYPE=7" & vbCrLf & "TEXT=0123 45" & vbCrLf & _
+			"[F2]" & vbCrLf & "ID=12" & vbCrLf & "TYPE=5" & vbCrLf & "TEXT=1.250,00" & vbCrLf & "[F3]" & vbCrLf & "ID=13" & vbCrLf & "TEXT=ROSSI" & vbCrLf)
+		Dim i As Object = Dialog("m_init")
+		Bx(i, "name_fil").Text = ini
+		Click(i)
+		Dim f As Object = Dialog("m_result")
+		Xunit.Assert.Equal("3", Bx(f, "num_cam").Text)
+		Xunit.Assert.Equal("0123 45", Bx(f, "str_read").Text)
+		Click(f, "Command2_Click")
+		Xunit.Assert.Equal("1.250,00", Bx(f, "str_read").Text)
+		Xunit.Assert.Equal("5  IMPORTO", Bx(f, "ty_cam").Text)
+		Click(f, "Command2_Click")
+		Xunit.Assert.Equal("13", Bx(f, "id_cam").Text)
+		Xunit.Assert.False(Bx(f, "Command2").Enabled)
+		Click(f, "Command3_Click")
+		Click(f, "Command3_Click")
+		Xunit.Assert.Equal("1", Bx(f, "ind").Text)
+		Xunit.Assert.False(Bx(f, "Command3").Enabled)
+	End Sub
+
 	<Xunit.Fact> Public Sub ErrorReply_ShowsItsCodeAndName_Getrc1NamesTheIcrCodes()
 		Dim f As Object = Dialog("M_Reset")
 		Bx(f, "canale").Text = "USB02"
@@ -221,11 +282,8 @@ Public Class PR2BenchTests
 	<Xunit.Fact> Public Sub FailedMemoryScan_SavesNoFile()
 		OpenChannel("USB01")
 		Dim front As String = System.IO.Path.Combine(Folder, "pr2memF.bmp")
-		System.IO.File.Delete(front)
 		Stub_SetFail("ScanReadMemFullPaperFR", 815)
-		Dim f As Object = Dialog("m_scamemFRFull")
-		CType(Bx(f, "CheckF"), System.Windows.Forms.CheckBox).Checked = True
-		Click(f)
+		Dim f As Object = ScanFront("m_scamemFRFull", front)
 		Xunit.Assert.Equal("815  PR_NO_DOC", Bx(f, "rc1").Text)
 		Xunit.Assert.False(System.IO.File.Exists(front))
 	End Sub
