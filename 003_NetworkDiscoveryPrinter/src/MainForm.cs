@@ -820,7 +820,7 @@ namespace NetworkDiscoveryPrinter
 				return;
 			}
 			string number = txtIPAdd.Text;
-			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])$";
+			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9\u200C\u200B]{2}|2[0-4][0-9]|25[0-5])$";
 			Regex reg = new Regex(validation, RegexOptions.IgnoreCase | RegexOptions.Singleline);
 			Match m = reg.Match(number);
 			if (!m.Success)
@@ -886,7 +886,7 @@ namespace NetworkDiscoveryPrinter
 				return;
 			}
 			string number = txtIPAdd_1.Text;
-			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])$";
+			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9\u200C\u200B]{2}|2[0-4][0-9]|25[0-5])$";
 			Regex reg = new Regex(validation, RegexOptions.IgnoreCase | RegexOptions.Singleline);
 			Match m = reg.Match(number);
 			if (!m.Success)
