@@ -542,15 +542,14 @@ namespace NetworkDiscoveryPrinter
 		}
 		void NetDataGridView_CellClick(object sender, DataGridViewCellEventArgs e)
 		{
-			if (e != null)
+			// The clicked row is the event's: under Mono the selection moves only after CellClick.
+			if (e != null && e.RowIndex >= 0 && !NetDataGridView.Rows[e.RowIndex].IsNewRow)
 			{
-				foreach (DataGridViewRow row in NetDataGridView.SelectedRows)
-				{
-					txtIPAdd.Text = row.Cells[1].Value.ToString();
-					txtIPAdd_1.Text = row.Cells[1].Value.ToString();
-					txtPrinterName.Text = row.Cells[3].Value.ToString();
-					TxtTCPPort.Text = row.Cells[5].Value.ToString();
-				}
+				DataGridViewRow row = NetDataGridView.Rows[e.RowIndex];
+				txtIPAdd.Text = row.Cells[1].Value.ToString();
+				txtIPAdd_1.Text = row.Cells[1].Value.ToString();
+				txtPrinterName.Text = row.Cells[3].Value.ToString();
+				TxtTCPPort.Text = row.Cells[5].Value.ToString();
 			}
 		}
 		void bttRefresh_Click(object sender, EventArgs e)

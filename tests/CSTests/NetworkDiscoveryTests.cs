@@ -125,6 +125,19 @@ namespace CSTests
         }
 
         [Fact]
+        public void OneClickOnAnotherPrinterFillsTheBoxesFromIt()
+        {
+            Discover();
+            Select(a);
+            System.Drawing.Rectangle cell = Grid.GetCellDisplayRectangle(1, Row(b).Index, false);
+            MouseEventArgs click = new MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0);
+            typeof(DataGridView).GetMethod("OnMouseDown", Any).Invoke(Grid, new object[] { click });
+            typeof(DataGridView).GetMethod("OnMouseUp", Any).Invoke(Grid, new object[] { click });
+            Assert.Equal("127.0.0.3", Get<TextBox>("txtIPAdd").Text);
+            Assert.Equal("10001", Get<TextBox>("TxtTCPPort").Text);
+        }
+
+        [Fact]
         public void LanSetupChangesAreReadBackByANewDiscovery()
         {
             Discover();
