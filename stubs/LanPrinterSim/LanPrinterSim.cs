@@ -178,7 +178,8 @@ namespace LanPrinterSim
             }
         }
 
-        // A new address or port takes effect at once: the printer's sockets move there.
+        // A new address or port takes effect at once: the printer's sockets move there. An address
+        // or port that can't be bound is refused: the printer stays where it was.
         private void Apply(SimPrinter p, byte[] record)
         {
             if (record.Take(4).All(b => b == 0))
@@ -186,6 +187,7 @@ namespace LanPrinterSim
             bool move = !record.Take(4).SequenceEqual(p.Record.Take(4)) || record[24] != p.Record[24] || record[25] != p.Record[25];
             if (move)
                 Close(p);
+            byte[] old = (byte[])p.Record.Clone();
             record.CopyTo(p.Record, 0);
             try
             {
@@ -194,7 +196,10 @@ namespace LanPrinterSim
             }
             catch (SocketException e)
             {
-                Console.WriteLine("{0}: {1}", p.Id, e.Message);
+                Console.WriteLine("{0}: {1} refused: {2}", p.Id, p.Ip, e.Message);
+                Close(p);
+                old.CopyTo(p.Record, 0);
+                Open(p);
             }
             Console.WriteLine("{0}: IP {1}, host bits {2}, gateway {3}, port {4}", p.Id, p.Ip, p.HostBits, p.Gateway, p.Port);
         }
