@@ -79,8 +79,9 @@ namespace CSTests
             Call("NetDataGridView_CellClick", Grid, new DataGridViewCellEventArgs(1, row.Index));
         }
 
-        // Runs a handler that shows a message box, closes the box and returns its text.
-        private static string MessageOf(Action act)
+        // Runs a handler that shows a message box, closes the box and returns its text. The
+        // emulation and file dialogs on the way are answered with OK and the file given.
+        private static string MessageOf(Action act, string file = null)
         {
             string text = null;
             System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer { Interval = 100 };
@@ -91,11 +92,43 @@ namespace CSTests
                     text = (string)f.GetType().GetField("msgbox_text", Any).GetValue(f);
                     f.Close();
                 }
+                foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f is SelectEmul || f.GetType().Name == "DialogForm").ToList())
+                {
+                    foreach (ComboBox name in Controls(f).OfType<ComboBox>().Where(c => c.DropDownStyle == ComboBoxStyle.DropDown))
+                        name.Text = file;
+                    f.AcceptButton.PerformClick();
+                }
             };
             timer.Start();
             try { act(); }
             finally { timer.Dispose(); }
             return text;
+        }
+
+        private static System.Collections.Generic.IEnumerable<Control> Controls(Control c) =>
+            c.Controls.Cast<Control>().SelectMany(k => new[] { k }.Concat(Controls(k)));
+
+        [Fact]
+        public void AddPrinterMakesThePortAndInstallsThePrinter()
+        {
+            string store = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()), path = Environment.GetEnvironmentVariable("PATH");
+            string bin = Path.GetDirectoryName(typeof(MainForm).Assembly.Location);
+            Environment.SetEnvironmentVariable("WMI_STORE", store);
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(bin, "..", "..", "stubs", "WinPrinting") + ":" + path);
+            try
+            {
+                Discover();
+                Select(b);
+                Assert.Equal("Printer added", MessageOf(() => Click("bttAddPrinter_Click"), Path.Combine(bin, "PR2.inf")));
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("WMI_STORE", null);
+                Environment.SetEnvironmentVariable("PATH", path);
+            }
+            Assert.Contains("PortNumber=10001", File.ReadAllLines(Path.Combine(store, "Win32_TCPIPPrinterPort", "IP_127.0.0.3")));
+            Assert.Equal(new[] { "Name=Midetia PR2 Lan", "DeviceID=Midetia PR2 Lan", "PortName=IP_127.0.0.3", "DriverName=Midetia PR2", "Shared=False" },
+                File.ReadAllLines(Path.Combine(store, "Win32_Printer", "Midetia PR2 Lan")));
         }
 
         [Fact]
