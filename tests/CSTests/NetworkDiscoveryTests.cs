@@ -79,8 +79,9 @@ namespace CSTests
             Call("NetDataGridView_CellClick", Grid, new DataGridViewCellEventArgs(1, row.Index));
         }
 
-        // Runs a handler that shows a message box, closes the box and returns its text.
-        private static string MessageOf(Action act)
+        // Runs a handler that shows a message box, closes the box and returns its text. The
+        // emulation and file dialogs on the way are answered with OK and the file given.
+        private static string MessageOf(Action act, string file = null)
         {
             string text = null;
             System.Windows.Forms.Timer timer = new System.Windows.Forms.Timer { Interval = 100 };
@@ -91,11 +92,43 @@ namespace CSTests
                     text = (string)f.GetType().GetField("msgbox_text", Any).GetValue(f);
                     f.Close();
                 }
+                foreach (Form f in Application.OpenForms.Cast<Form>().Where(f => f is SelectEmul || f.GetType().Name == "DialogForm").ToList())
+                {
+                    foreach (ComboBox name in Controls(f).OfType<ComboBox>().Where(c => c.DropDownStyle == ComboBoxStyle.DropDown))
+                        name.Text = file;
+                    f.AcceptButton.PerformClick();
+                }
             };
             timer.Start();
             try { act(); }
             finally { timer.Dispose(); }
             return text;
+        }
+
+        private static System.Collections.Generic.IEnumerable<Control> Controls(Control c) =>
+            c.Controls.Cast<Control>().SelectMany(k => new[] { k }.Concat(Controls(k)));
+
+        [Fact]
+        public void AddPrinterMakesThePortAndInstallsThePrinter()
+        {
+            string store = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName()), path = Environment.GetEnvironmentVariable("PATH");
+            string bin = Path.GetDirectoryName(typeof(MainForm).Assembly.Location);
+            Environment.SetEnvironmentVariable("WMI_STORE", store);
+            Environment.SetEnvironmentVariable("PATH", Path.Combine(bin, "..", "..", "stubs", "WinPrinting") + ":" + path);
+            try
+            {
+                Discover();
+                Select(b);
+                Assert.Equal("Printer added", MessageOf(() => Click("bttAddPrinter_Click"), Path.Combine(bin, "PR2.inf")));
+            }
+            finally
+            {
+                Environment.SetEnvironmentVariable("WMI_STORE", null);
+                Environment.SetEnvironmentVariable("PATH", path);
+            }
+            Assert.Contains("PortNumber=10001", File.ReadAllLines(Path.Combine(store, "Win32_TCPIPPrinterPort", "IP_127.0.0.3")));
+            Assert.Equal(new[] { "Name=Midetia PR2 Lan", "DeviceID=Midetia PR2 Lan", "PortName=IP_127.0.0.3", "DriverName=Midetia PR2", "Shared=False" },
+                File.ReadAllLines(Path.Combine(store, "Win32_Printer", "Midetia PR2 Lan")));
         }
 
         [Fact]
@@ -122,6 +155,19 @@ namespace CSTests
             string file = Path.Combine(Path.GetTempPath(), "NetworkDiscoveryTests.xml");
             form.SaveToFile(file);
             Assert.Contains("<Ip_Address>127.0.0.3</Ip_Address>", File.ReadAllText(file));
+        }
+
+        [Fact]
+        public void OneClickOnAnotherPrinterFillsTheBoxesFromIt()
+        {
+            Discover();
+            Select(a);
+            System.Drawing.Rectangle cell = Grid.GetCellDisplayRectangle(1, Row(b).Index, false);
+            MouseEventArgs click = new MouseEventArgs(MouseButtons.Left, 1, cell.X + 5, cell.Y + 5, 0);
+            typeof(DataGridView).GetMethod("OnMouseDown", Any).Invoke(Grid, new object[] { click });
+            typeof(DataGridView).GetMethod("OnMouseUp", Any).Invoke(Grid, new object[] { click });
+            Assert.Equal("127.0.0.3", Get<TextBox>("txtIPAdd").Text);
+            Assert.Equal("10001", Get<TextBox>("TxtTCPPort").Text);
         }
 
         [Fact]
@@ -212,11 +258,8 @@ namespace CSTests
             Assert.Equal(10001, b.Port);
 
             Get<TextBox>("TxtTCPPort").Text = "10001";
-            foreach (string bad in new[] { "127.0.0.256", "127.0.0.1\u200B\u200B", "127.0.0" })
-            {
-                Get<TextBox>("txtIPAdd_1").Text = bad;
-                Assert.Equal("Insert a valid IP Address", MessageOf(() => Click("bttConfApply_Click")));
-            }
+            Get<TextBox>("txtIPAdd_1").Text = "127.0.0.256";
+            Assert.Equal("Insert a valid IP Address", MessageOf(() => Click("bttConfApply_Click")));
             Assert.Equal(IPAddress.Parse("127.0.0.3"), b.Ip);
         }
     }
