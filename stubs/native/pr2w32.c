@@ -10,7 +10,8 @@
  * rows of text-like bars) and write it as BMP, JPEG or PDF to the names given, or hand it over in
  * memory below 2 GB (the handle is the address, so a 32-bit Integer holds it).
  * The document: PR2W32_DOC_MM="width,height,left" in mm (default 180,100,10). The device:
- * PR2W32_TYPE (default 7) and PR2W32_OPTIONS (default 0xC5: magnetic, ADF, scanner, MICR).
+ * PR2W32_TYPE (default 7), PR2W32_OPTIONS (default 0xC5: magnetic, ADF, scanner, MICR), and the
+ * device kinds PR2W32_PRY (default 5) and PR2W32_STRIP (default 3) that DrvOpen answers.
  * The ADF feeder holds 3 sheets at start: while the ADF is on, PrtTestDoc answers 4 (waiting in
  * the ADF) while sheets remain, and each eject takes one (feeding the next takes a second).
  * For tests: Stub_SetFail(func, rc) makes the later calls of func return rc (0 clears, "*" is
@@ -42,19 +43,12 @@ typedef struct { unsigned char doc, cpi; short qua, lpi, line, step, mar, inp, o
 typedef struct { unsigned char EjectType, AcquisitionType, CisFrontType, CisRearType, ResolutionType; } t_scset;
 typedef struct { unsigned char EjectType, AcquisitionType, CisFrontType, CisRearType, ResolutionType, ColorOrder; } t_scset_PLUS;
 typedef struct { unsigned char Version, EjectType, AcquisitionType, CisType, ResolutionType; } t_scset_PLUS_EX;
-typedef struct { unsigned char mode, oper; } t_panel;
-typedef struct { unsigned char ty; int ll; unsigned char sp; } t_graf;
-typedef struct { unsigned char old; int ali; void *byt; } t_down;
-typedef struct { int len, wid; } t_read;
-typedef struct { char a[8], b[8], c[8]; } t_fw;
 typedef struct { unsigned char ret, den; } t_vert;
 typedef struct { unsigned char ty, di, du, re, eos; short wi; } t_hor;
 typedef struct { short ll; } t_readm;
 typedef struct { unsigned char re, fo, sd, aut; } t_setmi;
 typedef struct { unsigned char ty, he, wi, ba; } t_setwr;
-typedef struct { int sx, sy, ex, ey; char name[80]; } t_wiw;
 typedef struct { int sx, sy, ex, ey; char nameF[512], nameR[512]; } t_wiwFR;
-typedef struct { int sc, lu, so; t_wiw fin; } t_rdsca;
 typedef struct { int scF, luF, soF, scR, luR, soR, Mode; t_wiwFR fin; } t_rdscaFR;
 typedef struct { char nameF[512], nameR[512]; } t_rdscaFR_BmpName_PLUS;
 typedef struct {
@@ -95,7 +89,7 @@ typedef struct {
 #if defined(__x86_64__)
 _Static_assert(sizeof(t_bufr) == 2104 && sizeof(t_set) == 16 && sizeof(t_esc) == 12 && sizeof(t_hor) == 8, "layout");
 _Static_assert(sizeof(t_rdscaFR) == 1068 && sizeof(t_rdscaFR_PLUS) == 68 && sizeof(t_rdscaFR_FULL) == 1080, "layout");
-_Static_assert(sizeof(t_rdscaFR_FULL_PLUS) == 1096 && sizeof(t_rdsca) == 108 && sizeof(t_scamem) == 36, "layout");
+_Static_assert(sizeof(t_rdscaFR_FULL_PLUS) == 1096 && sizeof(t_scamem) == 36, "layout");
 _Static_assert(sizeof(t_scamemFR) == 60 && sizeof(T_open) == 6 && sizeof(T_open_out) == 32, "layout");
 _Static_assert(sizeof(t_rdscaFR_PLUS_EX) == 3184 && sizeof(t_rdscaFR_FULL_PLUS_EX) == 3176, "layout");
 #endif
@@ -569,7 +563,7 @@ static void l_win(Line *L, int sx, int sy, int ex, int ey)
 
 static short open_port(Line *L, const char *cha, T_open *ope, T_open_out *out)
 {
-    const char *t = getenv("PR2W32_TYPE"), *o = getenv("PR2W32_OPTIONS");
+    const char *t = getenv("PR2W32_TYPE"), *o = getenv("PR2W32_OPTIONS"), *pry = getenv("PR2W32_PRY"), *st = getenv("PR2W32_STRIP");
     short f;
     l_str(L, "cha", cha, -1);
     if (ope) {
@@ -582,7 +576,7 @@ static short open_port(Line *L, const char *cha, T_open *ope, T_open_out *out)
         return l_end(L, PR_BAD_PARAMETER);
     if (out) {
         out->typ = t ? atoi(t) : 7, out->dev = 1, out->optp = o ? (int)strtol(o, NULL, 0) : 0xC5;
-        out->opts = 0, out->cheq = 0, out->pry = 5, out->strip = 3, out->align = 2;
+        out->opts = 0, out->cheq = 0, out->pry = pry ? atoi(pry) : 5, out->strip = st ? atoi(st) : 3, out->align = 2;
     }
     if (port_find(cha) < 0 && S.nopen < 16)
         snprintf(S.open[S.nopen++], sizeof S.open[0], "%s", cha);
@@ -780,7 +774,6 @@ SETTER1(PrtCPI, unsigned char, cpi)
 SETTER1(PrtQuality, short, quality)
 SETTER1(PrtLPI, short, lpi)
 SETTER1(PrtPrintMacro, short, macro_id)
-SETTER1(PrtEscJ, int, escj)
 SETTER2(PrtSetAttrib, int, att, int, set)
 SETTER2(PrtPosMetricV, unsigned char, ty, short, num)
 SETTER2(PrtPosMetricH, unsigned char, ty, short, num)
@@ -866,62 +859,6 @@ short PrtWrite(const char *cha, const char *str, int ll)
     return l_end(&L, PR_OK);
 }
 
-short PrtWriteBmp(const char *cha, const char *name)
-{
-    Line L;
-    char path[PATH_MAX];
-    l_begin(&L, "PrtWriteBmp");
-    l_str(&L, "cha", cha, -1), l_str(&L, "str", name, -1);
-    CHECK(cha);
-    win_path(name, path);
-    if (access(path, R_OK) != 0)
-        return l_end(&L, PR_BAD_PARAMETER);
-    take_doc();
-    return l_end(&L, PR_OK);
-}
-
-short PrtPanel(const char *cha, t_panel *pan)
-{
-    Line L;
-    l_begin(&L, "PrtPanel");
-    l_str(&L, "cha", cha, -1);
-    if (pan)
-        l_int(&L, "mode", pan->mode), l_int(&L, "oper", pan->oper);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
-short PrtGraph(const char *cha, t_graf *g)
-{
-    Line L;
-    l_begin(&L, "PrtGraph");
-    l_str(&L, "cha", cha, -1);
-    if (g)
-        l_int(&L, "ty", g->ty), l_int(&L, "ll", g->ll), l_int(&L, "sp", g->sp);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
-short PrtClearbim(const char *cha)
-{
-    Line L;
-    l_begin(&L, "PrtClearbim");
-    l_str(&L, "cha", cha, -1);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
-short PrtDownload(const char *cha, t_down *par)
-{
-    Line L;
-    l_begin(&L, "PrtDownload");
-    l_str(&L, "cha", cha, -1);
-    if (par)
-        l_int(&L, "old", par->old), l_int(&L, "ali", par->ali);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
 /* The status: document, ADF and sorter as the device holds them. */
 short PrtGetstatus(const char *cha, t_bufr *buf)
 {
@@ -938,34 +875,6 @@ short PrtGetstatus(const char *cha, t_bufr *buf)
         buf->ll = n;
     }
     l_str(&L, "status", s, n);
-    return l_end(&L, PR_OK);
-}
-
-short PrtRead(const char *cha, t_read *size)
-{
-    Line L;
-    double w, h, left;
-    l_begin(&L, "PrtRead");
-    l_str(&L, "cha", cha, -1);
-    CHECK(cha);
-    doc_mm(&w, &h, &left);
-    if (size)
-        size->len = steps(h), size->wid = steps(w);
-    l_int(&L, "len", steps(h)), l_int(&L, "wid", steps(w));
-    return l_end(&L, PR_OK);
-}
-
-short PrtGetRelease(const char *cha, t_fw *fw)
-{
-    Line L;
-    l_begin(&L, "PrtGetRelease");
-    l_str(&L, "cha", cha, -1);
-    CHECK(cha);
-    if (fw) {
-        memcpy(fw->a, "PR2 1.00", 8);
-        memcpy(fw->b, "BOOT1.00", 8);
-        memcpy(fw->c, "SCAN1.00", 8);
-    }
     return l_end(&L, PR_OK);
 }
 
@@ -1309,26 +1218,6 @@ short ScanSetJpegQuality_Plus(const char *cha, int quality)
 /* The sides a ScanMode asks for: 0 front, 1 rear, 2 both. */
 static int want_front(int mode) { return mode == 0 || mode == 2; }
 static int want_rear(int mode) { return mode == 1 || mode == 2; }
-
-short ScanRead(const char *cha, int wn, t_rdsca *rd, int fl)
-{
-    Line L;
-    short rc = PR_BAD_PARAMETER;
-    l_begin(&L, "ScanRead");
-    l_str(&L, "cha", cha, -1), l_int(&L, "wn", wn), l_int(&L, "fl", fl);
-    if (rd) {
-        l_int(&L, "sc", rd->sc), l_win(&L, rd->fin.sx, rd->fin.sy, rd->fin.ex, rd->fin.ey);
-        l_name(&L, "name", rd->fin.name, sizeof rd->fin.name);
-    }
-    CHECK(cha);
-    if (rd) {
-        Shot s = {rd->fin.ex - rd->fin.sx, rd->fin.ey - rd->fin.sy, bpp_of_sc(rd->sc), rd->so, 0, K_PLAIN};
-        rc = deliver(&s, fmt_by_name(rd->fin.name), dpi_of(S.res), 1, rd->fin.name, sizeof rd->fin.name, NULL, NULL);
-        if (!rc)
-            scan_end(fl);
-    }
-    return l_end(&L, rc);
-}
 
 short ScanReadFR(const char *cha, int wn, t_rdscaFR *rd, int fl)
 {

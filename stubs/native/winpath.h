@@ -78,14 +78,15 @@ static void fix_case(char *p)
     }
 }
 
-/* Turns a Windows path into one of this system. bare_dir: folder for a name without any folder. */
+/* Turns a Windows path into one of this system; a drive root lies under WIN32_DRIVE (default the
+   user's home folder). bare_dir: folder for a name without any folder. */
 static void winpath(const char *in, char *out, const char *bare_dir)
 {
     const char *drive = getenv("WIN32_DRIVE");
     char tmp[PATH_MAX], *c;
     int rooted = 0;
-    if (!drive)
-        drive = "";
+    if (!drive && !(drive = getenv("HOME")))
+        drive = ".";
     if (!in)
         in = "";
     if (isalpha((unsigned char)in[0]) && in[1] == ':') {

@@ -32,6 +32,7 @@ namespace CSTests
             pictures = Path.Combine(folder, "Pictures");
             Directory.CreateDirectory(pictures);
             Environment.SetEnvironmentVariable("XDG_PICTURES_DIR", pictures);
+            Environment.SetEnvironmentVariable("WIN32_DRIVE", folder);   // C:\ of the samples
             journal = Path.Combine(folder, "pr2w32.log");
             Environment.SetEnvironmentVariable("PR2W32_LOG", journal);
             Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory;   // Modelli is here
@@ -47,6 +48,7 @@ namespace CSTests
             Environment.SetEnvironmentVariable("PR2W32_LOG", null);
             Environment.SetEnvironmentVariable("PR2W32_DOC_MM", null);
             Environment.SetEnvironmentVariable("XDG_PICTURES_DIR", null);
+            Environment.SetEnvironmentVariable("WIN32_DRIVE", null);
             Environment.CurrentDirectory = directory;
         }
 
@@ -324,6 +326,7 @@ namespace CSTests
             Assert.Equal("Scanning operation success", Text(form, "txtPrinterReplay"));
             Assert.Contains(Journal(), l => l.StartsWith("PrtWrite(") && l.Contains("\"INVALIDATE\""));
             Assert.Contains(Journal(), l => l.StartsWith("ScanReadFull_Plus(") && l.Contains("mode=0"));
+            Assert.True(File.Exists(Path.Combine(folder, "MicrValid.bmpF.bmp")));
             Stub_SetFail("MicrRead", 714);
             Stub_SetFail("ScanReadFull_Plus", 713);
             Click(form, "BttScan_Click");
