@@ -4,7 +4,9 @@
  * port names the programs use (COMn, LPTn, USBnn, "IP_<address>,<port>"; no port is touched).
  * Every call is journaled with its arguments, one line each, to the file named by PR2W32_LOG
  * (default pr2w32.log in the current folder), so what a job printed, wrote to a stripe or asked of
- * the scanner can be read back. A stripe written is read back; MICR reads answer an E13B or CMC7
+ * the scanner can be read back. Text is taken and handed back as Windows passes it, in code page
+ * 1252 (Mono's UTF-8 turned into it and back). A stripe written is read back, a document's own
+ * stripe is PR2W32_DOC_STRIPE (none when unset); MICR reads answer an E13B or CMC7
  * code line of the document; counters count the work done and reset to zero; the device ID
  * written is read back. Scans render a plain picture of the asked size (paper tint, a frame,
  * rows of text-like bars) and write it as BMP, JPEG or PDF to the names given, or hand it over in
@@ -219,6 +221,66 @@ static short l_end(Line *L, short rc)
     }
     pthread_mutex_unlock(&lock);
     return rc;
+}
+
+/* ---- text as Windows passes it ----
+   Mono hands ANSI text over in UTF-8 and reads it back as UTF-8, where Windows passes the bytes of
+   code page 1252: the program's text is turned into 1252 before the device gets it, and text or a
+   Char buffer handed back carries its 1252 characters in UTF-8. */
+static const unsigned short cp1252[32] = {
+    0x20AC, 0x81, 0x201A, 0x192, 0x201E, 0x2026, 0x2020, 0x2021, 0x2C6, 0x2030, 0x160, 0x2039, 0x152, 0x8D, 0x17D, 0x8F,
+    0x90, 0x2018, 0x2019, 0x201C, 0x201D, 0x2022, 0x2013, 0x2014, 0x2DC, 0x2122, 0x161, 0x203A, 0x153, 0x9D, 0x17E, 0x178};
+
+/* The first `chars` characters (all when < 0) of the program's text, in code page 1252 (what is
+   no UTF-8 stays as it is, what 1252 lacks becomes '?'); *n gets the count. The caller frees it. */
+static char *ansi(const char *in, int chars, int *n)
+{
+    const unsigned char *p = (const unsigned char *)(in ? in : "");
+    char *out = malloc(strlen((const char *)p) + 1);
+    unsigned c;
+    int k, i;
+    for (*n = 0; out && *p && (chars < 0 || *n < chars); p += k + 1) {
+        c = *p;
+        k = c >= 0xC2 && c < 0xE0 ? 1 : c >= 0xE0 && c < 0xF0 ? 2 : c >= 0xF0 && c < 0xF5 ? 3 : 0;
+        for (i = 1; i <= k; i++)
+            if ((p[i] & 0xC0) != 0x80)
+                k = 0;
+        if (k) {
+            c &= 0x7F >> (k + 1);
+            for (i = 1; i <= k; i++)
+                c = c << 6 | (p[i] & 0x3F);
+            for (i = 0; c >= 0x100 && i < 32 && cp1252[i] != c; i++)
+                ;
+            c = c < 0x100 ? c : i < 32 ? 0x80 + i : '?';
+        }
+        out[(*n)++] = (char)c;
+    }
+    if (out)
+        out[*n] = 0;
+    return out;
+}
+
+/* n bytes of code page 1252 as UTF-8 into out, whole characters within its size, a NUL after them
+   where there is room; gives the count of characters. */
+static int utf8(const char *in, int n, char *out, int size)
+{
+    int i, o = 0;
+    for (i = 0; i < n; i++) {
+        unsigned c = (unsigned char)in[i];
+        if (c >= 0x80 && c < 0xA0)
+            c = cp1252[c - 0x80];
+        if (o + (c < 0x80 ? 1 : c < 0x800 ? 2 : 3) > size)
+            break;
+        if (c < 0x80)
+            out[o++] = (char)c;
+        else if (c < 0x800)
+            out[o++] = (char)(0xC0 | c >> 6), out[o++] = (char)(0x80 | (c & 0x3F));
+        else
+            out[o++] = (char)(0xE0 | c >> 12), out[o++] = (char)(0x80 | (c >> 6 & 0x3F)), out[o++] = (char)(0x80 | (c & 0x3F));
+    }
+    if (o < size)
+        out[o] = 0;
+    return i;
 }
 
 /* ---- ports ---- */
@@ -693,39 +755,40 @@ static short escape(Line *L, const char *cmd, int len, t_bufr *buf, t_esc *esc)
         return PR_RXTIMEOUT;
     if (want > 0 && n > want)
         n = want;
-    if (buf) {
-        memcpy(buf->buf, rep, n);
-        if (n < (int)sizeof buf->buf)
-            buf->buf[n] = 0;
-        buf->ll = n;
-    }
+    if (buf)
+        buf->ll = n = utf8(rep, n, buf->buf, sizeof buf->buf);
     l_str(L, "reply", rep, n);
     return PR_OK;
 }
 
-short DrvEscape(const char *cha, const char *chars, int tim, t_bufr *buf, t_esc *esc)
+/* The command's first ll characters (all when ll < 0) go to the device in code page 1252. */
+static short escape_call(const char *fn, const char *cha, const char *text, int ll, int tim, t_bufr *buf, t_esc *esc)
 {
     Line L;
-    int len = chars ? (int)strlen(chars) : 0;
-    l_begin(&L, "DrvEscape");
-    l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, len), l_int(&L, "tim", tim);
+    int len;
+    char *chars = ansi(text, ll, &len);
+    short rc;
+    l_begin(&L, fn);
+    l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, len);
+    if (ll >= 0)
+        l_int(&L, "ll", ll);
+    l_int(&L, "tim", tim);
     if (esc)
         l_int(&L, "fcha", esc->fcha), l_int(&L, "lcha", esc->lcha), l_int(&L, "ncha", esc->ncha), l_int(&L, "esctim", esc->tim);
-    CHECK(cha);
-    return l_end(&L, escape(&L, chars, len, buf, esc));
+    rc = pre(&L, cha);
+    rc = l_end(&L, rc ? rc : escape(&L, chars, len, buf, esc));
+    free(chars);
+    return rc;
+}
+
+short DrvEscape(const char *cha, const char *chars, int tim, t_bufr *buf, t_esc *esc)
+{
+    return escape_call("DrvEscape", cha, chars, -1, tim, buf, esc);
 }
 
 short DrvEscapeEx(const char *cha, const char *chars, int ll, int tim, t_bufr *buf, t_esc *esc)
 {
-    Line L;
-    l_begin(&L, "DrvEscapeEx");
-    if (!chars || ll < 0)
-        ll = 0;
-    l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, ll), l_int(&L, "ll", ll), l_int(&L, "tim", tim);
-    if (esc)
-        l_int(&L, "fcha", esc->fcha), l_int(&L, "lcha", esc->lcha), l_int(&L, "ncha", esc->ncha), l_int(&L, "esctim", esc->tim);
-    CHECK(cha);
-    return l_end(&L, escape(&L, chars, ll, buf, esc));
+    return escape_call("DrvEscapeEx", cha, chars, chars && ll > 0 ? ll : 0, tim, buf, esc);
 }
 
 /* ---- printer ---- */
@@ -840,23 +903,25 @@ short PrtOutput(const char *cha, int out)
     return l_end(&L, PR_OK);
 }
 
-short PrtWrite(const char *cha, const char *str, int ll)
+short PrtWrite(const char *cha, const char *text, int ll)
 {
     Line L;
-    int n = str ? (int)strlen(str) : 0, i;
-    if (ll >= 0 && ll < n)
-        n = ll;
+    int n, i;
+    char *str = ansi(text, ll, &n);
+    short rc;
     l_begin(&L, "PrtWrite");
     l_str(&L, "cha", cha, -1), l_str(&L, "str", str, n), l_int(&L, "ll", ll);
-    CHECK(cha);
-    take_doc();
-    for (i = 0; i < n; i++) {
-        if (str[i] == '\n')
-            S.counter[C_LINE_FEEDS]++;
-        else if ((unsigned char)str[i] >= 32)
-            S.counter[C_CHARS_FULL]++, S.counter[C_CHARS_PART]++;
+    if (!(rc = pre(&L, cha))) {
+        take_doc();
+        for (i = 0; i < n; i++) {
+            if (str[i] == '\n')
+                S.counter[C_LINE_FEEDS]++;
+            else if ((unsigned char)str[i] >= 32)
+                S.counter[C_CHARS_FULL]++, S.counter[C_CHARS_PART]++;
+        }
     }
-    return l_end(&L, PR_OK);
+    free(str);
+    return l_end(&L, rc);
 }
 
 /* The status: document, ADF and sorter as the device holds them. */
@@ -983,49 +1048,54 @@ short MagnSetH(const char *cha, t_hor *mh)
     return l_end(&L, PR_OK);
 }
 
-short MagnWrite(const char *cha, const char *str, short ll)
+short MagnWrite(const char *cha, const char *text, short ll)
 {
     Line L;
-    int n = str ? (int)strlen(str) : 0;
-    if (ll >= 0 && ll < n)
-        n = ll;
+    int n;
+    char *str = ansi(text, ll, &n);
+    short rc;
     if (n > (int)sizeof S.stripe)
         n = sizeof S.stripe;
     l_begin(&L, "MagnWrite");
     l_str(&L, "cha", cha, -1), l_str(&L, "str", str, n), l_int(&L, "ll", ll);
-    CHECK(cha);
-    if (n == 0)
-        return l_end(&L, PR_BAD_PARAMETER);
-    take_doc();
-    memcpy(S.stripe, str, n);
-    S.stripe_len = n;
-    S.counter[S.magn_v ? C_MAGN_V : C_MAGN_H]++;
-    return l_end(&L, PR_OK);
+    if (!(rc = pre(&L, cha)) && !(rc = n == 0 ? PR_BAD_PARAMETER : 0)) {
+        take_doc();
+        memcpy(S.stripe, str, n);
+        S.stripe_len = n;
+        S.counter[S.magn_v ? C_MAGN_V : C_MAGN_H]++;
+    }
+    free(str);
+    return l_end(&L, rc);
 }
 
-/* Copies what was read into the caller's buffer of ll->ll characters; ll->ll becomes the count. */
+/* Copies what was read (code page 1252) as UTF-8 into the caller's buffer of ll->ll bytes;
+   ll->ll becomes the count of characters. */
 static short give_text(Line *L, const char *text, int n, char *str, t_readm *ll)
 {
     int room = ll && ll->ll > 0 ? ll->ll : 0;
     if (n > room)
         n = room;
-    if (str) {
-        memcpy(str, text, n);
-        if (n < room)
-            str[n] = 0;
-    }
+    if (str)
+        n = utf8(text, n, str, room);
     if (ll)
         ll->ll = (short)n;
     l_str(L, "read", text, n);
     return PR_OK;
 }
 
+/* A stripe not written here is the document's own: PR2W32_DOC_STRIPE, when set. */
 short MagnRead(const char *cha, char *str, t_readm *ll)
 {
     Line L;
+    const char *doc = getenv("PR2W32_DOC_STRIPE");
     l_begin(&L, "MagnRead");
     l_str(&L, "cha", cha, -1), l_int(&L, "ll", ll ? ll->ll : 0);
     CHECK(cha);
+    if (S.stripe_len == 0 && doc) {
+        char *t = ansi(doc, sizeof S.stripe, &S.stripe_len);
+        memcpy(S.stripe, t, S.stripe_len);
+        free(t);
+    }
     if (S.stripe_len == 0) {
         if (ll)
             ll->ll = 0;
@@ -1085,16 +1155,18 @@ short BarSetWr(const char *cha, t_setwr *b)
     return l_end(&L, PR_OK);
 }
 
-short BarWrite(const char *cha, const char *dat)
+short BarWrite(const char *cha, const char *text)
 {
     Line L;
+    int n;
+    char *dat = ansi(text, -1, &n);
+    short rc;
     l_begin(&L, "BarWrite");
-    l_str(&L, "cha", cha, -1), l_str(&L, "dat", dat, -1);
-    CHECK(cha);
-    if (!dat || !*dat)
-        return l_end(&L, PR_BAD_PARAMETER);
-    take_doc();
-    return l_end(&L, PR_OK);
+    l_str(&L, "cha", cha, -1), l_str(&L, "dat", text ? dat : NULL, n);
+    if (!(rc = pre(&L, cha)) && !(rc = n == 0 ? PR_BAD_PARAMETER : 0))
+        take_doc();
+    free(dat);
+    return l_end(&L, rc);
 }
 
 /* ---- maintenance ---- */

@@ -23,6 +23,7 @@ Public Class PR2BenchTests
 		Next
 		Stub_SetFail("*", 0)
 		Environment.SetEnvironmentVariable("PR2W32_LOG", Nothing)
+		Environment.SetEnvironmentVariable("PR2W32_DOC_STRIPE", Nothing)
 	End Sub
 
 	' Opens the dialog with its button on the bench's start form (the dialog's Load fills the defaults).
@@ -100,6 +101,16 @@ Public Class PR2BenchTests
 		Dim n As Integer = CInt(Bx(f, "llr").Text)
 		Xunit.Assert.True(n > 0)
 		Xunit.Assert.Equal(Bx(f, "buff").Text.Substring(0, n).Trim(), Bx(f, "buff").Text.Trim())
+	End Sub
+
+	<Xunit.Fact> Public Sub MagnRead_OK_ShowsTheStripeOfTheDocument()
+		Environment.SetEnvironmentVariable("PR2W32_DOC_STRIPE", "0123456789")
+		OpenChannel("USB01")
+		Dim f As Object = Dialog("m_readm")
+		Click(f)
+		Xunit.Assert.Equal("0  PR_OK", Bx(f, "rc1").Text)
+		Xunit.Assert.Equal("10", Bx(f, "llr").Text)
+		Xunit.Assert.Equal("0123456789", Bx(f, "buff").Text)
 	End Sub
 
 	<Xunit.Fact> Public Sub BarSetWr_OK_SendsTheBoxValues()

@@ -429,6 +429,19 @@ Public Class PR2DemoTests
     End Sub
 
     <Fact>
+    Public Sub Micr_DataReadWritesTheVectorBytesToTheMasFile()
+        File.AppendAllText(Path.Combine(Tmp, "PR2Demo.INI"), "[MICR_READ]" & vbCrLf & "DATA_READ=Y" & vbCrLf)
+        Detect()
+        SelectMode("MICR_REC")
+        Handler("cmdProcess_Click", Member("cmdProcess"))
+        ' The vector's bytes of 0x80 and above come through as their code page 1252 characters.
+        Dim values = File.ReadAllLines(Directory.GetFiles(Tmp, "*.mas").Single()).Select(Function(l) CInt(l)).ToArray()
+        Assert.Equal(6800, values.Length)
+        Assert.DoesNotContain(0, values)
+        Assert.Contains(values, Function(v) v >= 128)
+    End Sub
+
+    <Fact>
     Public Sub Magnetic_WrittenStripeIsReadBackIntoTheResultFile()
         Detect()
         SelectMode("MAG_REC")
