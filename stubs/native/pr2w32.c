@@ -1180,21 +1180,23 @@ short MntReadID(const char *cha, char *factoryId, char *deviceId)
     if (factoryId)
         snprintf(factoryId, 13, "%s", "PR2F00000001");
     if (deviceId)
-        snprintf(deviceId, 13, "%s", S.device_id);
+        utf8(S.device_id, (int)strlen(S.device_id), deviceId, 13);
     l_str(&L, "factory", "PR2F00000001", -1), l_str(&L, "device", S.device_id, -1);
     return l_end(&L, PR_OK);
 }
 
-short MntWriteID(const char *cha, const char *deviceId)
+short MntWriteID(const char *cha, const char *text)
 {
     Line L;
+    int n;
+    char *deviceId = ansi(text, -1, &n);
+    short rc;
     l_begin(&L, "MntWriteID");
-    l_str(&L, "cha", cha, -1), l_str(&L, "device", deviceId, -1);
-    CHECK(cha);
-    if (!deviceId || !*deviceId || strlen(deviceId) > 12)
-        return l_end(&L, PR_BAD_PARAMETER);
-    snprintf(S.device_id, sizeof S.device_id, "%s", deviceId);
-    return l_end(&L, PR_OK);
+    l_str(&L, "cha", cha, -1), l_str(&L, "device", text ? deviceId : NULL, n);
+    if (!(rc = pre(&L, cha)) && !(rc = n == 0 || n > 12 ? PR_BAD_PARAMETER : 0))
+        snprintf(S.device_id, sizeof S.device_id, "%s", deviceId);
+    free(deviceId);
+    return l_end(&L, rc);
 }
 
 short MntReadCounter(const char *cha, short index, int *value, short reserved)
