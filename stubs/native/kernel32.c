@@ -1,6 +1,7 @@
 /*
  * Stand-in for the Windows kernel32.dll, with the entry points the suite calls:
- * INI files (GetPrivateProfile*A, WritePrivateProfileStringA) really read and written;
+ * INI files (GetPrivateProfile*A, WritePrivateProfileStringA) really read and written, their
+ * values in code page 1252 as on Windows (Mono's UTF-8 turned into it and back, counts in characters);
  * Sleep; Global* memory below 2 GB so that a 32-bit Integer can hold its address;
  * CreateFileA/ReadFile/WriteFile/WriteFileEx/FlushFileBuffers/CloseHandle on a small handle
  * table; the language library (a plain text file, one NAME=value a line, "\n" = CR LF) served
@@ -284,8 +285,9 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def, 
         ini_key(&f, i, name, sizeof name, val, sizeof val);
         res = val;
     } else {
-        char *e;
-        snprintf(val, sizeof val, "%s", def ? def : "");
+        char *e, *d = ansi(def, -1, &r);
+        snprintf(val, sizeof val, "%s", d ? d : "");
+        free(d);
         e = val + strlen(val);
         while (e > val && e[-1] == ' ')
             *--e = 0;
@@ -293,11 +295,9 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def, 
         if (!err)
             err = ERROR_FILE_NOT_FOUND;
     }
-    r = (int)strlen(res);
-    if (r > size - 1)
-        r = size - 1;
-    memcpy(buf, res, r);
-    buf[r] = 0;
+    /* The value, code page 1252 in the file, goes back in UTF-8; the count is in characters. */
+    buf[size - 1] = 0;
+    r = utf8(res, (int)strlen(res), buf, size - 1);
     ini_free(&f);
     if (err)
         errno = err;
@@ -349,7 +349,10 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *str
         }
     } else {
         i = h < 0 ? -1 : ini_find_key(&f, h, key);
-        snprintf(line, sizeof line, "%s=%s", key, str ? str : "");
+        int n;
+        char *v = ansi(str, -1, &n);   /* the file holds code page 1252, as on Windows */
+        snprintf(line, sizeof line, "%s=%s", key, v ? v : "");
+        free(v);
         if (!str) {
             if (i >= 0)
                 ini_del(&f, i);
