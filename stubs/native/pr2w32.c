@@ -4,13 +4,16 @@
  * port names the programs use (COMn, LPTn, USBnn, "IP_<address>,<port>"; no port is touched).
  * Every call is journaled with its arguments, one line each, to the file named by PR2W32_LOG
  * (default pr2w32.log in the current folder), so what a job printed, wrote to a stripe or asked of
- * the scanner can be read back. A stripe written is read back; MICR reads answer an E13B or CMC7
+ * the scanner can be read back. Text is taken and handed back as Windows passes it, in code page
+ * 1252 (Mono's UTF-8 turned into it and back). A stripe written is read back, a document's own
+ * stripe is PR2W32_DOC_STRIPE (none when unset); MICR reads answer an E13B or CMC7
  * code line of the document; counters count the work done and reset to zero; the device ID
  * written is read back. Scans render a plain picture of the asked size (paper tint, a frame,
  * rows of text-like bars) and write it as BMP, JPEG or PDF to the names given, or hand it over in
  * memory below 2 GB (the handle is the address, so a 32-bit Integer holds it).
  * The document: PR2W32_DOC_MM="width,height,left" in mm (default 180,100,10). The device:
- * PR2W32_TYPE (default 7) and PR2W32_OPTIONS (default 0xC5: magnetic, ADF, scanner, MICR).
+ * PR2W32_TYPE (default 7), PR2W32_OPTIONS (default 0xC5: magnetic, ADF, scanner, MICR), and the
+ * device kinds PR2W32_PRY (default 5) and PR2W32_STRIP (default 3) that DrvOpen answers.
  * The ADF feeder holds 3 sheets at start: while the ADF is on, PrtTestDoc answers 4 (waiting in
  * the ADF) while sheets remain, and each eject takes one (feeding the next takes a second).
  * For tests: Stub_SetFail(func, rc) makes the later calls of func return rc (0 clears, "*" is
@@ -42,19 +45,12 @@ typedef struct { unsigned char doc, cpi; short qua, lpi, line, step, mar, inp, o
 typedef struct { unsigned char EjectType, AcquisitionType, CisFrontType, CisRearType, ResolutionType; } t_scset;
 typedef struct { unsigned char EjectType, AcquisitionType, CisFrontType, CisRearType, ResolutionType, ColorOrder; } t_scset_PLUS;
 typedef struct { unsigned char Version, EjectType, AcquisitionType, CisType, ResolutionType; } t_scset_PLUS_EX;
-typedef struct { unsigned char mode, oper; } t_panel;
-typedef struct { unsigned char ty; int ll; unsigned char sp; } t_graf;
-typedef struct { unsigned char old; int ali; void *byt; } t_down;
-typedef struct { int len, wid; } t_read;
-typedef struct { char a[8], b[8], c[8]; } t_fw;
 typedef struct { unsigned char ret, den; } t_vert;
 typedef struct { unsigned char ty, di, du, re, eos; short wi; } t_hor;
 typedef struct { short ll; } t_readm;
 typedef struct { unsigned char re, fo, sd, aut; } t_setmi;
 typedef struct { unsigned char ty, he, wi, ba; } t_setwr;
-typedef struct { int sx, sy, ex, ey; char name[80]; } t_wiw;
 typedef struct { int sx, sy, ex, ey; char nameF[512], nameR[512]; } t_wiwFR;
-typedef struct { int sc, lu, so; t_wiw fin; } t_rdsca;
 typedef struct { int scF, luF, soF, scR, luR, soR, Mode; t_wiwFR fin; } t_rdscaFR;
 typedef struct { char nameF[512], nameR[512]; } t_rdscaFR_BmpName_PLUS;
 typedef struct {
@@ -95,7 +91,7 @@ typedef struct {
 #if defined(__x86_64__)
 _Static_assert(sizeof(t_bufr) == 2104 && sizeof(t_set) == 16 && sizeof(t_esc) == 12 && sizeof(t_hor) == 8, "layout");
 _Static_assert(sizeof(t_rdscaFR) == 1068 && sizeof(t_rdscaFR_PLUS) == 68 && sizeof(t_rdscaFR_FULL) == 1080, "layout");
-_Static_assert(sizeof(t_rdscaFR_FULL_PLUS) == 1096 && sizeof(t_rdsca) == 108 && sizeof(t_scamem) == 36, "layout");
+_Static_assert(sizeof(t_rdscaFR_FULL_PLUS) == 1096 && sizeof(t_scamem) == 36, "layout");
 _Static_assert(sizeof(t_scamemFR) == 60 && sizeof(T_open) == 6 && sizeof(T_open_out) == 32, "layout");
 _Static_assert(sizeof(t_rdscaFR_PLUS_EX) == 3184 && sizeof(t_rdscaFR_FULL_PLUS_EX) == 3176, "layout");
 #endif
@@ -569,7 +565,7 @@ static void l_win(Line *L, int sx, int sy, int ex, int ey)
 
 static short open_port(Line *L, const char *cha, T_open *ope, T_open_out *out)
 {
-    const char *t = getenv("PR2W32_TYPE"), *o = getenv("PR2W32_OPTIONS");
+    const char *t = getenv("PR2W32_TYPE"), *o = getenv("PR2W32_OPTIONS"), *pry = getenv("PR2W32_PRY"), *st = getenv("PR2W32_STRIP");
     short f;
     l_str(L, "cha", cha, -1);
     if (ope) {
@@ -582,7 +578,7 @@ static short open_port(Line *L, const char *cha, T_open *ope, T_open_out *out)
         return l_end(L, PR_BAD_PARAMETER);
     if (out) {
         out->typ = t ? atoi(t) : 7, out->dev = 1, out->optp = o ? (int)strtol(o, NULL, 0) : 0xC5;
-        out->opts = 0, out->cheq = 0, out->pry = 5, out->strip = 3, out->align = 2;
+        out->opts = 0, out->cheq = 0, out->pry = pry ? atoi(pry) : 5, out->strip = st ? atoi(st) : 3, out->align = 2;
     }
     if (port_find(cha) < 0 && S.nopen < 16)
         snprintf(S.open[S.nopen++], sizeof S.open[0], "%s", cha);
@@ -699,39 +695,40 @@ static short escape(Line *L, const char *cmd, int len, t_bufr *buf, t_esc *esc)
         return PR_RXTIMEOUT;
     if (want > 0 && n > want)
         n = want;
-    if (buf) {
-        memcpy(buf->buf, rep, n);
-        if (n < (int)sizeof buf->buf)
-            buf->buf[n] = 0;
-        buf->ll = n;
-    }
+    if (buf)
+        buf->ll = n = utf8(rep, n, buf->buf, sizeof buf->buf);
     l_str(L, "reply", rep, n);
     return PR_OK;
 }
 
-short DrvEscape(const char *cha, const char *chars, int tim, t_bufr *buf, t_esc *esc)
+/* The command's first ll characters (all when ll < 0) go to the device in code page 1252. */
+static short escape_call(const char *fn, const char *cha, const char *text, int ll, int tim, t_bufr *buf, t_esc *esc)
 {
     Line L;
-    int len = chars ? (int)strlen(chars) : 0;
-    l_begin(&L, "DrvEscape");
-    l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, len), l_int(&L, "tim", tim);
+    int len;
+    char *chars = ansi(text, ll, &len);
+    short rc;
+    l_begin(&L, fn);
+    l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, len);
+    if (ll >= 0)
+        l_int(&L, "ll", ll);
+    l_int(&L, "tim", tim);
     if (esc)
         l_int(&L, "fcha", esc->fcha), l_int(&L, "lcha", esc->lcha), l_int(&L, "ncha", esc->ncha), l_int(&L, "esctim", esc->tim);
-    CHECK(cha);
-    return l_end(&L, escape(&L, chars, len, buf, esc));
+    rc = pre(&L, cha);
+    rc = l_end(&L, rc ? rc : escape(&L, chars, len, buf, esc));
+    free(chars);
+    return rc;
+}
+
+short DrvEscape(const char *cha, const char *chars, int tim, t_bufr *buf, t_esc *esc)
+{
+    return escape_call("DrvEscape", cha, chars, -1, tim, buf, esc);
 }
 
 short DrvEscapeEx(const char *cha, const char *chars, int ll, int tim, t_bufr *buf, t_esc *esc)
 {
-    Line L;
-    l_begin(&L, "DrvEscapeEx");
-    if (!chars || ll < 0)
-        ll = 0;
-    l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, ll), l_int(&L, "ll", ll), l_int(&L, "tim", tim);
-    if (esc)
-        l_int(&L, "fcha", esc->fcha), l_int(&L, "lcha", esc->lcha), l_int(&L, "ncha", esc->ncha), l_int(&L, "esctim", esc->tim);
-    CHECK(cha);
-    return l_end(&L, escape(&L, chars, ll, buf, esc));
+    return escape_call("DrvEscapeEx", cha, chars, chars && ll > 0 ? ll : 0, tim, buf, esc);
 }
 
 /* ---- printer ---- */
@@ -780,7 +777,6 @@ SETTER1(PrtCPI, unsigned char, cpi)
 SETTER1(PrtQuality, short, quality)
 SETTER1(PrtLPI, short, lpi)
 SETTER1(PrtPrintMacro, short, macro_id)
-SETTER1(PrtEscJ, int, escj)
 SETTER2(PrtSetAttrib, int, att, int, set)
 SETTER2(PrtPosMetricV, unsigned char, ty, short, num)
 SETTER2(PrtPosMetricH, unsigned char, ty, short, num)
@@ -847,79 +843,25 @@ short PrtOutput(const char *cha, int out)
     return l_end(&L, PR_OK);
 }
 
-short PrtWrite(const char *cha, const char *str, int ll)
+short PrtWrite(const char *cha, const char *text, int ll)
 {
     Line L;
-    int n = str ? (int)strlen(str) : 0, i;
-    if (ll >= 0 && ll < n)
-        n = ll;
+    int n, i;
+    char *str = ansi(text, ll, &n);
+    short rc;
     l_begin(&L, "PrtWrite");
     l_str(&L, "cha", cha, -1), l_str(&L, "str", str, n), l_int(&L, "ll", ll);
-    CHECK(cha);
-    take_doc();
-    for (i = 0; i < n; i++) {
-        if (str[i] == '\n')
-            S.counter[C_LINE_FEEDS]++;
-        else if ((unsigned char)str[i] >= 32)
-            S.counter[C_CHARS_FULL]++, S.counter[C_CHARS_PART]++;
+    if (!(rc = pre(&L, cha))) {
+        take_doc();
+        for (i = 0; i < n; i++) {
+            if (str[i] == '\n')
+                S.counter[C_LINE_FEEDS]++;
+            else if ((unsigned char)str[i] >= 32)
+                S.counter[C_CHARS_FULL]++, S.counter[C_CHARS_PART]++;
+        }
     }
-    return l_end(&L, PR_OK);
-}
-
-short PrtWriteBmp(const char *cha, const char *name)
-{
-    Line L;
-    char path[PATH_MAX];
-    l_begin(&L, "PrtWriteBmp");
-    l_str(&L, "cha", cha, -1), l_str(&L, "str", name, -1);
-    CHECK(cha);
-    win_path(name, path);
-    if (access(path, R_OK) != 0)
-        return l_end(&L, PR_BAD_PARAMETER);
-    take_doc();
-    return l_end(&L, PR_OK);
-}
-
-short PrtPanel(const char *cha, t_panel *pan)
-{
-    Line L;
-    l_begin(&L, "PrtPanel");
-    l_str(&L, "cha", cha, -1);
-    if (pan)
-        l_int(&L, "mode", pan->mode), l_int(&L, "oper", pan->oper);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
-short PrtGraph(const char *cha, t_graf *g)
-{
-    Line L;
-    l_begin(&L, "PrtGraph");
-    l_str(&L, "cha", cha, -1);
-    if (g)
-        l_int(&L, "ty", g->ty), l_int(&L, "ll", g->ll), l_int(&L, "sp", g->sp);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
-short PrtClearbim(const char *cha)
-{
-    Line L;
-    l_begin(&L, "PrtClearbim");
-    l_str(&L, "cha", cha, -1);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
-short PrtDownload(const char *cha, t_down *par)
-{
-    Line L;
-    l_begin(&L, "PrtDownload");
-    l_str(&L, "cha", cha, -1);
-    if (par)
-        l_int(&L, "old", par->old), l_int(&L, "ali", par->ali);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
+    free(str);
+    return l_end(&L, rc);
 }
 
 /* The status: document, ADF and sorter as the device holds them. */
@@ -938,34 +880,6 @@ short PrtGetstatus(const char *cha, t_bufr *buf)
         buf->ll = n;
     }
     l_str(&L, "status", s, n);
-    return l_end(&L, PR_OK);
-}
-
-short PrtRead(const char *cha, t_read *size)
-{
-    Line L;
-    double w, h, left;
-    l_begin(&L, "PrtRead");
-    l_str(&L, "cha", cha, -1);
-    CHECK(cha);
-    doc_mm(&w, &h, &left);
-    if (size)
-        size->len = steps(h), size->wid = steps(w);
-    l_int(&L, "len", steps(h)), l_int(&L, "wid", steps(w));
-    return l_end(&L, PR_OK);
-}
-
-short PrtGetRelease(const char *cha, t_fw *fw)
-{
-    Line L;
-    l_begin(&L, "PrtGetRelease");
-    l_str(&L, "cha", cha, -1);
-    CHECK(cha);
-    if (fw) {
-        memcpy(fw->a, "PR2 1.00", 8);
-        memcpy(fw->b, "BOOT1.00", 8);
-        memcpy(fw->c, "SCAN1.00", 8);
-    }
     return l_end(&L, PR_OK);
 }
 
@@ -1074,49 +988,54 @@ short MagnSetH(const char *cha, t_hor *mh)
     return l_end(&L, PR_OK);
 }
 
-short MagnWrite(const char *cha, const char *str, short ll)
+short MagnWrite(const char *cha, const char *text, short ll)
 {
     Line L;
-    int n = str ? (int)strlen(str) : 0;
-    if (ll >= 0 && ll < n)
-        n = ll;
+    int n;
+    char *str = ansi(text, ll, &n);
+    short rc;
     if (n > (int)sizeof S.stripe)
         n = sizeof S.stripe;
     l_begin(&L, "MagnWrite");
     l_str(&L, "cha", cha, -1), l_str(&L, "str", str, n), l_int(&L, "ll", ll);
-    CHECK(cha);
-    if (n == 0)
-        return l_end(&L, PR_BAD_PARAMETER);
-    take_doc();
-    memcpy(S.stripe, str, n);
-    S.stripe_len = n;
-    S.counter[S.magn_v ? C_MAGN_V : C_MAGN_H]++;
-    return l_end(&L, PR_OK);
+    if (!(rc = pre(&L, cha)) && !(rc = n == 0 ? PR_BAD_PARAMETER : 0)) {
+        take_doc();
+        memcpy(S.stripe, str, n);
+        S.stripe_len = n;
+        S.counter[S.magn_v ? C_MAGN_V : C_MAGN_H]++;
+    }
+    free(str);
+    return l_end(&L, rc);
 }
 
-/* Copies what was read into the caller's buffer of ll->ll characters; ll->ll becomes the count. */
+/* Copies what was read (code page 1252) as UTF-8 into the caller's buffer of ll->ll bytes;
+   ll->ll becomes the count of characters. */
 static short give_text(Line *L, const char *text, int n, char *str, t_readm *ll)
 {
     int room = ll && ll->ll > 0 ? ll->ll : 0;
     if (n > room)
         n = room;
-    if (str) {
-        memcpy(str, text, n);
-        if (n < room)
-            str[n] = 0;
-    }
+    if (str)
+        n = utf8(text, n, str, room);
     if (ll)
         ll->ll = (short)n;
     l_str(L, "read", text, n);
     return PR_OK;
 }
 
+/* A stripe not written here is the document's own: PR2W32_DOC_STRIPE, when set. */
 short MagnRead(const char *cha, char *str, t_readm *ll)
 {
     Line L;
+    const char *doc = getenv("PR2W32_DOC_STRIPE");
     l_begin(&L, "MagnRead");
     l_str(&L, "cha", cha, -1), l_int(&L, "ll", ll ? ll->ll : 0);
     CHECK(cha);
+    if (S.stripe_len == 0 && doc) {
+        char *t = ansi(doc, sizeof S.stripe, &S.stripe_len);
+        memcpy(S.stripe, t, S.stripe_len);
+        free(t);
+    }
     if (S.stripe_len == 0) {
         if (ll)
             ll->ll = 0;
@@ -1176,16 +1095,18 @@ short BarSetWr(const char *cha, t_setwr *b)
     return l_end(&L, PR_OK);
 }
 
-short BarWrite(const char *cha, const char *dat)
+short BarWrite(const char *cha, const char *text)
 {
     Line L;
+    int n;
+    char *dat = ansi(text, -1, &n);
+    short rc;
     l_begin(&L, "BarWrite");
-    l_str(&L, "cha", cha, -1), l_str(&L, "dat", dat, -1);
-    CHECK(cha);
-    if (!dat || !*dat)
-        return l_end(&L, PR_BAD_PARAMETER);
-    take_doc();
-    return l_end(&L, PR_OK);
+    l_str(&L, "cha", cha, -1), l_str(&L, "dat", text ? dat : NULL, n);
+    if (!(rc = pre(&L, cha)) && !(rc = n == 0 ? PR_BAD_PARAMETER : 0))
+        take_doc();
+    free(dat);
+    return l_end(&L, rc);
 }
 
 /* ---- maintenance ---- */
@@ -1199,21 +1120,23 @@ short MntReadID(const char *cha, char *factoryId, char *deviceId)
     if (factoryId)
         snprintf(factoryId, 13, "%s", "PR2F00000001");
     if (deviceId)
-        snprintf(deviceId, 13, "%s", S.device_id);
+        utf8(S.device_id, (int)strlen(S.device_id), deviceId, 13);
     l_str(&L, "factory", "PR2F00000001", -1), l_str(&L, "device", S.device_id, -1);
     return l_end(&L, PR_OK);
 }
 
-short MntWriteID(const char *cha, const char *deviceId)
+short MntWriteID(const char *cha, const char *text)
 {
     Line L;
+    int n;
+    char *deviceId = ansi(text, -1, &n);
+    short rc;
     l_begin(&L, "MntWriteID");
-    l_str(&L, "cha", cha, -1), l_str(&L, "device", deviceId, -1);
-    CHECK(cha);
-    if (!deviceId || !*deviceId || strlen(deviceId) > 12)
-        return l_end(&L, PR_BAD_PARAMETER);
-    snprintf(S.device_id, sizeof S.device_id, "%s", deviceId);
-    return l_end(&L, PR_OK);
+    l_str(&L, "cha", cha, -1), l_str(&L, "device", text ? deviceId : NULL, n);
+    if (!(rc = pre(&L, cha)) && !(rc = n == 0 || n > 12 ? PR_BAD_PARAMETER : 0))
+        snprintf(S.device_id, sizeof S.device_id, "%s", deviceId);
+    free(deviceId);
+    return l_end(&L, rc);
 }
 
 short MntReadCounter(const char *cha, short index, int *value, short reserved)
@@ -1309,26 +1232,6 @@ short ScanSetJpegQuality_Plus(const char *cha, int quality)
 /* The sides a ScanMode asks for: 0 front, 1 rear, 2 both. */
 static int want_front(int mode) { return mode == 0 || mode == 2; }
 static int want_rear(int mode) { return mode == 1 || mode == 2; }
-
-short ScanRead(const char *cha, int wn, t_rdsca *rd, int fl)
-{
-    Line L;
-    short rc = PR_BAD_PARAMETER;
-    l_begin(&L, "ScanRead");
-    l_str(&L, "cha", cha, -1), l_int(&L, "wn", wn), l_int(&L, "fl", fl);
-    if (rd) {
-        l_int(&L, "sc", rd->sc), l_win(&L, rd->fin.sx, rd->fin.sy, rd->fin.ex, rd->fin.ey);
-        l_name(&L, "name", rd->fin.name, sizeof rd->fin.name);
-    }
-    CHECK(cha);
-    if (rd) {
-        Shot s = {rd->fin.ex - rd->fin.sx, rd->fin.ey - rd->fin.sy, bpp_of_sc(rd->sc), rd->so, 0, K_PLAIN};
-        rc = deliver(&s, fmt_by_name(rd->fin.name), dpi_of(S.res), 1, rd->fin.name, sizeof rd->fin.name, NULL, NULL);
-        if (!rc)
-            scan_end(fl);
-    }
-    return l_end(&L, rc);
-}
 
 short ScanReadFR(const char *cha, int wn, t_rdscaFR *rd, int fl)
 {
