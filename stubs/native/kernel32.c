@@ -10,7 +10,7 @@
  * lstrcpynA/lstrcpyA/lstrlenA, GetUserDefaultUILanguage (PR2_UILANG overrides 0x0409),
  * GetVersionExA, GetCurrentProcess.
  * Windows paths: '\' becomes '/', names are matched without regard to case, and a path rooted
- * at a drive ("C:\..." or "\...") lies under the folder named by WIN32_DRIVE (default "/").
+ * at a drive ("C:\..." or "\...") lies under the folder named by WIN32_DRIVE (default the home folder).
  * The last error is handed back through errno, where Mono picks it up for Err.LastDllError.
  * CreateProcessA is journaled to the file named by WIN32_LOG.
  */
