@@ -1,8 +1,10 @@
 /*
  * Stand-in for the Windows user32.dll, with the entry points the suite calls. Windows are the
  * X windows of the display (libX11 is opened at run time; without a display the window calls
- * find nothing): GetCursorPos, WindowFromPoint, GetForegroundWindow, EnumThreadWindows (the
- * top-level windows whose _NET_WM_PID is the thread's process), GetMessagePos, GetMessageTime,
+ * find nothing; X errors of its own requests, such as a window gone meanwhile, are not reported):
+ * GetCursorPos, WindowFromPoint, GetForegroundWindow (without a window manager giving the focus,
+ * the topmost window shown), EnumThreadWindows (the top-level windows whose X client is the
+ * thread's process, through the X-Resource extension, libXRes), GetMessagePos, GetMessageTime,
  * IsWindowEnabled, LoadCursorFromFileA (a .cur/.ico file made into an X cursor).
  * SetPropA/GetPropA/RemovePropA keep a real property table by window and name; the clipboard
  * calls keep an in-process clipboard of handles. SendMessageA reaches no window and returns 0.
@@ -42,6 +44,29 @@ typedef struct {
     unsigned short red, green, blue;
     char flags, pad;
 } XColor;
+typedef struct {
+    int x, y, width, height, border_width, depth;
+    void *visual;
+    XID root;
+    int class, bit_gravity, win_gravity, backing_store;
+    unsigned long backing_planes, backing_pixel;
+    int save_under;
+    XID colormap;
+    int map_installed, map_state;
+    long all_event_masks, your_event_mask, do_not_propagate_mask;
+    int override_redirect;
+    void *screen;
+} XWindowAttributes;
+typedef struct {
+    XID client;
+    unsigned mask;
+} XResClientIdSpec;
+typedef struct {
+    XResClientIdSpec spec;
+    long length;
+    void *value;
+} XResClientIdValue;
+typedef int (*xerror_t)(void *, void *);
 
 static struct {
     void *dpy;
@@ -52,15 +77,25 @@ static struct {
     int (*TranslateCoordinates)(void *, XID, XID, int, int, int *, int *, XID *);
     int (*GetInputFocus)(void *, XID *, int *);
     int (*QueryTree)(void *, XID, XID *, XID *, XID **, unsigned *);
-    XID (*InternAtom)(void *, const char *, int);
-    int (*GetWindowProperty)(void *, XID, XID, long, long, int, XID, XID *, int *, unsigned long *,
-                             unsigned long *, unsigned char **);
     int (*Free)(void *);
     XID (*CreateBitmapFromData)(void *, XID, const char *, unsigned, unsigned);
     XID (*CreatePixmapCursor)(void *, XID, XID, XColor *, XColor *, unsigned, unsigned);
     int (*FreePixmap)(void *, XID);
     int (*Flush)(void *);
+    int (*GetWindowAttributes)(void *, XID, XWindowAttributes *);
+    xerror_t (*SetErrorHandler)(xerror_t);
+    int (*ResQueryClientIds)(void *, long, XResClientIdSpec *, long *, XResClientIdValue **);
+    int (*ResGetClientPid)(XResClientIdValue *);
+    void (*ResClientIdsDestroy)(long, XResClientIdValue *);
 } X;
+
+static xerror_t x_prev_error;
+
+/* Errors on this library's own display are dropped; those of other displays go on as before. */
+static int x_error(void *dpy, void *ev)
+{
+    return dpy == X.dpy || !x_prev_error ? 0 : x_prev_error(dpy, ev);
+}
 
 static int x_open(void)
 {
@@ -73,11 +108,16 @@ static int x_open(void)
         return 0;
 #define SYM(n) *(void **)&X.n = dlsym(lib, "X" #n)
     SYM(OpenDisplay); SYM(DefaultRootWindow); SYM(QueryPointer); SYM(TranslateCoordinates);
-    SYM(GetInputFocus); SYM(QueryTree); SYM(InternAtom); SYM(GetWindowProperty); SYM(Free);
+    SYM(GetInputFocus); SYM(QueryTree); SYM(Free);
     SYM(CreateBitmapFromData); SYM(CreatePixmapCursor); SYM(FreePixmap); SYM(Flush);
+    SYM(GetWindowAttributes); SYM(SetErrorHandler);
+    if ((lib = dlopen("libXRes.so.1", RTLD_NOW | RTLD_LOCAL))) {
+        SYM(ResQueryClientIds); SYM(ResGetClientPid); SYM(ResClientIdsDestroy);
+    }
 #undef SYM
     if (!X.OpenDisplay || !(X.dpy = X.OpenDisplay(NULL)))
         return 0;
+    x_prev_error = X.SetErrorHandler(x_error);
     X.root = X.DefaultRootWindow(X.dpy);
     return 1;
 }
@@ -113,14 +153,26 @@ int WindowFromPoint(int x, int y)
     return w == X.root ? 0 : (int)w;
 }
 
-/* The top-level window that holds the keyboard focus, or 0. */
+/* The top-level window that holds the keyboard focus; where none does (no window manager gives
+   it), the topmost one shown; or 0. */
 int GetForegroundWindow(void)
 {
     XID focus, root, parent, *kids;
+    XWindowAttributes wa;
     unsigned n;
     int revert;
-    if (!x_open() || !X.GetInputFocus(X.dpy, &focus, &revert) || focus <= 1 || focus == X.root)
+    if (!x_open() || !X.GetInputFocus(X.dpy, &focus, &revert) || focus == X.root)
         return 0;
+    if (focus <= 1) {
+        if (!X.QueryTree(X.dpy, X.root, &root, &parent, &kids, &n))
+            return 0;
+        while (n > 0 && !(X.GetWindowAttributes(X.dpy, kids[n - 1], &wa) && wa.map_state == 2 /* IsViewable */))
+            n--;
+        focus = n ? kids[n - 1] : 0;
+        if (kids)
+            X.Free(kids);
+        return (int)focus;
+    }
     while (X.QueryTree(X.dpy, focus, &root, &parent, &kids, &n)) {
         if (kids)
             X.Free(kids);
@@ -136,24 +188,25 @@ typedef int (*enumwnd_t)(intptr_t hwnd, int lparam);
 /* Top-level windows of a thread: here those of its process (the thread id is the process id). */
 int EnumThreadWindows(int tid, enumwnd_t fn, int lparam)
 {
-    XID root, parent, *kids = NULL, pid_atom, type;
+    XID root, parent, *kids = NULL;
+    XResClientIdSpec spec;
+    XResClientIdValue *ids;
+    long nids;
     unsigned n, i;
-    int found = 0, go = 1, fmt;
-    unsigned long count, after;
-    unsigned char *data;
-    if (!x_open() || !X.QueryTree(X.dpy, X.root, &root, &parent, &kids, &n))
+    int found = 0, go = 1;
+    if (!x_open() || !X.ResQueryClientIds || !X.QueryTree(X.dpy, X.root, &root, &parent, &kids, &n))
         return 0;
-    pid_atom = X.InternAtom(X.dpy, "_NET_WM_PID", 0);
     for (i = 0; i < n && go; i++) {
-        data = NULL;
-        if (X.GetWindowProperty(X.dpy, kids[i], pid_atom, 0, 1, 0, 0 /* AnyPropertyType */, &type, &fmt,
-                                &count, &after, &data) == 0 && data && count == 1 && fmt == 32 &&
-            *(long *)data == tid) {
+        spec.client = kids[i];
+        spec.mask = 2; /* XRES_CLIENT_ID_PID_MASK */
+        ids = NULL;
+        nids = 0;
+        if (X.ResQueryClientIds(X.dpy, 1, &spec, &nids, &ids) == 0 && nids > 0 && X.ResGetClientPid(&ids[0]) == tid) {
             found = 1;
             go = fn((intptr_t)kids[i], lparam);
         }
-        if (data)
-            X.Free(data);
+        if (ids)
+            X.ResClientIdsDestroy(nids, ids);
     }
     if (kids)
         X.Free(kids);

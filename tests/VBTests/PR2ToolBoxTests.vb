@@ -290,6 +290,25 @@ Public Class PR2ToolBoxTests
         Assert.True(Frm.tmrDevDetection.Enabled)
     End Sub
 
+    <Fact> Public Sub Launch_HidesWhileTheToolRunsAndShowsAgainAfter()
+        Dim ini As String = Path.Combine(Tmp, "PR2_ToolKit+/InstallToolkit.ini")
+        File.WriteAllText(ini, File.ReadAllText(ini).Replace(Tmp & "/demo", Path.Combine(ToolBoxDir, "..", "PR2Demo")))
+        Dim hidden As Boolean, waited As Stopwatch = Stopwatch.StartNew()
+        Dim watch As New Timer With {.Interval = 100}
+        ' The demo is ended once the toolbox has hidden behind its window (or after 30 s without).
+        AddHandler watch.Tick, Sub()
+                                   hidden = hidden OrElse Not Frm.Visible
+                                   If (hidden OrElse waited.ElapsedMilliseconds > 30000) AndAlso watch.Enabled Then
+                                       watch.Stop()
+                                       Process.GetProcessById(CInt(System.Text.RegularExpressions.Regex.Match(Journal("win32.log"), "pid (\d+)").Groups(1).Value)).Kill()
+                                   End If
+                               End Sub
+        watch.Start()
+        ClickIcon("DEMO")
+        Assert.True(hidden)
+        Assert.True(Frm.Visible)
+    End Sub
+
     <Fact> Public Sub Launch_ToolNotInstalledShowsError()
         ClickIcon("MAINT")
         Assert.Equal({"Error 2 creating process " & Tmp & "/rk\MAINT\PR2MaintTool.exe"}, Messages.ToArray())
