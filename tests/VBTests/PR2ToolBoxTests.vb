@@ -321,6 +321,13 @@ Public Class PR2ToolBoxTests
         Assert.DoesNotContain("CreateProcessA", Journal("win32.log"))
     End Sub
 
+    <Fact> Public Sub Manual_OpensTheShippedFile()
+        ToolBox.GetType("PR2ToolBox.PublicVar").GetField("MyPath").SetValue(Nothing, ToolBoxDir & "/")
+        ClickIcon("USER_MANUAL")
+        Assert.Empty(Messages)
+        Assert.Contains("ShellExecuteA open """ & ToolBoxDir & "/UserMan.pdf"" params", Journal("win32.log"))
+    End Sub
+
     <Fact> Public Sub DeviceDetection_FoundDeviceWithScannerEnablesScanToFile()
         Handler("tmrDevDetection_Tick")
         Assert.Equal("Device state: device detected", Frm.lblDevState.Text)
