@@ -42,7 +42,6 @@ extern char **environ;
 #define ERROR_NOT_ENOUGH_MEMORY 8
 #define ERROR_FILE_EXISTS 80
 #define ERROR_INVALID_PARAMETER 87
-#define ERROR_INSUFFICIENT_BUFFER 122
 #define ERROR_ALREADY_EXISTS 183
 #define ERROR_DIRECTORY 267
 #define ERROR_RESOURCE_TYPE_NOT_FOUND 1813
@@ -1027,11 +1026,13 @@ typedef struct {
     char szCSDVersion[128];
 } OSVERSIONINFOA;
 
-/* Windows XP SP3, the system the suite was written for */
+/* Windows XP SP3, the system the suite was written for. The marshaller hands over the whole
+   structure whatever its size field says (under Mono a Visual Basic Len() of it is not its
+   marshalled size); only the OSVERSIONINFOEXA size adds the extended fields. */
 int GetVersionExA(OSVERSIONINFOA *vi)
 {
-    if (!vi || (vi->dwOSVersionInfoSize != sizeof(OSVERSIONINFOA) && vi->dwOSVersionInfoSize != sizeof(OSVERSIONINFOA) + 8)) {
-        errno = ERROR_INSUFFICIENT_BUFFER;
+    if (!vi) {
+        errno = ERROR_INVALID_PARAMETER;
         return 0;
     }
     vi->dwMajorVersion = 5;
@@ -1040,7 +1041,7 @@ int GetVersionExA(OSVERSIONINFOA *vi)
     vi->dwPlatformId = 2; /* VER_PLATFORM_WIN32_NT */
     memset(vi->szCSDVersion, 0, sizeof vi->szCSDVersion);
     strcpy(vi->szCSDVersion, "Service Pack 3");
-    if (vi->dwOSVersionInfoSize > (int)sizeof(OSVERSIONINFOA)) {
+    if (vi->dwOSVersionInfoSize == (int)sizeof(OSVERSIONINFOA) + 8) {
         short *ex = (short *)(vi + 1);
         ex[0] = 3; /* wServicePackMajor */
         ex[1] = 0;

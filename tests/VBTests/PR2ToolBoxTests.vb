@@ -353,6 +353,8 @@ Public Class PR2ToolBoxTests
         Answers.Enqueue("cmdNo")
         Handler("cmdApply_Click")
         Assert.Equal(2, Messages.Count)
+        ' The key named is the one for XP, the system the stand-in reports.
+        Assert.Equal("Error while creating ""SYSTEM\CurrentControlSet\Services\Parport\Parameters\"" key!!", Messages(0))
         Assert.Equal("The new port settings take effect after a restart." & vbCrLf & "Restart the computer now?", Messages(1))
         Assert.Equal(CheckState.Unchecked, Field("chkECPPrevVal"))
         Assert.False(Field("UnloadReq"))
