@@ -6,7 +6,7 @@
  * table; the language library (a plain text file, one NAME=value a line, "\n" = CR LF) served
  * through LoadLibraryA/FindResourceA/LoadResource/LockResource/SizeofResource;
  * CreateProcessA starting a .exe of the suite under mono, WaitForSingleObject on it;
- * lstrcpynA/lstrcpyA/lstrlenA, GetUserDefaultUILanguage (PR2_UILANG overrides 0x0409),
+ * lstrcpynA, GetUserDefaultUILanguage (PR2_UILANG overrides 0x0409),
  * GetVersionExA, GetCurrentProcess.
  * Windows paths: '\' becomes '/', names are matched without regard to case, and a path rooted
  * at a drive ("C:\..." or "\...") lies under the folder named by WIN32_DRIVE (default "/").
@@ -303,11 +303,6 @@ int GetPrivateProfileStringA(const char *app, const char *key, const char *def, 
     return r;
 }
 
-int GetPrivateProfileSectionNamesA(char *buf, int size, const char *file)
-{
-    return GetPrivateProfileStringA(NULL, NULL, NULL, buf, size, file);
-}
-
 int GetPrivateProfileIntA(const char *app, const char *key, int def, const char *file)
 {
     char buf[64], *s = buf;
@@ -406,7 +401,7 @@ void Sleep(unsigned int ms)
 
 typedef struct {
     char *ptr;
-    size_t size, maplen;
+    size_t maplen;
     int locks;
 } gmem_t;
 static gmem_t *gmem;
@@ -431,7 +426,6 @@ void *GlobalAlloc(int flags, int size)
     }
     gmem = realloc(gmem, (ngmem + 1) * sizeof *gmem);
     gmem[ngmem].ptr = p;
-    gmem[ngmem].size = size;
     gmem[ngmem].maplen = maplen;
     gmem[ngmem].locks = 0;
     ngmem++;
@@ -467,12 +461,6 @@ void *GlobalFree(void *h)
     munmap(gmem[i].ptr, gmem[i].maplen);
     gmem[i] = gmem[--ngmem];
     return NULL;
-}
-
-size_t GlobalSize(void *h)
-{
-    int i = gmem_find(h);
-    return i < 0 ? 0 : gmem[i].size;
 }
 
 /* ---- handles: files and processes, small values; -1 is INVALID_HANDLE_VALUE ---- */
@@ -955,39 +943,6 @@ int SizeofResource(void *h, void *res)
     return i < 0 ? 0 : m->size[i];
 }
 
-typedef int (*enumtypes_t)(intptr_t, const char *, intptr_t);
-typedef int (*enumnames_t)(intptr_t, const char *, const char *, intptr_t);
-
-int EnumResourceTypesA(int h, int func, int lparam)
-{
-    module_t *m = module_get(h);
-    if (!m || !func) {
-        errno = ERROR_INVALID_HANDLE;
-        return 0;
-    }
-    if (m->count)
-        ((enumtypes_t)(intptr_t)func)(h, "CUSTOM", lparam);
-    return 1;
-}
-
-int EnumResourceNamesA(int h, int type, int func, int lparam)
-{
-    module_t *m = module_get(h);
-    int i;
-    if (!m || !func) {
-        errno = ERROR_INVALID_HANDLE;
-        return 0;
-    }
-    if (!is_custom((const char *)(intptr_t)type) || !m->count) {
-        errno = ERROR_RESOURCE_TYPE_NOT_FOUND;
-        return 0;
-    }
-    for (i = 0; i < m->count; i++)
-        if (!((enumnames_t)(intptr_t)func)(h, "CUSTOM", m->name[i], lparam))
-            break;
-    return 1;
-}
-
 /* ---- strings ---- */
 
 char *lstrcpynA(char *dst, const char *src, int n)
@@ -999,18 +954,6 @@ char *lstrcpynA(char *dst, const char *src, int n)
         dst[i] = src[i];
     dst[i] = 0;
     return dst;
-}
-
-/* the callers hold the source address in a 32-bit Integer */
-int lstrcpyA(char *dst, unsigned int src)
-{
-    strcpy(dst, (const char *)(uintptr_t)src);
-    return (int)(intptr_t)dst;
-}
-
-int lstrlenA(unsigned int s)
-{
-    return s ? (int)strlen((const char *)(uintptr_t)s) : 0;
 }
 
 /* ---- system information ---- */

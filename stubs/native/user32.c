@@ -6,8 +6,8 @@
  * the topmost window shown), EnumThreadWindows (the top-level windows whose X client is the
  * thread's process, through the X-Resource extension, libXRes), GetMessagePos, GetMessageTime,
  * IsWindowEnabled, LoadCursorFromFileA (a .cur/.ico file made into an X cursor).
- * SetPropA/GetPropA/RemovePropA keep a real property table by window and name; the clipboard
- * calls keep an in-process clipboard of handles. SendMessageA reaches no window and returns 0.
+ * SetPropA/GetPropA/RemovePropA keep a real property table by window and name. SendMessageA
+ * reaches no window and returns 0.
  * ExitWindowsEx never ends the session: it is journaled to the file named by WIN32_LOG and
  * reported as done.
  */
@@ -31,7 +31,6 @@
 #define ERROR_FILE_NOT_FOUND 2
 #define ERROR_NOT_FOUND 1168
 #define ERROR_INVALID_WINDOW_HANDLE 1400
-#define ERROR_CLIPBOARD_NOT_OPEN 1418
 
 #define JOURNAL_LIB "user32"
 #include "winpath.h"
@@ -406,80 +405,3 @@ int RemovePropA(int hwnd, const char *name)
 int SetProp(int hwnd, const char *name, int value) __attribute__((alias("SetPropA")));
 int GetProp(int hwnd, const char *name) __attribute__((alias("GetPropA")));
 int RemoveProp(int hwnd, const char *name) __attribute__((alias("RemovePropA")));
-
-/* ---- clipboard of this process ---- */
-
-static int clip_open, clip_owner, clip_n;
-static struct {
-    int format, data;
-} clip[32];
-
-int OpenClipboard(int hwnd)
-{
-    if (clip_open)
-        return 0;
-    clip_open = 1;
-    clip_owner = hwnd;
-    return 1;
-}
-
-int CloseClipboard(void)
-{
-    if (!clip_open) {
-        errno = ERROR_CLIPBOARD_NOT_OPEN;
-        return 0;
-    }
-    clip_open = 0;
-    return 1;
-}
-
-int EmptyClipboard(void)
-{
-    if (!clip_open) {
-        errno = ERROR_CLIPBOARD_NOT_OPEN;
-        return 0;
-    }
-    clip_n = 0;
-    return 1;
-}
-
-int SetClipboardData(int format, int data)
-{
-    int i;
-    if (!clip_open) {
-        errno = ERROR_CLIPBOARD_NOT_OPEN;
-        return 0;
-    }
-    for (i = 0; i < clip_n && clip[i].format != format; i++)
-        ;
-    if (i == clip_n) {
-        if (clip_n == 32)
-            return 0;
-        clip_n++;
-    }
-    clip[i].format = format;
-    clip[i].data = data;
-    return data;
-}
-
-int GetClipboardData(int format)
-{
-    int i;
-    if (!clip_open) {
-        errno = ERROR_CLIPBOARD_NOT_OPEN;
-        return 0;
-    }
-    for (i = 0; i < clip_n; i++)
-        if (clip[i].format == format)
-            return clip[i].data;
-    return 0;
-}
-
-int IsClipboardFormatAvailable(int format)
-{
-    int i;
-    for (i = 0; i < clip_n; i++)
-        if (clip[i].format == format)
-            return 1;
-    return 0;
-}
