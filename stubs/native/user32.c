@@ -160,9 +160,9 @@ int GetForegroundWindow(void)
     XWindowAttributes wa;
     unsigned n;
     int revert;
-    if (!x_open() || !X.GetInputFocus(X.dpy, &focus, &revert) || focus == X.root)
+    if (!x_open() || !X.GetInputFocus(X.dpy, &focus, &revert))
         return 0;
-    if (focus <= 1) {
+    if (focus <= 1 || focus == X.root) {
         if (!X.QueryTree(X.dpy, X.root, &root, &parent, &kids, &n))
             return 0;
         while (n > 0 && !(X.GetWindowAttributes(X.dpy, kids[n - 1], &wa) && wa.map_state == 2 /* IsViewable */))
