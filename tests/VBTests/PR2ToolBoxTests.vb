@@ -290,6 +290,25 @@ Public Class PR2ToolBoxTests
         Assert.True(Frm.tmrDevDetection.Enabled)
     End Sub
 
+    <Fact> Public Sub Launch_HidesWhileTheToolRunsAndShowsAgainAfter()
+        Dim ini As String = Path.Combine(Tmp, "PR2_ToolKit+/InstallToolkit.ini")
+        File.WriteAllText(ini, File.ReadAllText(ini).Replace(Tmp & "/demo", Path.Combine(ToolBoxDir, "..", "PR2Demo")))
+        Dim hidden As Boolean, waited As Stopwatch = Stopwatch.StartNew()
+        Dim watch As New Timer With {.Interval = 100}
+        ' The demo is ended once the toolbox has hidden behind its window (or after 30 s without).
+        AddHandler watch.Tick, Sub()
+                                   hidden = hidden OrElse Not Frm.Visible
+                                   If (hidden OrElse waited.ElapsedMilliseconds > 30000) AndAlso watch.Enabled Then
+                                       watch.Stop()
+                                       Process.GetProcessById(CInt(System.Text.RegularExpressions.Regex.Match(Journal("win32.log"), "pid (\d+)").Groups(1).Value)).Kill()
+                                   End If
+                               End Sub
+        watch.Start()
+        ClickIcon("DEMO")
+        Assert.True(hidden)
+        Assert.True(Frm.Visible)
+    End Sub
+
     <Fact> Public Sub Launch_ToolNotInstalledShowsError()
         ClickIcon("MAINT")
         Assert.Equal({"Error 2 creating process " & Tmp & "/rk\MAINT\PR2MaintTool.exe"}, Messages.ToArray())
@@ -300,6 +319,13 @@ Public Class PR2ToolBoxTests
         Assert.Equal({"File " & Tmp & "/PrgMan.pdf was not found."}, Messages.ToArray())
         Assert.Contains("ShellExecuteA open """ & Tmp & "/PrgMan.pdf"" -> 2", Journal("win32.log"))
         Assert.DoesNotContain("CreateProcessA", Journal("win32.log"))
+    End Sub
+
+    <Fact> Public Sub Manual_OpensTheShippedFile()
+        ToolBox.GetType("PR2ToolBox.PublicVar").GetField("MyPath").SetValue(Nothing, ToolBoxDir & "/")
+        ClickIcon("USER_MANUAL")
+        Assert.Empty(Messages)
+        Assert.Contains("ShellExecuteA open """ & ToolBoxDir & "/UserMan.pdf"" params", Journal("win32.log"))
     End Sub
 
     <Fact> Public Sub DeviceDetection_FoundDeviceWithScannerEnablesScanToFile()
@@ -327,6 +353,8 @@ Public Class PR2ToolBoxTests
         Answers.Enqueue("cmdNo")
         Handler("cmdApply_Click")
         Assert.Equal(2, Messages.Count)
+        ' The key named is the one for XP, the system the stand-in reports.
+        Assert.Equal("Error while creating ""SYSTEM\CurrentControlSet\Services\Parport\Parameters\"" key!!", Messages(0))
         Assert.Equal("The new port settings take effect after a restart." & vbCrLf & "Restart the computer now?", Messages(1))
         Assert.Equal(CheckState.Unchecked, Field("chkECPPrevVal"))
         Assert.False(Field("UnloadReq"))
