@@ -67,7 +67,7 @@ namespace CSTests
 
         // Answers the next file, folder or message dialog as a user would: the path typed in (with the
         // filter picked), then Open, Save or OK.
-        private static void Answer(string path, int filter = 0)
+        internal static void Answer(string path, int filter = 0)
         {
             Timer t = new Timer { Interval = 200 };
             int seen = 0;
@@ -109,6 +109,34 @@ namespace CSTests
         }
 
         private static bool ViewerOpen() => Application.OpenForms.OfType<PictureScanForm>().Any();
+
+        [Fact]
+        public void StartOpensOneSampleAtATime()
+        {
+            List<string> open = null;
+            EventHandler idle = null;
+            idle = (s, e) =>
+            {
+                Form start = Application.OpenForms.Cast<Form>().First(f => f.GetType() == typeof(Form));
+                Button[] buttons = All(start).OfType<Button>().ToArray();
+                if (open == null)
+                {
+                    open = new List<string>();
+                    buttons[0].PerformClick();      // ScanSample: a dialog returns when it is closed
+                    start.Close();
+                    return;
+                }
+                Application.Idle -= idle;
+                buttons[1].PerformClick();          // ScanOcrSample, while ScanSample is open
+                open = Application.OpenForms.Cast<Form>().Select(f => f.GetType().Name).ToList();
+                Application.OpenForms.OfType<ScanSample>().First().Close();
+            };
+            Application.Idle += idle;
+
+            typeof(ScanSample).Assembly.GetType("PR2W32_NETWrapper.Program").GetMethod("Main", BindingFlags.Static | BindingFlags.NonPublic).Invoke(null, null);
+
+            Assert.Equal(new[] { "Form", "ScanSample" }, open);
+        }
 
         [Theory]
         [InlineData("BttScanFullpaper_CheckedChanged", "ScanReadFull_Plus(")]

@@ -164,12 +164,16 @@ namespace CSTests
         public void AdfTestScreenSwitchesFeederAndScansEachSheet()
         {
             ADFTest1 screen = new ADFTest1();
-            ((TextBox)Field(screen, "TxtScanFolder")).Text = folder;
             screen.Show();
             try
             {
                 TextBox replay = (TextBox)Field(screen, "TxtPrinterReplay");
                 Assert.Equal("OpenPort: PR_OK", replay.Text);
+                ((TextBox)Field(screen, "TxtScanFolder")).Text = "";
+                PR2W32NETWrapperTests.Answer(null);        // closes the warning
+                Click(screen, "bttScan_Click");
+                Assert.DoesNotContain(Journal(), l => l.StartsWith("Scan"));
+                ((TextBox)Field(screen, "TxtScanFolder")).Text = folder;
                 ((CheckBox)Field(screen, "chkADF")).Checked = true;
                 Click(screen, "chkADF_Click");
                 Assert.Equal("ADF_SetStatus: PR_OK", replay.Text);

@@ -137,6 +137,11 @@ namespace Test_ADF
             short ret;
             int sheets = 0;
             uint docStatus = 0;
+            if (TxtScanFolder.Text.Trim() == "")
+            {
+                MessageBox.Show("Type the folder for the scans and retry the operation", "Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning);
+                return;
+            }
             Directory.CreateDirectory(TxtScanFolder.Text);
             Cursor = Cursors.WaitCursor;
             do

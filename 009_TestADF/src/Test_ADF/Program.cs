@@ -14,7 +14,8 @@ namespace Test_ADF
             string str = "";
             foreach (Process process in Process.GetProcesses())
             {
-                if (process.ProcessName.Contains("NETWrapperTest"))
+                string name; try { name = process.ProcessName; } catch (InvalidOperationException) { continue; } // ended meanwhile: no copy
+                if (name.Contains("NETWrapperTest"))
                 {
                     num++;
                     // The count includes this process when its own name matches, so reaching two
