@@ -152,10 +152,12 @@ namespace PR2W32_NETWrapper
             // BttUptoA4
             // 
             this.BttUptoA4.AutoSize = true;
+            this.BttUptoA4.Checked = true;
             this.BttUptoA4.Location = new System.Drawing.Point(204, 19);
             this.BttUptoA4.Name = "BttUptoA4";
             this.BttUptoA4.Size = new System.Drawing.Size(67, 17);
             this.BttUptoA4.TabIndex = 2;
+            this.BttUptoA4.TabStop = true;
             this.BttUptoA4.Text = "Up to A4";
             this.BttUptoA4.UseVisualStyleBackColor = true;
             this.BttUptoA4.CheckedChanged += new System.EventHandler(this.BttUptoA4_CheckedChanged);
@@ -174,8 +176,6 @@ namespace PR2W32_NETWrapper
             // BttScanFullpaper
             // 
             this.BttScanFullpaper.AutoSize = true;
-            this.BttScanFullpaper.Checked = true;
-            this.BttScanFullpaper.TabStop = true;
             this.BttScanFullpaper.Location = new System.Drawing.Point(8, 21);
             this.BttScanFullpaper.Name = "BttScanFullpaper";
             this.BttScanFullpaper.Size = new System.Drawing.Size(72, 17);

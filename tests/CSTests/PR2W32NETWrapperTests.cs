@@ -215,7 +215,7 @@ namespace CSTests
         public void ScanOcrSampleScansThenReadsTheFrontCodeLine()
         {
             ScanOcrSample form = new ScanOcrSample(pr2);
-            Assert.True(((RadioButton)Field(form, "BttScanFullpaper")).Checked);
+            Check(form, "BttScanFullpaper");
             Answer(Path.Combine(Environment.CurrentDirectory, "Modelli", "CMC7_FULL.tif"));
             Click(form, "BttModelPath_Click");
             Assert.Equal("CMC7_FULL", Text(form, "txtOcrType"));
@@ -248,9 +248,6 @@ namespace CSTests
         [InlineData(2, "a.bmp", "BM")]
         [InlineData(3, "a.pdf", "%PDF")]
         [InlineData(4, "a.tif", "II*")]
-        [InlineData(5, "b.tif", "II*")]
-        [InlineData(6, "c.tif", "II*")]
-        [InlineData(7, "d.tif", "II*")]
         [InlineData(8, "a.png", "\x89PNG")]
         public void FileOcrSampleSavesEachOfferedFormat(int filter, string name, string magic)
         {

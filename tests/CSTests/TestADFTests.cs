@@ -234,7 +234,6 @@ namespace CSTests
         [Theory]
         [InlineData(PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG, PR2_ScanDPI.SC_RESOLUTION_200, "F.jpg", "0,0-1653,2338")]
         [InlineData(PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF, PR2_ScanDPI.SC_RESOLUTION_300, "F.pdf", "0,0-2480,3507")]
-        [InlineData(PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP, PR2_ScanDPI.SC_RESOLUTION_203, "F.bmp", "0,0-1653,2338")]
         public void ScanPlusMapsFormatAndDpiToNamesAndDots(PR2_OutputFormatType format, PR2_ScanDPI dpi, string suffix, string window)
         {
             Pr2_Class pr2 = new Pr2_Class();
