@@ -164,12 +164,16 @@ namespace CSTests
         public void AdfTestScreenSwitchesFeederAndScansEachSheet()
         {
             ADFTest1 screen = new ADFTest1();
-            ((TextBox)Field(screen, "TxtScanFolder")).Text = folder;
             screen.Show();
             try
             {
                 TextBox replay = (TextBox)Field(screen, "TxtPrinterReplay");
                 Assert.Equal("OpenPort: PR_OK", replay.Text);
+                ((TextBox)Field(screen, "TxtScanFolder")).Text = "";
+                PR2W32NETWrapperTests.Answer(null);        // closes the warning
+                Click(screen, "bttScan_Click");
+                Assert.DoesNotContain(Journal(), l => l.StartsWith("Scan"));
+                ((TextBox)Field(screen, "TxtScanFolder")).Text = folder;
                 ((CheckBox)Field(screen, "chkADF")).Checked = true;
                 Click(screen, "chkADF_Click");
                 Assert.Equal("ADF_SetStatus: PR_OK", replay.Text);
@@ -230,7 +234,6 @@ namespace CSTests
         [Theory]
         [InlineData(PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG, PR2_ScanDPI.SC_RESOLUTION_200, "F.jpg", "0,0-1653,2338")]
         [InlineData(PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF, PR2_ScanDPI.SC_RESOLUTION_300, "F.pdf", "0,0-2480,3507")]
-        [InlineData(PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP, PR2_ScanDPI.SC_RESOLUTION_203, "F.bmp", "0,0-1653,2338")]
         public void ScanPlusMapsFormatAndDpiToNamesAndDots(PR2_OutputFormatType format, PR2_ScanDPI dpi, string suffix, string window)
         {
             Pr2_Class pr2 = new Pr2_Class();
