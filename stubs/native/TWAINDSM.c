@@ -162,6 +162,7 @@ typedef struct { uint32_t d1; uint16_t d2, d3; uint8_t d4[8]; } CLSID;
 typedef struct { uint32_t version; void *cb; int nothread, nocodecs; } GDIPINPUT;
 extern int GdiplusStartup(unsigned long *, const GDIPINPUT *, void *);
 extern int GdipCreateBitmapFromScan0(int, int, int, int, unsigned char *, void **);
+extern int GdipBitmapSetPixel(void *, int, int, uint32_t);
 extern int GdipSaveImageToFile(void *, const uint16_t *, const CLSID *, const void *);
 extern int GdipDisposeImage(void *);
 
@@ -172,7 +173,7 @@ static int save_page(void)
     CLSID enc = { 0x557cf400, 0x1a04, 0x11d3 };
     GDIPINPUT in = { 1, 0, 0, 0 };
     unsigned long token; void *bmp = NULL;
-    uint16_t wname[260]; unsigned char *bgr; int i, y, rc;
+    uint16_t wname[260]; int i, y, rc;
     switch (filexfer.Format) {
     case 0: enc.d1 += 5; break;
     case 2: break;
@@ -183,16 +184,16 @@ static int save_page(void)
     for (i = 0; filexfer.FileName[i] && i < 259; i++)
         wname[i] = filexfer.FileName[i] == '\\' ? '/' : (unsigned char) filexfer.FileName[i];
     wname[i] = 0;
-    bgr = malloc((size_t) page_stride * page_h);
-    for (y = 0; y < page_h; y++)
-        for (i = y * page_stride; i < y * page_stride + page_w * 3; i += 3) {
-            bgr[i] = page[i + 2]; bgr[i + 1] = page[i + 1]; bgr[i + 2] = page[i];
-        }
     GdiplusStartup(&token, &in, NULL);
-    rc = GdipCreateBitmapFromScan0(page_w, page_h, page_stride, 0x21808 /* 24bpp RGB */, bgr, &bmp);
+    /* libgdiplus reads 24-bit memory handed to it with 4 bytes a pixel: its own bitmap takes the pixels */
+    rc = GdipCreateBitmapFromScan0(page_w, page_h, 0, 0x21808 /* 24bpp RGB */, NULL, &bmp);
+    for (y = 0; rc == 0 && y < page_h; y++)
+        for (i = 0; rc == 0 && i < page_w; i++) {
+            unsigned char *p = page + (size_t) y * page_stride + i * 3;
+            rc = GdipBitmapSetPixel(bmp, i, y, 0xff000000u | p[0] << 16 | p[1] << 8 | p[2]);
+        }
     if (rc == 0) rc = GdipSaveImageToFile(bmp, wname, &enc, NULL);
     if (bmp) GdipDisposeImage(bmp);
-    free(bgr);
     return rc == 0;
 }
 
