@@ -35,7 +35,7 @@ typedef struct {
     TW_FIX32 XResolution, YResolution; int32_t ImageWidth, ImageLength; int16_t SamplesPerPixel;
     int16_t BitsPerSample[8]; int16_t BitsPerPixel; uint16_t Planar; int16_t PixelType; uint16_t Compression;
 } TW_IMAGEINFO;
-typedef struct { uint16_t InfoID, ItemType; uint32_t NumItems; uint16_t ReturnCode; void *Item; } TW_INFO;
+typedef struct { uint16_t InfoID, ItemType, NumItems, ReturnCode; void *Item; } TW_INFO;
 typedef struct { uint32_t NumInfos; TW_INFO Info[1]; } TW_EXTIMAGEINFO;
 typedef struct { uint16_t Count; uint32_t EOJ; } TW_PENDINGXFERS;
 typedef struct { char FileName[256]; uint16_t Format; int16_t VRefNum; } TW_SETUPFILEXFER;

@@ -211,7 +211,7 @@ namespace TwainLib {
     public struct TW_INFO {
         public short InfoID;
         public short ItemType;
-        public int NumItems;
+        public short NumItems;
         public short ReturnCode;
         public IntPtr Item;
     }
