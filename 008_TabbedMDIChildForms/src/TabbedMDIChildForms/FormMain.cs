@@ -142,9 +142,9 @@ namespace TabbedMDIChildForms {
 
         private void Scan(bool ToFile)
         {
-            FormScanSetting setting = new FormScanSetting(ToFile);
-            if (setting.ShowDialog(this) == DialogResult.OK)
-                StartScan(ToFile);
+            using (FormScanSetting setting = new FormScanSetting(ToFile))
+                if (setting.ShowDialog(this) == DialogResult.OK)
+                    StartScan(ToFile);
         }
 
         // Apre la sorgente (trasferimento su file o in memoria), imposta pagina e ADF e la abilita;
