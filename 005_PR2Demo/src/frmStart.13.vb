@@ -110,7 +110,7 @@ Partial Friend Class frmStart
             KeyName = tsAdvSettings.TabPages(i).Tag & "_COLOR"
             Temp = StrDup(32, vbNullChar)
             KeyValue = "SCAN_SETTINGS"
-            DefString = "G256"
+            DefString = "G16"
             nSize = Len(Temp)
             ' In this loop the section name is held in KeyValue and the default in DefString, so
             ' the arguments are swapped compared with the earlier blocks. The call order still
