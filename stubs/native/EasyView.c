@@ -224,15 +224,6 @@ int EasyView_LoadForm(int i, const char *name)
 	return t->nFields ? EV_OK : EV_NO_FORM;
 }
 
-int EasyView_UnloadForm(int i, const char *name)
-{
-	inst_t *t = get(i);
-	if (!t)
-		return EV_NO_INSTANCE;
-	t->nFields = 0;
-	return EV_OK;
-}
-
 int EasyView_SetFormName(int i, const char *name)
 {
 	inst_t *t = get(i);
