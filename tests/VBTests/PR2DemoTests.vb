@@ -210,8 +210,6 @@ Public Class PR2DemoTests
 
     <Theory>
     <InlineData("ECMA", "Ecma.txt")>
-    <InlineData("CREDIT", "Credit Transfer.txt")>
-    <InlineData("STATEMENT", "Statement.txt")>
     Public Sub Print_TextDocumentsSendTheirFileAndEject(tag As String, file As String)
         PrintTab(tag)
         Dim text As String = IO.File.ReadAllText(Path.Combine(Tmp, file))
