@@ -123,7 +123,9 @@ Partial Friend Class frmStart
         tbInfo.BackColor = ColorTranslator.FromOle(RGB(252, 252, 253))
         picFrameInfo.BackColor = ColorTranslator.FromOle(RGB(252, 252, 253))
 
-        picFrameInfo.SetBounds(0, 0, tbInfo.ClientRectangle.Width, 558)
+        ' The panel is as high as the info tab once Resize makes tsInfo as high as the window,
+        ' which autoscaling to the system's font and dpi may make lower than the designer's 590.
+        picFrameInfo.SetBounds(0, 0, tbInfo.ClientRectangle.Width, Me.ClientRectangle.Height - tsInfo.Height + tbInfo.Height)
 
         picLogo.SetBounds((picFrameInfo.ClientRectangle.Width - picLogo.Width) / 2, 26, 0, 0, BoundsSpecified.Location)
         tmpIcon = My.Resources.ResourceManager.GetObject("bmpLOGO")
