@@ -58,6 +58,15 @@ Partial Friend Class frmStart
             End If
 
             AcqImgLoad(DocSide, DocIdx) = CType(System.Drawing.Image.FromFile(AcqImgFilePath), Bitmap)
+            ' libgdiplus (Mono) gives BMP files 0 dpi; as on Windows, the dpi comes from the file's
+            ' header (pixels per metre at byte 38), or is 96 where the header holds none.
+            If AcqImgLoad(DocSide, DocIdx).HorizontalResolution = 0 Then
+                Using Hdr As New IO.BinaryReader(IO.File.OpenRead(AcqImgFilePath))
+                    Hdr.BaseStream.Position = 38
+                    Dim PpmX As Integer = Hdr.ReadInt32(), PpmY As Integer = Hdr.ReadInt32()
+                    AcqImgLoad(DocSide, DocIdx).SetResolution(If(PpmX > 0, PpmX * 0.0254!, 96), If(PpmY > 0, PpmY * 0.0254!, 96))
+                End Using
+            End If
         End If
         If AcqImgLoad(DocSide, DocIdx) Is Nothing Then
             cmdProcess.Enabled = False

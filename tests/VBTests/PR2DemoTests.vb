@@ -332,6 +332,23 @@ Public Class PR2DemoTests
     End Sub
 
     <Fact>
+    Public Sub Scan_BoxDrawnOnTheImage_ScansOnlyThatWindow()
+        Scan()
+        Mouse("picAcqImg_MouseDown", 10, 20)
+        Mouse("picAcqImg_MouseMove", 110, 80)
+        Mouse("picAcqImg_MouseUp", 110, 80)
+        Dim sc As Single = CType(Member("fScale"), Single())(0)
+        Handler("cmdScan_Click", Member("cmdScan"))
+        ' The box in pixels of the 300 dpi scan, to the device's steps of 8 across.
+        Dim m = System.Text.RegularExpressions.Regex.Match(Journal(), "ScanRead_Plus\(.*win=(\d+),(\d+)-(\d+),(\d+)")
+        Assert.True(m.Success, Journal())
+        Dim expected() As Single = {10 / sc, 20 / sc, 110 / sc, 80 / sc}
+        For i = 0 To 3
+            Assert.InRange(CInt(m.Groups(i + 1).Value), expected(i) - 8, expected(i) + 8)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Zoom_InEnlargesTheShownImage()
         Scan()
         Dim before As Single = CType(Member("fScale"), Single())(0)
