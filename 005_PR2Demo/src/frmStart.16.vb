@@ -167,11 +167,11 @@ Partial Friend Class frmStart
 
   Private Sub udBCHeight_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles udBCHeight.ValueChanged
     ' Barcode sizes are also saved on every change.
-    PublicVar.WritePrivateProfileString("DOC_PRINT", "BC_HEIGHT", udBCHeight.Text, PublicVar.MyPath & My.Application.Info.AssemblyName & ".INI")
+    PublicVar.WritePrivateProfileString("DOC_PRINT", "BC_HEIGHT", udBCHeight.Value.ToString(), PublicVar.MyPath & My.Application.Info.AssemblyName & ".INI")
   End Sub
 
   Private Sub udBCWidth_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles udBCWidth.ValueChanged
-    PublicVar.WritePrivateProfileString("DOC_PRINT", "BC_WIDTH", udBCWidth.Text, PublicVar.MyPath & My.Application.Info.AssemblyName & ".INI")
+    PublicVar.WritePrivateProfileString("DOC_PRINT", "BC_WIDTH", udBCWidth.Value.ToString(), PublicVar.MyPath & My.Application.Info.AssemblyName & ".INI")
   End Sub
 
   ''' <summary>
