@@ -7,6 +7,8 @@
  * E13B, CMC7, BC1D, BC2D) name the fields, and the answer for a field is made from the image
  * itself: ten digits, one for each vertical strip of the field, from the share of dark pixels
  * in it ("TYPE=Bad" when the field is blank). Windows paths are accepted: '\' becomes '/'.
+ * No licence key is valid: SETKEY2 refuses each with a licence error; only a test's call of
+ * Stub_AcceptKey(1) lets it take the key.
  */
 #include <stdio.h>
 #include <stdlib.h>
@@ -31,7 +33,10 @@ typedef struct {
 static inst_t inst[MAX_INST + 1];
 
 enum { EV_OK = 0, EV_NO_INSTANCE = 1, EV_NO_FILE = 2, EV_BAD_IMAGE = 3, EV_NO_FORM = 4,
-	EV_NO_IMAGE = 5, EV_WRITE = 6, EV_PARTIAL = 7, EV_BAD_COMMAND = 9 };
+	EV_NO_IMAGE = 5, EV_WRITE = 6, EV_PARTIAL = 7, EV_BAD_COMMAND = 9, EV_BAD_KEY = 10 };
+
+/* Set by a test only (Stub_AcceptKey). */
+static int key_accepted;
 
 static void winpath(char *dst, const char *src, size_t n)
 {
@@ -177,7 +182,7 @@ int EasyView_Destroy(int i)
 	return EV_OK;
 }
 
-/* Commands "NAME=value"; the key given by SETKEY2 is kept as it is. */
+/* Commands "NAME=value"; SETKEY2 gives the licence key, refused with EV_BAD_KEY. */
 int EasyView_Process(int i, const char *cmd)
 {
 	inst_t *t = get(i);
@@ -185,7 +190,16 @@ int EasyView_Process(int i, const char *cmd)
 		return EV_NO_INSTANCE;
 	if (!cmd || strncmp(cmd, "SETKEY2=", 8))
 		return EV_BAD_COMMAND;
+	if (!key_accepted)
+		return EV_BAD_KEY;
 	snprintf(t->key, sizeof t->key, "%s", cmd + 8);
+	return EV_OK;
+}
+
+/* For tests only: 1 makes SETKEY2 take the key, 0 refuses it again. */
+int Stub_AcceptKey(int accept)
+{
+	key_accepted = accept;
 	return EV_OK;
 }
 
@@ -359,8 +373,9 @@ int EasyView_GetResult(int i, char *result, int max)
 int EasyView_GetErrorString(int i, int code, char *result, int max)
 {
 	static const char *msg[] = { "OK", "Invalid instance", "File not found", "Unsupported image",
-		"Form not loaded", "No image open", "Write error", "Some fields not recognized", "", "Unknown command" };
+		"Form not loaded", "No image open", "Write error", "Some fields not recognized", "", "Unknown command",
+		"Licence error: key not valid" };
 	if (max > 0)
-		snprintf(result, max, "%s", code >= 0 && code <= 9 && msg[code][0] ? msg[code] : "Unknown error");
+		snprintf(result, max, "%s", code >= 0 && code <= 10 && msg[code][0] ? msg[code] : "Unknown error");
 	return EV_OK;
 }

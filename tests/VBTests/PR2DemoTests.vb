@@ -53,6 +53,7 @@ Public Class PR2DemoTests
         Demo.GetType("PR2Demo.PublicVar").GetMethod("FreeLibrary").Invoke(Nothing, {GetVar("PublicVar", "hLangLibInst")})
         Frm.Dispose()
         Stub_Reset()
+        Stub_AcceptKey(0)
         Environment.SetEnvironmentVariable("PR2W32_LOG", Nothing)
         Environment.SetEnvironmentVariable("PR2W32_OPTIONS", Nothing)
         Environment.SetEnvironmentVariable("PR2W32_TYPE", Nothing)
@@ -302,6 +303,7 @@ Public Class PR2DemoTests
 
     <Fact>
     Public Sub Scan_DeskewCropsTheScannedImage()
+        Stub_AcceptKey(1)
         SetIni("DESKEW", "1")
         Scan()
         Dim img As Bitmap = CType(Member("AcqImgLoad"), Bitmap(,))(0, 0)
@@ -399,18 +401,32 @@ Public Class PR2DemoTests
         Assert.Contains("PrtOutput(cha=""USB01"", out=0)", Journal())
     End Sub
 
-    <Fact>
-    Public Sub ScanAndProcess_RecognizesTheNewScan()
+    ' Scan & Process in the OCR mode, with its second form.
+    Private Sub ScanAndProcess()
         Detect()
         SelectMode("OPT_REC")
         CType(Member("cmbForms"), ComboBox).SelectedIndex = 1
         Handler("cmdScanProcess_Click", Member("cmdScanProcess"))
+    End Sub
+
+    <Fact>
+    Public Sub ScanAndProcess_RecognizesTheNewScan()
+        Stub_AcceptKey(1)
+        ScanAndProcess()
         Assert.Single(Messages)
         Assert.Matches("Recognition result:\s+OCRA=\d{10}\s+E13B=\d{10}", Messages(0))
     End Sub
 
     <Fact>
+    Public Sub ScanAndProcess_LicenceKeyRefused_EndsWithTheLicenceError()
+        ScanAndProcess()
+        Assert.Empty(Messages)
+        Assert.Equal("Licence error: key not valid", Status("sbINFO"))
+    End Sub
+
+    <Fact>
     Public Sub Ocr_RecognizesTheFieldsOfTheChosenForm()
+        Stub_AcceptKey(1)
         Detect()
         SelectMode("OPT_REC")
         Dim cmb As ComboBox = Member("cmbForms")
