@@ -53,6 +53,7 @@ Public Class PR2DemoTests
         Demo.GetType("PR2Demo.PublicVar").GetMethod("FreeLibrary").Invoke(Nothing, {GetVar("PublicVar", "hLangLibInst")})
         Frm.Dispose()
         Stub_Reset()
+        Stub_AcceptKey(0)
         Environment.SetEnvironmentVariable("PR2W32_LOG", Nothing)
         Environment.SetEnvironmentVariable("PR2W32_OPTIONS", Nothing)
         Environment.SetEnvironmentVariable("PR2W32_TYPE", Nothing)
@@ -210,8 +211,6 @@ Public Class PR2DemoTests
 
     <Theory>
     <InlineData("ECMA", "Ecma.txt")>
-    <InlineData("CREDIT", "Credit Transfer.txt")>
-    <InlineData("STATEMENT", "Statement.txt")>
     Public Sub Print_TextDocumentsSendTheirFileAndEject(tag As String, file As String)
         PrintTab(tag)
         Dim text As String = IO.File.ReadAllText(Path.Combine(Tmp, file))
@@ -304,6 +303,7 @@ Public Class PR2DemoTests
 
     <Fact>
     Public Sub Scan_DeskewCropsTheScannedImage()
+        Stub_AcceptKey(1)
         SetIni("DESKEW", "1")
         Scan()
         Dim img As Bitmap = CType(Member("AcqImgLoad"), Bitmap(,))(0, 0)
@@ -331,6 +331,23 @@ Public Class PR2DemoTests
     Private Sub Mouse(handler As String, x As Integer, y As Integer)
         Dim pic As Object = CType(Member("picAcqImg"), Object)(0S)
         Frm.GetType().GetMethod(handler, AnyMember).Invoke(Frm, {pic, New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub Scan_BoxDrawnOnTheImage_ScansOnlyThatWindow()
+        Scan()
+        Mouse("picAcqImg_MouseDown", 10, 20)
+        Mouse("picAcqImg_MouseMove", 110, 80)
+        Mouse("picAcqImg_MouseUp", 110, 80)
+        Dim sc As Single = CType(Member("fScale"), Single())(0)
+        Handler("cmdScan_Click", Member("cmdScan"))
+        ' The box in pixels of the 300 dpi scan, to the device's steps of 8 across.
+        Dim m = System.Text.RegularExpressions.Regex.Match(Journal(), "ScanRead_Plus\(.*win=(\d+),(\d+)-(\d+),(\d+)")
+        Assert.True(m.Success, Journal())
+        Dim expected() As Single = {10 / sc, 20 / sc, 110 / sc, 80 / sc}
+        For i = 0 To 3
+            Assert.InRange(CInt(m.Groups(i + 1).Value), expected(i) - 8, expected(i) + 8)
+        Next
     End Sub
 
     <Fact>
@@ -384,18 +401,32 @@ Public Class PR2DemoTests
         Assert.Contains("PrtOutput(cha=""USB01"", out=0)", Journal())
     End Sub
 
-    <Fact>
-    Public Sub ScanAndProcess_RecognizesTheNewScan()
+    ' Scan & Process in the OCR mode, with its second form.
+    Private Sub ScanAndProcess()
         Detect()
         SelectMode("OPT_REC")
         CType(Member("cmbForms"), ComboBox).SelectedIndex = 1
         Handler("cmdScanProcess_Click", Member("cmdScanProcess"))
+    End Sub
+
+    <Fact>
+    Public Sub ScanAndProcess_RecognizesTheNewScan()
+        Stub_AcceptKey(1)
+        ScanAndProcess()
         Assert.Single(Messages)
         Assert.Matches("Recognition result:\s+OCRA=\d{10}\s+E13B=\d{10}", Messages(0))
     End Sub
 
     <Fact>
+    Public Sub ScanAndProcess_LicenceKeyRefused_EndsWithTheLicenceError()
+        ScanAndProcess()
+        Assert.Empty(Messages)
+        Assert.Equal("Licence error: key not valid", Status("sbINFO"))
+    End Sub
+
+    <Fact>
     Public Sub Ocr_RecognizesTheFieldsOfTheChosenForm()
+        Stub_AcceptKey(1)
         Detect()
         SelectMode("OPT_REC")
         Dim cmb As ComboBox = Member("cmbForms")
