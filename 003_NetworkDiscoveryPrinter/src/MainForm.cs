@@ -543,7 +543,7 @@ namespace NetworkDiscoveryPrinter
 		void NetDataGridView_CellClick(object sender, DataGridViewCellEventArgs e)
 		{
 			// The clicked row is the event's: under Mono the selection moves only after CellClick.
-			if (e != null && e.RowIndex >= 0 && !NetDataGridView.Rows[e.RowIndex].IsNewRow)
+			if (e != null && e.RowIndex >= 0)
 			{
 				DataGridViewRow row = NetDataGridView.Rows[e.RowIndex];
 				txtIPAdd.Text = row.Cells[1].Value.ToString();

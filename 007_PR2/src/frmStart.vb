@@ -46,6 +46,7 @@ Friend Class frmStart
 	Private Sub ShowResult(ByVal f As m_result)
 		Dim r As t_icrresult
 		reply = ICRXI_GetCurrentResult(info, r)
+		If reply <> 0 Then info.field_count = 0
 		f.risp.Text = reply & "  " & Getrc1(reply)
 		f.num_cam.Text = info.field_count
 		scamem = r

@@ -75,7 +75,6 @@ intptr_t CreateDC(const char *driver, const char *device, const char *output, vo
     close(dpy);
     return 0x100 + i * 4;
 }
-intptr_t CreateDCA(const char *, const char *, const char *, void *) __attribute__((alias("CreateDC")));
 
 int GetDeviceCaps(intptr_t hdc, int index)
 {

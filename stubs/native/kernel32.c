@@ -342,9 +342,9 @@ int WritePrivateProfileStringA(const char *app, const char *key, const char *str
                 ini_del(&f, h);
         }
     } else {
-        i = h < 0 ? -1 : ini_find_key(&f, h, key);
         int n;
         char *v = ansi(str, -1, &n);   /* the file holds code page 1252, as on Windows */
+        i = h < 0 ? -1 : ini_find_key(&f, h, key);
         snprintf(line, sizeof line, "%s=%s", key, v ? v : "");
         free(v);
         if (!str) {

@@ -70,7 +70,6 @@ typedef struct {
     int llImageR;
     char nameF[512], nameR[512];
 } t_rdscaFR_FULL_PLUS;
-typedef struct { int sc, lu, so, sx, sy, ex, ey, hw, llimg; } t_scamem;
 typedef struct { int scF, luF, soF, scR, luR, soR, ScanMode, sx, sy, ex, ey, hwF, llimgF, hwR, llimgR; } t_scamemFR;
 /* front, rear, IR front, IR rear, UV front, UV rear */
 typedef struct {
@@ -91,7 +90,7 @@ typedef struct {
 #if defined(__x86_64__)
 _Static_assert(sizeof(t_bufr) == 2104 && sizeof(t_set) == 16 && sizeof(t_esc) == 12 && sizeof(t_hor) == 8, "layout");
 _Static_assert(sizeof(t_rdscaFR) == 1068 && sizeof(t_rdscaFR_PLUS) == 68 && sizeof(t_rdscaFR_FULL) == 1080, "layout");
-_Static_assert(sizeof(t_rdscaFR_FULL_PLUS) == 1096 && sizeof(t_scamem) == 36, "layout");
+_Static_assert(sizeof(t_rdscaFR_FULL_PLUS) == 1096, "layout");
 _Static_assert(sizeof(t_scamemFR) == 60 && sizeof(T_open) == 6 && sizeof(T_open_out) == 32, "layout");
 _Static_assert(sizeof(t_rdscaFR_PLUS_EX) == 3184 && sizeof(t_rdscaFR_FULL_PLUS_EX) == 3176, "layout");
 #endif
@@ -430,17 +429,14 @@ static unsigned char *render(const Shot *s, int format, int dpi, size_t *len)
 }
 
 /* Memory for an image, below 2 GB; the address is the handle. */
-#define MEM_MAGIC 0x4D454D3257325250ull
 static void *mem32(const void *data, size_t len)
 {
-    size_t tot = len + 16;
-    char *p = mmap(NULL, tot, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
+    char *p = mmap(NULL, len, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
     static void *(*galloc)(int, int), *(*glock)(void *);
     static int looked;
     Dl_info info;
     if (p == MAP_FAILED)
         return NULL;
-    ((size_t *)p)[0] = tot, ((size_t *)p)[1] = MEM_MAGIC;
     /* Where the kernel32 stand-in lies beside this library, its GlobalAlloc gives the memory,
        so that the GlobalLock/GlobalFree of the programs know the handle. */
     if (!looked && dladdr((void *)mem32, &info) && info.dli_fname) {
@@ -460,25 +456,15 @@ static void *mem32(const void *data, size_t len)
        the caller's own GlobalLock/GlobalUnlock pair then leaves it locked (GlobalUnlock != 0). */
     if (galloc) {
         char *g = galloc(2, (int)len);
-        munmap(p, tot);
+        munmap(p, len);
         if (g && glock)
             glock(g);
         if (g)
             memcpy(g, data, len);
         return g;
     }
-    memcpy(p + 16, data, len);
-    return p + 16;
-}
-
-/* Releases memory that mem32 made by itself (the kernel32 stand-in's GlobalFree releases its own). */
-int Pr2MemFree(void *p)
-{
-    char *b = (char *)p - 16;
-    if (!p || ((uintptr_t)p & 4095) != 16 || ((size_t *)b)[1] != MEM_MAGIC)
-        return -1;
-    munmap(b, ((size_t *)b)[0]);
-    return 0;
+    memcpy(p, data, len);
+    return p;
 }
 
 /* Format by output code: 0/1 BMP, 2/3 JPEG, 4/5 PDF; odd codes are files. */
@@ -701,17 +687,15 @@ static short escape(Line *L, const char *cmd, int len, t_bufr *buf, t_esc *esc)
     return PR_OK;
 }
 
-/* The command's first ll characters (all when ll < 0) go to the device in code page 1252. */
-static short escape_call(const char *fn, const char *cha, const char *text, int ll, int tim, t_bufr *buf, t_esc *esc)
+/* The command goes to the device in code page 1252. */
+short DrvEscape(const char *cha, const char *text, int tim, t_bufr *buf, t_esc *esc)
 {
     Line L;
     int len;
-    char *chars = ansi(text, ll, &len);
+    char *chars = ansi(text, -1, &len);
     short rc;
-    l_begin(&L, fn);
+    l_begin(&L, "DrvEscape");
     l_str(&L, "cha", cha, -1), l_str(&L, "chars", chars, len);
-    if (ll >= 0)
-        l_int(&L, "ll", ll);
     l_int(&L, "tim", tim);
     if (esc)
         l_int(&L, "fcha", esc->fcha), l_int(&L, "lcha", esc->lcha), l_int(&L, "ncha", esc->ncha), l_int(&L, "esctim", esc->tim);
@@ -719,16 +703,6 @@ static short escape_call(const char *fn, const char *cha, const char *text, int 
     rc = l_end(&L, rc ? rc : escape(&L, chars, len, buf, esc));
     free(chars);
     return rc;
-}
-
-short DrvEscape(const char *cha, const char *chars, int tim, t_bufr *buf, t_esc *esc)
-{
-    return escape_call("DrvEscape", cha, chars, -1, tim, buf, esc);
-}
-
-short DrvEscapeEx(const char *cha, const char *chars, int ll, int tim, t_bufr *buf, t_esc *esc)
-{
-    return escape_call("DrvEscapeEx", cha, chars, chars && ll > 0 ? ll : 0, tim, buf, esc);
 }
 
 /* ---- printer ---- */
@@ -1259,17 +1233,6 @@ short ScanReadFR(const char *cha, int wn, t_rdscaFR *rd, int fl)
     return l_end(&L, rc);
 }
 
-/* The callers' Array_rdscaFR_EX holds its windows in an array field without ByValArray, which the
-   marshaller cannot pass, so nothing reaches this but a bare pointer: the call is only journaled. */
-short ScanReadFR_EX(const char *cha, int wn, void *rd)
-{
-    Line L;
-    l_begin(&L, "ScanReadFR_EX");
-    l_str(&L, "cha", cha, -1), l_int(&L, "wn", wn);
-    CHECK(cha);
-    return l_end(&L, PR_OK);
-}
-
 /* Full paper, old form: files (ScanReadFullPaperFR) or memory (ScanReadMemFullPaperFR). */
 static short full_fr(const char *fn, const char *cha, t_rdscaFR_FULL *rd, int fl, int tofile)
 {
@@ -1316,28 +1279,6 @@ static short full_fr(const char *fn, const char *cha, t_rdscaFR_FULL *rd, int fl
 
 short ScanReadFullPaperFR(const char *cha, t_rdscaFR_FULL *rd, int fl) { return full_fr("ScanReadFullPaperFR", cha, rd, fl, 1); }
 short ScanReadMemFullPaperFR(const char *cha, t_rdscaFR_FULL *rd, int fl) { return full_fr("ScanReadMemFullPaperFR", cha, rd, fl, 0); }
-
-/* One window to memory, front only: a BMP file image, fin.hw its handle, fin.llimg its size. */
-short ScanReadMem(const char *cha, int wn, t_scamem *mem, int fl)
-{
-    Line L;
-    short rc = PR_BAD_PARAMETER;
-    l_begin(&L, "ScanReadMem");
-    l_str(&L, "cha", cha, -1), l_int(&L, "wn", wn), l_int(&L, "fl", fl);
-    if (mem)
-        l_int(&L, "sc", mem->sc), l_win(&L, mem->sx, mem->sy, mem->ex, mem->ey);
-    CHECK(cha);
-    if (mem) {
-        Shot s = {mem->ex - mem->sx, mem->ey - mem->sy, bpp_of_sc(mem->sc), mem->so, 0, K_PLAIN};
-        void *p = NULL;
-        rc = deliver(&s, 0, dpi_of(S.res), 0, NULL, 0, &p, &mem->llimg);
-        mem->hw = (int)(intptr_t)p;
-        l_int(&L, "llimg", mem->llimg);
-        if (!rc)
-            scan_end(fl);
-    }
-    return l_end(&L, rc);
-}
 
 short ScanReadMemFR(const char *cha, int wn, t_scamemFR *mem, int fl)
 {

@@ -401,7 +401,3 @@ int RemovePropA(int hwnd, const char *name)
     props[i] = props[--nprops];
     return v;
 }
-
-int SetProp(int hwnd, const char *name, int value) __attribute__((alias("SetPropA")));
-int GetProp(int hwnd, const char *name) __attribute__((alias("GetPropA")));
-int RemoveProp(int hwnd, const char *name) __attribute__((alias("RemovePropA")));

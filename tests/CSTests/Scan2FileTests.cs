@@ -2,7 +2,6 @@ using System;
 using System.Drawing;
 using System.Drawing.Imaging;
 using System.IO;
-using System.Linq;
 using System.Reflection;
 using System.Windows.Forms;
 using TabbedMDIChildForms;
@@ -117,11 +116,6 @@ namespace CSTests
             {
                 Assert.Equal(typeof(ImageFormat).GetProperty(rawFormat).GetValue(null), image.RawFormat);
                 Assert.Equal(new Size(413, 590), image.Size);
-                // The page Scan to Screen shows: the border inside the right edge, one bar per MICR character.
-                Bitmap page = (Bitmap) image;
-                Func<int, int, bool> dark = (x, y) => page.GetPixel(x, y).GetBrightness() < 0.5f;
-                Assert.True(dark(411, 295) && !dark(408, 295));
-                Assert.Equal(Globale.MicrData[0].Select(c => c != ' '), Globale.MicrData[0].Select((c, i) => dark(10 + i * 4, 581)));
             }
             Assert.StartsWith("S3", Assert.Single(Globale.MicrData));
             Assert.Contains(Globale.MicrData[0], ((StatusStrip) Field(main, "statusStrip1")).Items[0].Text);

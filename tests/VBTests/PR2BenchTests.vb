@@ -279,6 +279,12 @@ Public Class PR2BenchTests
 		Click(f, "Command3_Click")
 		Xunit.Assert.Equal("1", Bx(f, "ind").Text)
 		Xunit.Assert.False(Bx(f, "Command3").Enabled)
+		System.IO.File.WriteAllText(ini, "Forms=Modelli" & vbCrLf)
+		Click(i)
+		f = Dialog("m_result")
+		Xunit.Assert.StartsWith("106", Bx(f, "risp").Text)
+		Xunit.Assert.Equal("0", Bx(f, "num_cam").Text)
+		Xunit.Assert.False(Bx(f, "Command2").Enabled)
 	End Sub
 
 	<Xunit.Fact> Public Sub ErrorReply_ShowsItsCodeAndName_Getrc1NamesTheIcrCodes()

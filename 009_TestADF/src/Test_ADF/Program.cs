@@ -14,7 +14,16 @@ namespace Test_ADF
             string str = "";
             foreach (Process process in Process.GetProcesses())
             {
-                string name; try { name = process.ProcessName; } catch (InvalidOperationException) { continue; } // ended meanwhile: no copy
+                string name;
+                try
+                {
+                    name = process.ProcessName;
+                }
+                catch (InvalidOperationException)
+                {
+                    // ended meanwhile: no copy
+                    continue;
+                }
                 if (name.Contains("NETWrapperTest"))
                 {
                     num++;
