@@ -18,7 +18,7 @@ namespace PR2W32_NETWrapper
             InitializeComponent();
             // The designer sets Checked before it attaches the CheckedChanged handlers, so no
             // handler runs at startup. These assignments alone set the first scan settings.
-            gScanProperty.Format_Type = 2;
+            gScanProperty.Format_Type = 3;
             gScanProperty.Scan_Mode = Midetia.Banking.WrapperPr2.PR2_ScanMode.SCAN_FRONT_REAR;
             gScanProperty.Scan_Img_Type = Midetia.Banking.WrapperPr2.PR2_ImageBPP.BITS_PER_PIXEL_8;
             gScanProperty.DPI = Midetia.Banking.WrapperPr2.PR2_ScanDPI.SC_RESOLUTION_200;

@@ -232,6 +232,18 @@ namespace CSTests
         }
 
         [Fact]
+        public void ScanOcrSampleFirstScanIsTheTickedUpToA4()
+        {
+            ScanOcrSample form = new ScanOcrSample(pr2);
+
+            Click(form, "BttScan_Click");
+
+            Assert.Equal("Scanning operation success", Text(form, "TxtPrinterReplay"));
+            Assert.Contains(Journal(), l => l.StartsWith("PrtReadWidth("));
+            Assert.Contains(Journal(), l => l.StartsWith("ScanRead_Plus("));
+        }
+
+        [Fact]
         public void FileOcrSampleOpensAndReadsAFile()
         {
             FileOcrSample form = new FileOcrSample(pr2);
