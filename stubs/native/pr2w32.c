@@ -1384,6 +1384,7 @@ short ScanRead_Plus(const char *cha, t_rdscaFR_PLUS *rd, t_rdscaFR_BmpName_PLUS 
     if (nm)
         l_name(&L, "nameF", nm->nameF, 512), l_name(&L, "nameR", nm->nameR, 512);
     CHECK(cha);
+    if (S.adf && !S.doc && S.feed <= 0) return l_end(&L, PR_NO_DOC);
     if (rd && (nm || !tofile) && out >= 0 && out <= 5 && (want_front(rd->ScanMode) || want_rear(rd->ScanMode))) {
         Shot f = {rd->ex - rd->sx, rd->ey - rd->sy, rd->BitsPerPixelF, rd->SogliaF, 0, K_PLAIN};
         Shot r = {f.w, f.h, rd->BitsPerPixelR, rd->SogliaR, 1, K_PLAIN};
@@ -1422,6 +1423,7 @@ short ScanReadFull_Plus(const char *cha, t_rdscaFR_FULL_PLUS *rd, short fl, shor
         l_name(&L, "nameF", rd->nameF, 512), l_name(&L, "nameR", rd->nameR, 512);
     }
     CHECK(cha);
+    if (S.adf && !S.doc && S.feed <= 0) return l_end(&L, PR_NO_DOC);
     if (rd && out >= 0 && out <= 5 && (want_front(rd->ScanMode) || want_rear(rd->ScanMode))) {
         full_size(&w, &h);
         if (fl != 0 && rd->Width > 0 && rd->Height > 0)

@@ -142,6 +142,19 @@ namespace CSTests
         }
 
         [Fact]
+        public void MultiPaginaOnAnEmptyFeederShowsTheScanErrorWithoutPage()
+        {
+            string scans = Path.Combine(folder, "OL_MB2_scan");
+            Demo_MPS demo = NewDemo(scans);
+            Stub_SetADFSheets(0);
+
+            Click(demo, "BttScanADF_Click");
+
+            Assert.Equal("Scan error 815", Status(demo));
+            Assert.Empty(Directory.GetFiles(scans));
+        }
+
+        [Fact]
         public void OpenFolderStartsExplorerOnTheScanFolder()
         {
             string explorer = Path.Combine(folder, "explorer.exe"), seen = Path.Combine(folder, "seen.txt");
