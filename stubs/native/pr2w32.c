@@ -15,7 +15,8 @@
  * PR2W32_TYPE (default 7), PR2W32_OPTIONS (default 0xC5: magnetic, ADF, scanner, MICR), and the
  * device kinds PR2W32_PRY (default 5) and PR2W32_STRIP (default 3) that DrvOpen answers.
  * The ADF feeder holds 3 sheets at start: while the ADF is on, PrtTestDoc answers 4 (waiting in
- * the ADF) while sheets remain, and each eject takes one (feeding the next takes a second).
+ * the ADF) while sheets remain, and each eject takes one (feeding the next takes a second); with
+ * the ADF on and no sheet left, ScanRead_Plus and ScanReadFull_Plus answer PR_NO_DOC.
  * For tests: Stub_SetFail(func, rc) makes the later calls of func return rc (0 clears, "*" is
  * every call), Stub_Reset() closes every port and restores the first state, Stub_SetADFSheets(n)
  * loads n sheets into the feeder.
@@ -1325,7 +1326,8 @@ short ScanRead_Plus(const char *cha, t_rdscaFR_PLUS *rd, t_rdscaFR_BmpName_PLUS 
     if (nm)
         l_name(&L, "nameF", nm->nameF, 512), l_name(&L, "nameR", nm->nameR, 512);
     CHECK(cha);
-    if (S.adf && !S.doc && S.feed <= 0) return l_end(&L, PR_NO_DOC);
+    if (S.adf && !S.doc && S.feed <= 0)
+        return l_end(&L, PR_NO_DOC);
     if (rd && (nm || !tofile) && out >= 0 && out <= 5 && (want_front(rd->ScanMode) || want_rear(rd->ScanMode))) {
         Shot f = {rd->ex - rd->sx, rd->ey - rd->sy, rd->BitsPerPixelF, rd->SogliaF, 0, K_PLAIN};
         Shot r = {f.w, f.h, rd->BitsPerPixelR, rd->SogliaR, 1, K_PLAIN};
@@ -1364,7 +1366,8 @@ short ScanReadFull_Plus(const char *cha, t_rdscaFR_FULL_PLUS *rd, short fl, shor
         l_name(&L, "nameF", rd->nameF, 512), l_name(&L, "nameR", rd->nameR, 512);
     }
     CHECK(cha);
-    if (S.adf && !S.doc && S.feed <= 0) return l_end(&L, PR_NO_DOC);
+    if (S.adf && !S.doc && S.feed <= 0)
+        return l_end(&L, PR_NO_DOC);
     if (rd && out >= 0 && out <= 5 && (want_front(rd->ScanMode) || want_rear(rd->ScanMode))) {
         full_size(&w, &h);
         if (fl != 0 && rd->Width > 0 && rd->Height > 0)
