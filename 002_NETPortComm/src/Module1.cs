@@ -104,6 +104,17 @@ internal class Module1
     }
 
     /// <summary>
+    /// The native half calls LowLevel_StatusCallBack through this delegate, which the field keeps
+    /// alive for as long as the library is loaded.
+    /// </summary>
+    internal delegate void StatusCallBackHandler(int status);
+
+    internal static readonly StatusCallBackHandler StatusCallBack = LowLevel_StatusCallBack;
+
+    [System.Runtime.InteropServices.DllImport("CPortComm.dll", EntryPoint = "CPortComm_SetStatusCallback"), System.Security.SuppressUnmanagedCodeSecurity]
+    public static extern void CPortComm_SetStatusCallback(StatusCallBackHandler callBack);
+
+    /// <summary>
     /// Follows the C++ scalar deleting destructor rule: the destructor always runs, and bit 0 of
     /// flags decides whether the memory is also released. With flags 0 the object is only torn down
     /// in place, so the caller keeps ownership of the storage.

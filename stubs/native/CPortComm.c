@@ -19,16 +19,27 @@
 #include <sys/socket.h>
 #include <unistd.h>
 
-/* 32 bytes, as CPortComm in the managed half declares it. */
+/* Within the 32 bytes that CPortComm in the managed half declares. */
 typedef struct CPortComm {
     int fd;          /* open socket, -1 when closed */
     int kind;        /* socket type of the open port */
-    uint32_t timeouts[5];
     int reserved;
 } CPortComm;
 
 /* Bytes that follow within this many milliseconds belong to the same reply. */
 #define REPLY_GAP_MS 150
+
+/* The library's status callback, handed over once; it hears 1 when the device is found off. */
+static void (*status_callback)(int);
+
+void CPortComm_SetStatusCallback(void (*callback)(int)) { status_callback = callback; }
+
+static uint32_t device_off(uint32_t rc)
+{
+    if (status_callback)
+        status_callback(1);
+    return rc;
+}
 
 void *CPortComm_new(uint32_t size) { return calloc(1, size); }
 
@@ -55,7 +66,7 @@ void CPortComm_Destructor(CPortComm *p) { CPortComm_ClosePort(p); }
 /* USB port with product id: no USB printer is attached. */
 uint32_t CPortComm_OpenPortPid(CPortComm *p, const char *port, const char *pid)
 {
-    return p->fd >= 0 ? 9 : 1;
+    return p->fd >= 0 ? 9 : device_off(1);
 }
 
 /* Parallel port by name. */
@@ -150,7 +161,7 @@ uint32_t CPortComm_Read(CPortComm *p, uint32_t length, uint32_t *transferred, ui
         }
         if (n == 0) {
             *transferred = done;
-            return done ? 0 : 7;
+            return done ? 0 : device_off(7);
         }
         done += (uint32_t)n;
     }
@@ -158,13 +169,11 @@ uint32_t CPortComm_Read(CPortComm *p, uint32_t length, uint32_t *transferred, ui
     return done ? 0 : 6;
 }
 
-/* Timeouts are kept on the port object. */
+/* No serial port opens here, so the port is never an open serial port: the call fails. */
 unsigned char CPortComm_SetSerialTimeouts(CPortComm *p, uint32_t interval, uint32_t readMult,
                                           uint32_t readConst, uint32_t writeMult, uint32_t writeConst)
 {
-    uint32_t t[5] = { interval, readMult, readConst, writeMult, writeConst };
-    memcpy(p->timeouts, t, sizeof t);
-    return 1;
+    return 0;
 }
 
 /* Connected while the port is open and its peer has neither closed nor failed it; no USB, serial
@@ -181,6 +190,6 @@ unsigned char CPortComm_CheckDeviceConnection(CPortComm *p, const char *port)
     return !(pf.revents & (POLLERR | POLLHUP)) && recv(p->fd, &c, 1, MSG_PEEK | MSG_DONTWAIT) > 0;
 }
 
-/* Watches the serial port's signal lines: no port that opens here has any (LAN sockets only), and
- * the managed half gives no status callback to report to, so there is nothing to watch. */
+/* Watches the serial port's signal lines: no port that opens here has any (LAN sockets only), so
+ * there is nothing to watch. */
 void CPortComm_CheckSignals(CPortComm *p, unsigned char action) {}

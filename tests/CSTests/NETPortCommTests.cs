@@ -1,4 +1,7 @@
 using System;
+using System.Collections.Generic;
+using System.Diagnostics;
+using System.IO;
 using System.Net;
 using System.Net.Sockets;
 using System.Text;
@@ -85,15 +88,49 @@ namespace CSTests
         }
 
         [Fact]
-        public void TimeoutsSetAndConnectionEndsWithThePrinter()
+        public void ConnectionEndsWithThePrinter()
         {
             using (var port = new NETPortClass())
             {
-                Assert.True(port.SetSerialTimeouts(1, 2, 3, 4, 5));
                 Assert.Equal(PortCommError.SUCCESS, OpenLan(port));
                 using (listener.AcceptTcpClient())
                     Assert.True(port.CheckDeviceConnection("LAN"));
                 Assert.False(port.CheckDeviceConnection("LAN"));
+            }
+        }
+
+        [Fact]
+        public void ReadAfterThePrinterStopsRaisesDeviceOff()
+        {
+            // PrinterSim, started as for 006, on this test's free port.
+            int tcpPort = Port;
+            listener.Stop();
+            string ini = Path.Combine(Path.GetTempPath(), "NETPortCommTests.INI");
+            File.WriteAllText(ini, "[LAN_SETTING]\r\nTCP_PORT=" + tcpPort + "\r\n");
+            string exe = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "PrinterSim", "PrinterSim.exe");
+            var printer = Process.Start(new ProcessStartInfo("mono", "\"" + exe + "\" \"" + ini + "\"") { UseShellExecute = false, RedirectStandardOutput = true });
+            var seen = new List<StatusEventType>();
+            NETPortClass.StatusCallback += seen.Add;
+            try
+            {
+                printer.StandardOutput.ReadLine();
+                using (var port = new NETPortClass())
+                {
+                    Assert.Equal(PortCommError.SUCCESS, port.OpenPort("127.0.0.1", tcpPort, ADDR_FAMILY.S_SOCKET_STREAM, SOCKET_TYPE.S_IPPROTO_TCP));
+                    byte[] cmd = { 27, (byte)'}', (byte)'R', (byte)'U' };
+                    uint written = 0, read = 0;
+                    port.WritePort((uint)cmd.Length, ref written, cmd, 1000);
+                    Assert.Equal(PortCommError.SUCCESS, port.ReadPort(70, ref read, new byte[70], 5000));
+                    printer.Kill();
+                    printer.WaitForExit();
+                    Assert.Equal(PortCommError.ERROR_DEVICE_OFF, port.ReadPort(70, ref read, new byte[70], 5000));
+                }
+                Assert.Equal(StatusEventType.Event_Device_off, Assert.Single(seen));
+            }
+            finally
+            {
+                NETPortClass.StatusCallback -= seen.Add;
+                if (!printer.HasExited) printer.Kill();
             }
         }
     }

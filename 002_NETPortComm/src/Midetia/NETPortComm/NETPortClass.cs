@@ -91,6 +91,14 @@ namespace Midetia.NETPortComm
             m_pCPortComm = v0 != null ? Module1.CPortComm_Constructor(v0) : null;
         }
 
+        /// <summary>
+        /// Hands the status callback to the native half once, before the first port object.
+        /// </summary>
+        static NETPortClass()
+        {
+            Module1.CPortComm_SetStatusCallback(Module1.StatusCallBack);
+        }
+
         #region Events
         public delegate void StatusEventHandler(Midetia.NETPortComm.StatusEventType status);
 
