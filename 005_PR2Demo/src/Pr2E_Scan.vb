@@ -178,7 +178,7 @@ Module Pr2E_Scan
 	Declare Function PrtPositionH Lib "pr2w32.dll" (ByVal cha As String, ByVal ty As Byte, ByVal num As Short) As Short
 	Declare Function PrtPosMetricV Lib "pr2w32.dll" (ByVal cha As String, ByVal ty As Byte, ByVal num As Short) As Short
 	Declare Function PrtPosMetricH Lib "pr2w32.dll" (ByVal cha As String, ByVal ty As Byte, ByVal num As Short) As Short
-	Declare Function PrtWrite Lib "pr2w32.dll" (ByVal cha As String, ByVal str_Renamed As String, ByVal ll As Integer) As Short
+	Declare Function PrtWrite Lib "pr2w32.dll" (ByVal cha As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal str_Renamed As String, ByVal ll As Integer) As Short
 	Declare Function PrtWriteBmp Lib "pr2w32.dll" (ByVal cha As String, ByVal str_Renamed As String) As Short
 	'
 	Public Structure t_panel
@@ -264,7 +264,7 @@ Module Pr2E_Scan
 		Public wi As Short
 	End Structure
 	Declare Function MagnSetH Lib "pr2w32.dll" (ByVal cha As String, ByRef mh As t_hor) As Short
-	Declare Function MagnWrite Lib "pr2w32.dll" (ByVal cha As String, ByVal str_Renamed As String, ByVal ll As Short) As Short
+	Declare Function MagnWrite Lib "pr2w32.dll" (ByVal cha As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal str_Renamed As String, ByVal ll As Short) As Short
 	'
 	Public Structure t_readm
 		Public ll As Short
@@ -292,7 +292,7 @@ Module Pr2E_Scan
 		Public ba As Byte
 	End Structure
 	Declare Function BarSetWr Lib "pr2w32.dll" (ByVal cha As String, ByRef barw As t_setwr) As Short
-	Declare Function BarWrite Lib "pr2w32.dll" (ByVal cha As String, ByVal dat As String) As Short
+	Declare Function BarWrite Lib "pr2w32.dll" (ByVal cha As String, <System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal dat As String) As Short
 	Public Const Scan_Front As Short = 0
 	Public Const Scan_Rear As Short = 1
 	Public Const SCAN_FRONT_REAR As Short = 2

@@ -121,7 +121,7 @@ Partial Friend Class frmStart
 
 
         ' If either positioning call fails, the passbook is ejected and nothing is written.
-        rc = PrtPosMetricV(cha, 76, Me.Top)
+        rc = PrtPosMetricV(cha, 76, Top_Measure * 10 + LineHeight_Measure * 10 * Line_Number)
         If rc Then
             sbStart.Items("sbINFO").Text = ""
             sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)

@@ -14,7 +14,7 @@ Namespace Scripting
             If Not Overwrite AndAlso System.IO.File.Exists(FileName) Then
                 Throw New System.IO.IOException("File already exists: " & FileName)
             End If
-            Return New TextStream(New System.IO.StreamWriter(FileName, False, System.Text.Encoding.Default))
+            Return New TextStream(New System.IO.StreamWriter(FileName, False, System.Text.Encoding.GetEncoding(1252)))
         End Function
 
     End Class

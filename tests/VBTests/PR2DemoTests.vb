@@ -236,6 +236,14 @@ Public Class PR2DemoTests
     End Sub
 
     <Fact>
+    Public Sub Print_CardLineWithAccentsGoesOutInCodePage1252()
+        Detect()
+        CType(Member("Txt_Name"), Object)(2S).Text = "Café 5€ à Genève"
+        PrintTab("CARD")
+        Assert.Contains("str=""Caf\xE9 5\x80 \xE0 Gen\xE8ve\r\n"", ll=18", Journal())
+    End Sub
+
+    <Fact>
     Public Sub Print_BarcodeSetsAndWritesTheDefaultCode39()
         PrintTab("BARCODE")
         Dim j As String = Journal()
@@ -504,6 +512,17 @@ Public Class PR2DemoTests
         CType(Member("chkNoMagStripe"), CheckBox).Checked = True
         Handler("cmdRun_Click", Member("cmdRun"))
         Assert.Contains("PrtWrite(cha=""USB01""", Journal())
+    End Sub
+
+    <Fact>
+    Public Sub Passbook_NoStripeSendsTheComputedLinePosition()
+        Detect()
+        SelectMode("MAG_REC")
+        CType(Member("chkNoMagStripe"), CheckBox).Checked = True
+        CType(Member("udLineNumber"), NumericUpDown).Value = 3
+        Handler("cmdRun_Click", Member("cmdRun"))
+        ' Vertical passbook defaults: top 23, line height 42; 23 * 10 + 42 * 10 * 3.
+        Assert.Contains("PrtPosMetricV(cha=""USB01"", ty=76, num=1490)", Journal())
     End Sub
 
     <Fact>
