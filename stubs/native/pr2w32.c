@@ -432,12 +432,10 @@ static unsigned char *render(const Shot *s, int format, int dpi, size_t *len)
 /* Memory for an image, below 2 GB; the address is the handle. */
 static void *mem32(const void *data, size_t len)
 {
-    char *p = mmap(NULL, len, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
     static void *(*galloc)(int, int), *(*glock)(void *);
     static int looked;
     Dl_info info;
-    if (p == MAP_FAILED)
-        return NULL;
+    char *p;
     /* Where the kernel32 stand-in lies beside this library, its GlobalAlloc gives the memory,
        so that the GlobalLock/GlobalFree of the programs know the handle. */
     if (!looked && dladdr((void *)mem32, &info) && info.dli_fname) {
@@ -457,13 +455,15 @@ static void *mem32(const void *data, size_t len)
        the caller's own GlobalLock/GlobalUnlock pair then leaves it locked (GlobalUnlock != 0). */
     if (galloc) {
         char *g = galloc(2, (int)len);
-        munmap(p, len);
         if (g && glock)
             glock(g);
         if (g)
             memcpy(g, data, len);
         return g;
     }
+    p = mmap(NULL, len, PROT_READ | PROT_WRITE, MAP_PRIVATE | MAP_ANONYMOUS | MAP_32BIT, -1, 0);
+    if (p == MAP_FAILED)
+        return NULL;
     memcpy(p, data, len);
     return p;
 }
