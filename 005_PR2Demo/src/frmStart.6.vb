@@ -114,7 +114,6 @@ Partial Friend Class frmStart
         Dim Length_passbook As Double
         Dim Convert_String As String
 
-        Me.Top = VB6.TwipsToPixelsY(Top_Measure * 10 + LineHeight_Measure * 10 * Line_Number)
 
         sbStart.Items("sbINFO").Text = "Waiting..."
         sbStart.Refresh()

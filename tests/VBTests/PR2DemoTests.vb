@@ -520,9 +520,11 @@ Public Class PR2DemoTests
         SelectMode("MAG_REC")
         CType(Member("chkNoMagStripe"), CheckBox).Checked = True
         CType(Member("udLineNumber"), NumericUpDown).Value = 3
+        Dim top As Integer = Frm.Top
         Handler("cmdRun_Click", Member("cmdRun"))
         ' Vertical passbook defaults: top 23, line height 42; 23 * 10 + 42 * 10 * 3.
         Assert.Contains("PrtPosMetricV(cha=""USB01"", ty=76, num=1490)", Journal())
+        Assert.Equal(top, Frm.Top)
     End Sub
 
     <Fact>
