@@ -131,8 +131,8 @@ namespace Midetia.NETPortComm
         #endregion
 
         /// <summary>
-        /// The native object is destroyed and freed together (flags 1), but the field is not
-        /// cleared, so a second Dispose would pass the freed pointer again.
+        /// The native object is destroyed and freed together (flags 1), and the field is then
+        /// cleared, so a second Dispose finds nothing to free.
         /// </summary>
         private void _Dispose()
         {
@@ -143,6 +143,7 @@ namespace Midetia.NETPortComm
                     // Only an explicit Dispose releases the native object. Dispose(false) does
                     // nothing, and no finalizer is declared.
                     Module1.CPortComm_DeletingDestructor(m_pCPortComm, 1);
+                    m_pCPortComm = null;
                 }
             }
         }
