@@ -114,12 +114,14 @@ namespace PR2W32_NETWrapper
                 case 1: // Window
 
                     TxtPrinterReplay.Text = "Scan windows --- Work in progress";
-                    // Convert.ToSingle uses the current culture. Non-numeric text throws
-                    // FormatException, and nothing in this handler catches it.
-                    StartY = (float)Convert.ToSingle(TxtStartY.Text);
-                    StartX = (float)Convert.ToSingle(TxtStartX.Text);
-                    EndY = (float)Convert.ToSingle(TxtEndY.Text);
-                    EndX = (float)Convert.ToSingle(TxtEndX.Text);
+                    // float.TryParse uses the current culture. Non-numeric or empty text is
+                    // rejected here, before any call to the printer.
+                    if (!float.TryParse(TxtStartY.Text, out StartY) || !float.TryParse(TxtStartX.Text, out StartX)
+                        || !float.TryParse(TxtEndY.Text, out EndY) || !float.TryParse(TxtEndX.Text, out EndX))
+                    {
+                        TxtPrinterReplay.Text = "WRONG DIMENSION, (Scanning area values must be numbers)";
+                        break;
+                    }
 
                     // An empty or inverted rectangle is rejected here, before any call to the
                     // printer.
@@ -254,10 +256,14 @@ namespace PR2W32_NETWrapper
             //--------------------------------------------------
             //               OCR
             //--------------------------------------------------
+            // The OCR part runs only when this scan succeeded and produced a front image.
+            if (!bttViewImgF.Enabled)
+            {
+                txtCodeLine.Text = "";
+                return;
+            }
             string Pathmodelli=null;
-            // The OCR part runs after every branch of the switch, also after a failed scan or
-            // rejected input. It then reads whatever front file is on disk under the current base
-            // name.
+            // It then reads the front file under the current base name.
             int err = IMAGEPROCAPI.OL_Init(Pathmodelli);
            
             if (err == 0)
