@@ -794,17 +794,17 @@ namespace PR2W32_NETWrapper
                         {
                             TxtPrinterReplay.Text = "Scan windows --- Work in progress"; 
                            
-                            // Convert.ToSingle parses with the current culture and throws
-                            // FormatException on empty or non-numeric text, which is not caught
-                            // here.
-                            starty = (float)Convert.ToSingle(TxtStartY.Text); //the start point for Y dimension is expressed in centimeters
-                            startx = (float)Convert.ToSingle(TxtStartX.Text); //the start point for X dimension is expressed in centimeters
-                            endy = (float)Convert.ToSingle(TxtEndY.Text); // the end point for Y dimension is expressed in centimeters
-                            endx = (float)Convert.ToSingle(TxtEndX.Text); // the end point for X dimension is expressed in centimeters
-                            
+                            // float.TryParse parses with the current culture; empty or non-numeric
+                            // text is rejected, and nothing is sent to the printer.
+                            // The start and end points are expressed in centimeters.
+                            if (!float.TryParse(TxtStartY.Text, out starty) || !float.TryParse(TxtStartX.Text, out startx)
+                                || !float.TryParse(TxtEndY.Text, out endy) || !float.TryParse(TxtEndX.Text, out endx))
+                            {
+                                TxtPrinterReplay.Text = "WRONG DIMENSION, (Scanning area values must be numbers)";
+                            }
                             // Start must be strictly less than end on each axis; equal values are
                             // rejected as well, and nothing is sent to the printer.
-                            if (startx >= endx)
+                            else if (startx >= endx)
                             {
                                 TxtPrinterReplay.Text = "WRONG DIMENSION, (StartX or EndX have wrong measure)";
                             }
