@@ -84,6 +84,9 @@ namespace CSTests
                 uint written = 0;
                 Assert.Equal(PortCommError.ERROR_WRITE, port.WritePort(1, ref written, new byte[1], 100));
                 Assert.Equal(PortCommError.ERROR_PARAM, port.OpenPort("not an address", 9100, ADDR_FAMILY.S_SOCKET_STREAM, SOCKET_TYPE.S_IPPROTO_TCP));
+                // Once disposed, the port answers ERROR_GENERIC, and the using's Dispose frees nothing again.
+                port.Dispose();
+                Assert.Equal(PortCommError.ERROR_GENERIC, port.WritePort(1, ref written, new byte[1], 100));
             }
         }
 

@@ -183,6 +183,19 @@ namespace CSTests
         }
 
         [Fact]
+        public void ScanSampleRefusesAWindowThatIsNotANumber()
+        {
+            ScanSample form = new ScanSample(pr2);
+            Click(form, "BttScanWindows_CheckedChanged");
+            ((Control)Field(form, "TxtEndY")).Text = "7 cm";
+
+            Click(form, "BttScan_Click");
+
+            Assert.Equal("WRONG DIMENSION, (Scanning area values must be numbers)", Text(form, "TxtPrinterReplay"));
+            Assert.DoesNotContain(Journal(), l => l.StartsWith("ScanRead_Plus("));
+        }
+
+        [Fact]
         public void ScanSampleScansToMemoryAndViewsTheImage()
         {
             ScanSample form = new ScanSample(pr2);
@@ -229,6 +242,13 @@ namespace CSTests
             Assert.Matches(@"^\d{24}$", Text(form, "txtCodeLine"));
             Click(form, "bttViewImgR_Click");
             Assert.True(ViewerOpen());
+
+            // A window that is not a number is refused, and the last scan's code line goes.
+            Click(form, "BttScanWindows_CheckedChanged");
+            ((Control)Field(form, "TxtStartX")).Text = "";
+            Click(form, "BttScan_Click");
+            Assert.Equal("WRONG DIMENSION, (Scanning area values must be numbers)", Text(form, "TxtPrinterReplay"));
+            Assert.Equal("", Text(form, "txtCodeLine"));
         }
 
         [Fact]
