@@ -87,8 +87,7 @@ internal class Module1
     /// </summary>
     internal static unsafe uint CPortComm_GetVersion(CPortComm* portComm)
     {
-        uint version = 2010u;
-        return version;
+        return 2010u;
     }
 
     /// <summary>
@@ -124,11 +123,10 @@ internal class Module1
         CPortComm_Destructor(portComm);
         if ((flags & 1u) != 0u)
         {
-            delete((void*)portComm);
+            delete(portComm);
         }
         // The same pointer is returned whether or not it was freed; after a call with bit 0 set it
         // must not be dereferenced.
-        void* result = (void*)portComm;
-        return result;
+        return portComm;
     }
 }

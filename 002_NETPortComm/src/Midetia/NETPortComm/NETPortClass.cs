@@ -87,8 +87,8 @@ namespace Midetia.NETPortComm
         /// </summary>
         public unsafe NETPortClass()
         {
-            CPortComm* v0 = (CPortComm*)Module1.@new((uint)sizeof(CPortComm));
-            m_pCPortComm = v0 != null ? Module1.CPortComm_Constructor(v0) : null;
+            CPortComm* memory = (CPortComm*)Module1.@new((uint)sizeof(CPortComm));
+            m_pCPortComm = memory != null ? Module1.CPortComm_Constructor(memory) : null;
         }
 
         /// <summary>
@@ -113,18 +113,16 @@ namespace Midetia.NETPortComm
             raise_StatusCallback(status);
         }
 
-        protected static void raise_StatusCallback(Midetia.NETPortComm.StatusEventType value0) 
+        protected static void raise_StatusCallback(Midetia.NETPortComm.StatusEventType status) 
         {
-
-            StatusEventHandler v0 = null;
 
             // The handler is copied to a local first, so an unsubscribe on another thread cannot
             // null it between the check and the call.
-            v0 = StatusCallback;
-            if ((object)v0 != null)
+            StatusEventHandler handler = StatusCallback;
+            if (handler != null)
             {
 
-                v0(value0);
+                handler(status);
             }
         }
 
@@ -152,164 +150,149 @@ namespace Midetia.NETPortComm
 
         private PortCommError ParseError(uint Error)
         {
-            PortCommError v0;
+            PortCommError result;
             // Native codes do not line up with PortCommError values. For example native 5 becomes
             // ERROR_READ (8) and native 6 becomes ERROR_READ_TIMEOUT (5). Enum values must never
             // be cast straight from the native code.
-            switch ((int)(Error))
+            switch (Error)
             {
-                case (int)(0): 
+                case 0: 
                         {
 
-                            v0 = PortCommError.SUCCESS;
+                            result = PortCommError.SUCCESS;
                             break;
                         }
                 // Native 1 and 7 both mean the device is off-line, and native 2 and 3 both mean
                 // the open failed.
-                case (int)(1): 
-                case (int)(7): 
+                case 1: 
+                case 7: 
                         {
 
-                            v0 = PortCommError.ERROR_DEVICE_OFF;
+                            result = PortCommError.ERROR_DEVICE_OFF;
                             break;
                         }
-                case (int)(2): 
-                case (int)(3): 
+                case 2: 
+                case 3: 
                         {
 
-                            v0 = PortCommError.ERROR_OPEN;
+                            result = PortCommError.ERROR_OPEN;
                             break;
                         }
-                case (int)(4): 
+                case 4: 
                         {
 
-                            v0 = PortCommError.ERROR_NO_MEMORY;
+                            result = PortCommError.ERROR_NO_MEMORY;
                             break;
                         }
-                case (int)(5): 
+                case 5: 
                         {
 
-                            v0 = PortCommError.ERROR_READ;
+                            result = PortCommError.ERROR_READ;
                             break;
                         }
-                case (int)(6): 
+                case 6: 
                         {
 
-                            v0 = PortCommError.ERROR_READ_TIMEOUT;
+                            result = PortCommError.ERROR_READ_TIMEOUT;
                             break;
                         }
-                case (int)(8): 
+                case 8: 
                         {
 
-                            v0 = PortCommError.ERROR_WRITE;
+                            result = PortCommError.ERROR_WRITE;
                             break;
                         }
-                case (int)(9): 
+                case 9: 
                         {
 
-                            v0 = PortCommError.ERROR_ALREADY_OPEN;
+                            result = PortCommError.ERROR_ALREADY_OPEN;
                             break;
                         }
-                case (int)(10): 
+                case 10: 
                         {
 
-                            v0 = PortCommError.ERROR_PARAM;
+                            result = PortCommError.ERROR_PARAM;
                             break;
                         }
                 // Any code outside 0 to 10 is reported as ERROR_GENERIC rather than throwing.
                 default: 
                         {
 
-                            v0 = PortCommError.ERROR_GENERIC;
+                            result = PortCommError.ERROR_GENERIC;
                             break;
                         }
             }
-            return v0;
+            return result;
         }
 
         public unsafe PortCommError OpenPort(string strPort, string strPID)
         {
-            sbyte* v0;
-            sbyte* v1;
-            uint v2 = 3;
-            nint v3;
-            nint v4;
-            PortCommError v5;
+            PortCommError result;
             // Without a native object there is nothing to open, so the call reports ERROR_GENERIC
             // instead of touching a null pointer.
             if (m_pCPortComm == null)
             {
 
-                v5 = PortCommError.ERROR_GENERIC;
+                result = PortCommError.ERROR_GENERIC;
             }
             else
             {
 
-                IntPtr v6;
                 // Both strings are copied to unmanaged ANSI memory, so characters outside the
                 // current code page are lost. Each copy is freed right after the native call. An
                 // exception between allocation and free would leak it, since there is no
                 // try/finally.
-                IntPtr v7 = Marshal.StringToHGlobalAnsi(strPort);
-                v1 = (sbyte*)v7.ToPointer();
-                v6 = Marshal.StringToHGlobalAnsi(strPID);
-                v0 = (sbyte*)v6.ToPointer();
-                v2 = Module1.CPortComm_OpenPort(m_pCPortComm, v1, v0);
-                v4 = new IntPtr(v1);
-                Marshal.FreeHGlobal(v4);
-                v3 = new IntPtr(v0);
-                Marshal.FreeHGlobal(v3);
-                v5 = ParseError(v2);
+                IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
+                IntPtr pid = Marshal.StringToHGlobalAnsi(strPID);
+                uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer(), (sbyte*)pid.ToPointer());
+                Marshal.FreeHGlobal(port);
+                Marshal.FreeHGlobal(pid);
+                result = ParseError(error);
             }
-            return v5;
+            return result;
         }
 
 
         public unsafe PortCommError OpenPort(string strTCPAddress, int TCPport, ADDR_FAMILY AddrFamily, SOCKET_TYPE SocketType)
         {
 
-            sbyte* v0;
-            uint v2 = 3;
-            nint v3;
-            PortCommError v4;
+            PortCommError result;
             if (m_pCPortComm == null)
             {
 
-                v4 = PortCommError.ERROR_GENERIC;
+                result = PortCommError.ERROR_GENERIC;
             }
             else
             {
 
-                IntPtr v5 = Marshal.StringToHGlobalAnsi(strTCPAddress);
-                v0 = (sbyte*)v5.ToPointer();
+                IntPtr address = Marshal.StringToHGlobalAnsi(strTCPAddress);
                 // TCPport is cast to uint, so a negative port number arrives at the native side as
                 // a large unsigned value.
-                v2 = Module1.CPortComm_OpenPort(m_pCPortComm, v0, (uint)TCPport, (uint)AddrFamily, (uint)SocketType);
-                v3 = new IntPtr(v0);
-                Marshal.FreeHGlobal(v3);
-                v4 = ParseError(v2);
+                uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)address.ToPointer(), (uint)TCPport, (uint)AddrFamily, (uint)SocketType);
+                Marshal.FreeHGlobal(address);
+                result = ParseError(error);
             }
-            return v4;
+            return result;
         }
 
         public unsafe PortCommError OpenPort(string strPort)
         {
             if (m_pCPortComm == null)
                 return PortCommError.ERROR_GENERIC;
-            IntPtr v0 = Marshal.StringToHGlobalAnsi(strPort);
-            uint v1 = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)v0.ToPointer());
-            Marshal.FreeHGlobal(v0);
-            return ParseError(v1);
+            IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
+            uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer());
+            Marshal.FreeHGlobal(port);
+            return ParseError(error);
         }
 
         public unsafe PortCommError OpenPort(string strPort, SERIAL_BAUD Baud, SERIAL_PARITY Parity, SERIAL_BITS Bits, SERIAL_STOP Stop, SERIAL_FLOWCONTROL FlowControl, bool Option)
         {
             if (m_pCPortComm == null)
                 return PortCommError.ERROR_GENERIC;
-            IntPtr v0 = Marshal.StringToHGlobalAnsi(strPort);
-            uint v1 = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)v0.ToPointer(), (uint)Baud, (uint)Bits, (uint)Parity, (uint)Stop, (uint)FlowControl, Option);
-            Marshal.FreeHGlobal(v0);
-            return ParseError(v1);
+            IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
+            uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer(), (uint)Baud, (uint)Bits, (uint)Parity, (uint)Stop, (uint)FlowControl, Option);
+            Marshal.FreeHGlobal(port);
+            return ParseError(error);
         }
 
         /// <summary>
@@ -319,9 +302,9 @@ namespace Midetia.NETPortComm
         {
             if (m_pCPortComm == null)
                 return PortCommError.ERROR_GENERIC;
-            fixed (byte* v0 = Buffer)
-            fixed (uint* v1 = &Transferred)
-                return ParseError(Module1.CPortComm_Write(m_pCPortComm, Length, v1, v0, Timeout));
+            fixed (byte* data = Buffer)
+            fixed (uint* count = &Transferred)
+                return ParseError(Module1.CPortComm_Write(m_pCPortComm, Length, count, data, Timeout));
         }
 
         /// <summary>
@@ -331,19 +314,19 @@ namespace Midetia.NETPortComm
         {
             if (m_pCPortComm == null)
                 return PortCommError.ERROR_GENERIC;
-            fixed (byte* v0 = Buffer)
-            fixed (uint* v1 = &Transferred)
-                return ParseError(Module1.CPortComm_Read(m_pCPortComm, Length, v1, v0, Timeout));
+            fixed (byte* data = Buffer)
+            fixed (uint* count = &Transferred)
+                return ParseError(Module1.CPortComm_Read(m_pCPortComm, Length, count, data, Timeout));
         }
 
         public unsafe PortCommError ClosePort()
         {
 
-            PortCommError v0;
+            PortCommError result;
             if (m_pCPortComm == null)
             {
 
-                v0 = PortCommError.ERROR_GENERIC;
+                result = PortCommError.ERROR_GENERIC;
             }
             else
             {
@@ -353,11 +336,11 @@ namespace Midetia.NETPortComm
                 if (m_pCPortComm != null)
                 {
 
-                    bool v1 = Module1.CPortComm_ClosePort(m_pCPortComm);
+                    Module1.CPortComm_ClosePort(m_pCPortComm);
                 }
-                v0 = PortCommError.SUCCESS;
+                result = PortCommError.SUCCESS;
             }
-            return v0;
+            return result;
         }
 
         public unsafe bool SetSerialTimeouts(uint ReadIntervalTimeout, uint ReadTotalTimeoutMultiplier, uint ReadTotalTimeoutConstant, uint WriteTotalTimeoutMultiplier, uint WriteTotalTimeoutConstant)
@@ -371,24 +354,20 @@ namespace Midetia.NETPortComm
 
         public unsafe bool CheckDeviceConnection(string strPort)
         {
-            sbyte* v0;
-            IntPtr v1;
-            bool v2;
+            bool connected;
             if (m_pCPortComm == null)
             {
 
-                v2 = false;
+                connected = false;
             }
             else
             {
 
-                IntPtr v3 = Marshal.StringToHGlobalAnsi(strPort);
-                v0 = (sbyte*)v3.ToPointer();
-                v2 = Module1.CPortComm_CheckDeviceConnection(m_pCPortComm, v0);
-                v1 = new IntPtr(v0);
-                Marshal.FreeHGlobal(v1);
+                IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
+                connected = Module1.CPortComm_CheckDeviceConnection(m_pCPortComm, (sbyte*)port.ToPointer());
+                Marshal.FreeHGlobal(port);
             }
-            return v2;
+            return connected;
         }
 
         public unsafe void CheckSignals([MarshalAs(UnmanagedType.U1)]bool Action)
@@ -405,8 +384,7 @@ namespace Midetia.NETPortComm
 
         public unsafe uint GetVersion()
         {
-            uint v0 = Module1.CPortComm_GetVersion(m_pCPortComm);
-            return v0;
+            return Module1.CPortComm_GetVersion(m_pCPortComm);
         }
         #region "IDisposable"
 
