@@ -87,8 +87,8 @@ namespace Midetia.NETPortComm
         /// </summary>
         public unsafe NETPortClass()
         {
-            CPortComm* memory = (CPortComm*)Module1.@new((uint)sizeof(CPortComm));
-            m_pCPortComm = memory != null ? Module1.CPortComm_Constructor(memory) : null;
+            CPortComm* memory = (CPortComm*)NativeMethods.@new((uint)sizeof(CPortComm));
+            m_pCPortComm = memory != null ? NativeMethods.CPortComm_Constructor(memory) : null;
         }
 
         /// <summary>
@@ -96,7 +96,7 @@ namespace Midetia.NETPortComm
         /// </summary>
         static NETPortClass()
         {
-            Module1.CPortComm_SetStatusCallback(Module1.StatusCallBack);
+            NativeMethods.CPortComm_SetStatusCallback(NativeMethods.StatusCallBack);
         }
 
         #region Events
@@ -140,7 +140,7 @@ namespace Midetia.NETPortComm
                 {
                     // Only an explicit Dispose releases the native object. Dispose(false) does
                     // nothing, and no finalizer is declared.
-                    Module1.CPortComm_DeletingDestructor(m_pCPortComm, 1);
+                    NativeMethods.CPortComm_DeletingDestructor(m_pCPortComm, 1);
                     m_pCPortComm = null;
                 }
             }
@@ -244,7 +244,7 @@ namespace Midetia.NETPortComm
                 // try/finally.
                 IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
                 IntPtr pid = Marshal.StringToHGlobalAnsi(strPID);
-                uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer(), (sbyte*)pid.ToPointer());
+                uint error = NativeMethods.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer(), (sbyte*)pid.ToPointer());
                 Marshal.FreeHGlobal(port);
                 Marshal.FreeHGlobal(pid);
                 result = ParseError(error);
@@ -268,7 +268,7 @@ namespace Midetia.NETPortComm
                 IntPtr address = Marshal.StringToHGlobalAnsi(strTCPAddress);
                 // TCPport is cast to uint, so a negative port number arrives at the native side as
                 // a large unsigned value.
-                uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)address.ToPointer(), (uint)TCPport, (uint)AddrFamily, (uint)SocketType);
+                uint error = NativeMethods.CPortComm_OpenPort(m_pCPortComm, (sbyte*)address.ToPointer(), (uint)TCPport, (uint)AddrFamily, (uint)SocketType);
                 Marshal.FreeHGlobal(address);
                 result = ParseError(error);
             }
@@ -280,7 +280,7 @@ namespace Midetia.NETPortComm
             if (m_pCPortComm == null)
                 return PortCommError.ERROR_GENERIC;
             IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
-            uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer());
+            uint error = NativeMethods.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer());
             Marshal.FreeHGlobal(port);
             return ParseError(error);
         }
@@ -290,7 +290,7 @@ namespace Midetia.NETPortComm
             if (m_pCPortComm == null)
                 return PortCommError.ERROR_GENERIC;
             IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
-            uint error = Module1.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer(), (uint)Baud, (uint)Bits, (uint)Parity, (uint)Stop, (uint)FlowControl, Option);
+            uint error = NativeMethods.CPortComm_OpenPort(m_pCPortComm, (sbyte*)port.ToPointer(), (uint)Baud, (uint)Bits, (uint)Parity, (uint)Stop, (uint)FlowControl, Option);
             Marshal.FreeHGlobal(port);
             return ParseError(error);
         }
@@ -304,7 +304,7 @@ namespace Midetia.NETPortComm
                 return PortCommError.ERROR_GENERIC;
             fixed (byte* data = Buffer)
             fixed (uint* count = &Transferred)
-                return ParseError(Module1.CPortComm_Write(m_pCPortComm, Length, count, data, Timeout));
+                return ParseError(NativeMethods.CPortComm_Write(m_pCPortComm, Length, count, data, Timeout));
         }
 
         /// <summary>
@@ -316,7 +316,7 @@ namespace Midetia.NETPortComm
                 return PortCommError.ERROR_GENERIC;
             fixed (byte* data = Buffer)
             fixed (uint* count = &Transferred)
-                return ParseError(Module1.CPortComm_Read(m_pCPortComm, Length, count, data, Timeout));
+                return ParseError(NativeMethods.CPortComm_Read(m_pCPortComm, Length, count, data, Timeout));
         }
 
         public unsafe PortCommError ClosePort()
@@ -336,7 +336,7 @@ namespace Midetia.NETPortComm
                 if (m_pCPortComm != null)
                 {
 
-                    Module1.CPortComm_ClosePort(m_pCPortComm);
+                    NativeMethods.CPortComm_ClosePort(m_pCPortComm);
                 }
                 result = PortCommError.SUCCESS;
             }
@@ -348,7 +348,7 @@ namespace Midetia.NETPortComm
 
             // This call has no null guard, unlike the other methods, so the native pointer is
             // passed through as is.
-            bool result = Module1.CPortComm_SetSerialTimeouts(m_pCPortComm, ReadIntervalTimeout, ReadTotalTimeoutMultiplier, ReadTotalTimeoutConstant, WriteTotalTimeoutMultiplier, WriteTotalTimeoutConstant);
+            bool result = NativeMethods.CPortComm_SetSerialTimeouts(m_pCPortComm, ReadIntervalTimeout, ReadTotalTimeoutMultiplier, ReadTotalTimeoutConstant, WriteTotalTimeoutMultiplier, WriteTotalTimeoutConstant);
             return result;
         }
 
@@ -364,7 +364,7 @@ namespace Midetia.NETPortComm
             {
 
                 IntPtr port = Marshal.StringToHGlobalAnsi(strPort);
-                connected = Module1.CPortComm_CheckDeviceConnection(m_pCPortComm, (sbyte*)port.ToPointer());
+                connected = NativeMethods.CPortComm_CheckDeviceConnection(m_pCPortComm, (sbyte*)port.ToPointer());
                 Marshal.FreeHGlobal(port);
             }
             return connected;
@@ -377,14 +377,14 @@ namespace Midetia.NETPortComm
             }
             else
             {
-                Module1.CPortComm_CheckSignals(m_pCPortComm, Action);
+                NativeMethods.CPortComm_CheckSignals(m_pCPortComm, Action);
             }
         }
 
 
         public unsafe uint GetVersion()
         {
-            return Module1.CPortComm_GetVersion(m_pCPortComm);
+            return NativeMethods.CPortComm_GetVersion(m_pCPortComm);
         }
         #region "IDisposable"
 

@@ -1,4 +1,4 @@
-internal class Module1
+internal class NativeMethods
 {
     /// <summary>
     /// Sleep takes milliseconds, and SetLastError keeps the Win32 error from this call available to
