@@ -856,11 +856,11 @@ Partial Friend Class m_scanPlus
                     ' For example, mode 2 gives pr2memFront_1.jpg. The bytes are written exactly
                     ' as the driver left them in memory.
                     comp_Plus = ApplicationData & "\pr2memFront_1" & cmmgid
-                    ' Opens for write only (&H40000000), with no sharing. Creation mode 2 always
-                    ' creates the file, replacing any existing one. &H80 sets normal attributes.
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    ' -1 is the invalid handle value returned when CreateFile fails.
-                    If hFile = -1 Then MsgBox("Error on CreateFile(1)")
+                    ' Opens for write only (GENERIC_WRITE), with no sharing. CREATE_ALWAYS always
+                    ' creates the file, replacing any existing one.
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    ' INVALID_HANDLE_VALUE (-1) is returned when CreateFile fails.
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(1)")
                     ' Writes llImage bytes, taken from the box text, starting at the locked
                     ' pointer.
                     ik4 = WriteFile(hFile, ggg, CInt(limg1F.Text), cc4, 0)
@@ -882,8 +882,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh1R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(1)")
                     comp_Plus = ApplicationData & "\pr2memRear_1" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(1)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg1R.Text), cc4, 0)
@@ -907,8 +907,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh2F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(2)")
                     comp_Plus = ApplicationData & "\pr2memFront_2" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(2)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg2F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(2)")
                     ihh = CloseHandle(hFile)
@@ -923,8 +923,8 @@ Partial Friend Class m_scanPlus
                     If ggg = 0 Then MsgBox("Error on GlobalLock(2)")
 
                     comp_Plus = ApplicationData & "\pr2memRear_2" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(2)")
                     End If
 
@@ -949,8 +949,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh3F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(3)")
                     comp_Plus = ApplicationData & "\pr2memFront_3" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(3)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg3F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(3)")
                     ihh = CloseHandle(hFile)
@@ -964,8 +964,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh3R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(3)")
                     comp_Plus = ApplicationData & "\pr2memRear_3" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(3)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg3R.Text), cc4, 0)
@@ -987,8 +987,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh4F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(4)")
                     comp_Plus = ApplicationData & "\pr2memFront_4" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(4)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg4F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(4)")
                     ihh = CloseHandle(hFile)
@@ -1002,8 +1002,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh4R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(4)")
                     comp_Plus = ApplicationData & "\pr2memRear_4" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(4)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg4R.Text), cc4, 0)
@@ -1023,8 +1023,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh5F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(5)")
                     comp_Plus = ApplicationData & "\pr2memFront_5" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(5)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg5F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(5)")
                     ihh = CloseHandle(hFile)
@@ -1038,8 +1038,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh5R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(5)")
                     comp_Plus = ApplicationData & "\pr2memRear_5" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(5)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg5R.Text), cc4, 0)
@@ -1058,8 +1058,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh6F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(6)")
                     comp_Plus = ApplicationData & "\pr2memFront_6" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(6)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg6F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(6)")
                     ihh = CloseHandle(hFile)
@@ -1073,8 +1073,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh6R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(6)")
                     comp_Plus = ApplicationData & "\pr2memRear_6" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(6)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg6R.Text), cc4, 0)
@@ -1094,8 +1094,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh7F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(7)")
                     comp_Plus = ApplicationData & "\pr2memFront_7" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(7)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg7F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(7)")
                     ihh = CloseHandle(hFile)
@@ -1109,8 +1109,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh7R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(7)")
                     comp_Plus = ApplicationData & "\pr2memRear_7" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(7)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg7R.Text), cc4, 0)
@@ -1131,8 +1131,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh8F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(8)")
                     comp_Plus = ApplicationData & "\pr2memFront_8" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(8)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg8F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(8)")
                     ihh = CloseHandle(hFile)
@@ -1146,8 +1146,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh8R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(8)")
                     comp_Plus = ApplicationData & "\pr2memRear_8" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(8)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg8R.Text), cc4, 0)
@@ -1168,8 +1168,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh9F.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(9)")
                     comp_Plus = ApplicationData & "\pr2memFront_9" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then MsgBox("Error on CreateFile(9)")
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
                     ik4 = WriteFile(hFile, ggg, CInt(limg9F.Text), cc4, 0)
                     If ik4 = -1 Then MsgBox("Error on WriteFile(9)")
                     ihh = CloseHandle(hFile)
@@ -1183,8 +1183,8 @@ Partial Friend Class m_scanPlus
                     ggg = GlobalLock(CInt(memh9R.Text))
                     If ggg = 0 Then MsgBox("Error on GlobalLock(9)")
                     comp_Plus = ApplicationData & "\pr2memRear_9" & cmmgid
-                    hFile = CreateFile(comp_Plus, &H40000000, 0, 0, 2, &H80, 0)
-                    If hFile = -1 Then
+                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(9)")
                     End If
                     ik4 = WriteFile(hFile, ggg, CInt(limg9R.Text), cc4, 0)
