@@ -232,9 +232,9 @@ Friend Class M_ScanReadFull_PlusEx
 
             ' GENERIC_WRITE, no sharing, CREATE_ALWAYS, normal attributes: an existing file of the
             ' same name is replaced on every scan.
-            hDestFile = CreateFile(SaveName, &H40000000, 0, 0, 2, &H80, 0)
+            hDestFile = CreateFile(SaveName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
-            If hDestFile = -1 Then
+            If hDestFile = INVALID_HANDLE_VALUE Then
                 MsgBox("Error on CreateFile(1)")
             End If
 
@@ -277,9 +277,9 @@ Friend Class M_ScanReadFull_PlusEx
 
             Dim SaveName As String = ApplicationData & "\pr2memRear" & estensione
 
-            hDestFile = CreateFile(SaveName, &H40000000, 0, 0, 2, &H80, 0)
+            hDestFile = CreateFile(SaveName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
-            If hDestFile = -1 Then
+            If hDestFile = INVALID_HANDLE_VALUE Then
                 MsgBox("Error on CreateFile(1)")
             End If
 

@@ -237,8 +237,8 @@ Friend Class M_ScanRead_PlusEx
 
       stringa = ApplicationData & "\pr2memFront" & estensione
       ' GENERIC_WRITE with CREATE_ALWAYS, so an existing pr2mem file is overwritten.
-      pen = CreateFile(stringa, &H40000000, 0, 0, 2, &H80, 0)
-      If pen = -1 Then
+      pen = CreateFile(stringa, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+      If pen = INVALID_HANDLE_VALUE Then
         MsgBox("Error on CreateFile(1)")
       End If
 
@@ -275,8 +275,8 @@ Friend Class M_ScanRead_PlusEx
       End If
 
       stringa = ApplicationData & "\pr2memRear" & estensione
-      pen = CreateFile(stringa, &H40000000, 0, 0, 2, &H80, 0)
-      If pen = -1 Then
+      pen = CreateFile(stringa, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+      If pen = INVALID_HANDLE_VALUE Then
         MsgBox("Error on CreateFile(1)")
       End If
 

@@ -116,9 +116,9 @@ Friend Class m_scamemFRFull
                 lpNBFFR = (ApplicationData & "\pr2memF.bmp")
                 ' GENERIC_WRITE with no sharing and CREATE_ALWAYS, so any earlier pr2memF.bmp is
                 ' replaced.
-                NMBRF = CreateFile(lpNBFFR, &H40000000, 0, 0, 2, &H80, 0)
+                NMBRF = CreateFile(lpNBFFR, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
-				If NMBRF = -1 Then
+				If NMBRF = INVALID_HANDLE_VALUE Then
 					MsgBox("Error on CreateFile(1)")
 				End If
 				
@@ -153,9 +153,9 @@ Friend Class m_scamemFRFull
 				End If
 
                 lpNBFFR = (ApplicationData & "\pr2memR.bmp")
-                NMBRR = CreateFile(lpNBFFR, &H40000000, 0, 0, 2, &H80, 0)
+                NMBRR = CreateFile(lpNBFFR, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
-                If NMBRR = -1 Then
+                If NMBRR = INVALID_HANDLE_VALUE Then
                     MsgBox("Error on CreateFile(1)")
                 End If
 				
