@@ -367,7 +367,7 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 ' -1 is INVALID_HANDLE_VALUE, the value CreateFile returns when the file
                 ' cannot be opened.
-                If hf = -1 Then MsgBox("Error on CreateFile(1)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(1)")
                 ' Exactly limg1F bytes are copied from the block. No bitmap header is added
                 ' here, so the file holds whatever bytes the block contains.
                 ret2 = WriteFile(hf, lpBuffer, limg1F.Text, NumberOfBytesWritten, 0)
@@ -393,7 +393,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem1R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(1)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(1)")
                 ret2 = WriteFile(hf, lpBuffer, limg1R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(1)")
                 ret1 = CloseHandle(hf)
@@ -412,7 +412,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem2F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(2)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
                 ret2 = WriteFile(hf, lpBuffer, limg2F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(2)")
                 ret1 = CloseHandle(hf)
@@ -429,7 +429,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem2R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(2)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
                 ret2 = WriteFile(hf, lpBuffer, limg2R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(2)")
                 ret1 = CloseHandle(hf)
@@ -446,7 +446,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem3F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(3)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
                 ret2 = WriteFile(hf, lpBuffer, limg3F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(3)")
                 ret1 = CloseHandle(hf)
@@ -465,7 +465,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem3R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(3)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
                 ret2 = WriteFile(hf, lpBuffer, limg3R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(3)")
                 ret1 = CloseHandle(hf)
@@ -484,7 +484,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem4F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(4)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
                 ret2 = WriteFile(hf, lpBuffer, limg4F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(4)")
                 ' Close the .BMP file.
@@ -506,7 +506,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem4R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(4)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
                 ret2 = WriteFile(hf, lpBuffer, limg4R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(4)")
                 ' Close the .BMP file.
@@ -528,7 +528,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem5F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(5)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
                 ret2 = WriteFile(hf, lpBuffer, limg5F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(5)")
                 ' Close the .BMP file.
@@ -550,7 +550,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem5R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(5)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
                 ret2 = WriteFile(hf, lpBuffer, limg5R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(5)")
                 ' Close the .BMP file.
@@ -572,7 +572,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem6F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(6)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
                 ret2 = WriteFile(hf, lpBuffer, limg6F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(6)")
                 ' Close the .BMP file.
@@ -594,7 +594,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem6R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(6)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
                 ret2 = WriteFile(hf, lpBuffer, limg6R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(6)")
                 ' Close the .BMP file.
@@ -616,7 +616,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem7F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(7)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
                 ret2 = WriteFile(hf, lpBuffer, limg7F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(7)")
                 ' Close the .BMP file.
@@ -638,7 +638,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem7R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(7)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
                 ret2 = WriteFile(hf, lpBuffer, limg7R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(7)")
                 ' Close the .BMP file.
@@ -660,7 +660,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem8F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(8)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
                 ret2 = WriteFile(hf, lpBuffer, limg8F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(8)")
                 ' Close the .BMP file.
@@ -682,7 +682,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem8R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(8)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
                 ret2 = WriteFile(hf, lpBuffer, limg8R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(8)")
                 ' Close the .BMP file.
@@ -707,7 +707,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem9F.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(9)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
                 ret2 = WriteFile(hf, lpBuffer, limg9F.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(9)")
                 ' Close the .BMP file.
@@ -729,7 +729,7 @@ Partial Friend Class m_scamemFR
                 szFilename = ApplicationData & "\pr2mem9R.bmp"
                 hf = CreateFile(szFilename, GENERIC_WRITE, 0, 0, _
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-                If hf = -1 Then MsgBox("Error on CreateFile(9)")
+                If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
                 ret2 = WriteFile(hf, lpBuffer, limg9R.Text, NumberOfBytesWritten, 0)
                 If ret2 = -1 Then MsgBox("Error on WriteFile(9)")
                 ' Close the .BMP file.
