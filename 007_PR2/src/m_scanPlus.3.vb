@@ -11,13 +11,13 @@ Partial Friend Class m_scanPlus
 	''' memory mode it also copies the driver's image blocks into files.
 	''' </summary>
 	Private Sub OK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OK.Click
-		Dim finla As Boolean
+		Dim toFile As Boolean
 		Dim mode As Integer
-		Dim cmmgid As String
-		' cc4 receives the byte count from every WriteFile call below and is reused for all of
+		Dim fileExt As String
+		' bytesWritten receives the byte count from every WriteFile call below and is reused for all of
 		' them.
-		Dim cc4 As Integer
-		Dim comp_Plus As String
+		Dim bytesWritten As Integer
+		Dim memFileName As String
 
         'Generazione Memory Map 16/03/2008
         'API
@@ -26,12 +26,12 @@ Partial Friend Class m_scanPlus
         'GlobalLock
         'GlobalUnlock
         'GlobalFree
-        Dim ggg As Object
+        Dim lockedPtr As Object
         Dim hFile As Object
-        Dim ik4 As Object
-        Dim ig As Object
-        Dim ih As Object
-        Dim ihh As Object
+        Dim writeResult As Object
+        Dim unlockResult As Object
+        Dim freeResult As Object
+        Dim closeResult As Object
 
         ' The result boxes are cleared first so a click that ends early or runs no scan shows
         ' nothing stale.
@@ -156,30 +156,30 @@ Partial Friend Class m_scanPlus
         Else
         End If
 
-        ' SelectedIndex is -1 when nothing is chosen. In that case finla stays False, the
+        ' SelectedIndex is -1 when nothing is chosen. In that case toFile stays False, the
         ' extension stays .bmp, and -1 is passed to the driver as the mode.
         mode = (CmbMode.SelectedIndex)
         ' The default covers any index the three tests below do not match.
-        cmmgid = ".bmp"
-        ' finla is False at the start of each click and becomes True only for odd modes (1, 3, 5).
+        fileExt = ".bmp"
+        ' toFile is False at the start of each click and becomes True only for odd modes (1, 3, 5).
         ' When True, the driver is given file names. When False, the driver's memory blocks are
         ' copied to files at the end.
         If mode = 1 Or mode = 3 Or mode = 5 Then
-            finla = True
+            toFile = True
         End If
         If mode = 1 Or mode = 3 Or mode = 5 Then
-            finla = True
+            toFile = True
         End If
         ' Modes come in pairs per format: 0 and 1 give .bmp, 2 and 3 give .jpg, 4 and 5 give .pdf.
         ' The same extension is used for both the name-buffer files and the memory-copy files.
         If CmbMode.SelectedIndex = 0 Or CmbMode.SelectedIndex = 1 Then
-            cmmgid = ".bmp"
+            fileExt = ".bmp"
         End If
         If CmbMode.SelectedIndex = 2 Or CmbMode.SelectedIndex = 3 Then
-            cmmgid = ".jpg"
+            fileExt = ".jpg"
         End If
         If CmbMode.SelectedIndex = 4 Or CmbMode.SelectedIndex = 5 Then
-            cmmgid = ".pdf"
+            fileExt = ".pdf"
         End If
         ' With Option Strict Off, the text is converted to a number for this test, so non-numeric
         ' text raises an error here. A value of 0 skips the scan entirely: rc keeps whatever an
@@ -207,9 +207,9 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS1.BitsPerPixelF = 1
                     End If
-                    If finla Then
+                    If toFile Then
 
-                        nmF.Text = ApplicationData & "\pr2fileFront_1" & cmmgid
+                        nmF.Text = ApplicationData & "\pr2fileFront_1" & fileExt
                         ' This builds a fixed 512-character buffer: the box text followed by NUL
                         ' characters to fill it. For example, a 40-character path gets 472 NULs.
                         ' Text longer than 512 characters makes the Append count negative, which
@@ -237,8 +237,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS1.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_1" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_1" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -285,9 +285,9 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS2.BitsPerPixelF = 1
                     End If
 
-                    If finla Then
+                    If toFile Then
 
-                        nmF.Text = ApplicationData & "\pr2fileFront_2" & cmmgid
+                        nmF.Text = ApplicationData & "\pr2fileFront_2" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -310,8 +310,8 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS2.BitsPerPixelR = 1
                     End If
 
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_2" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_2" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -349,8 +349,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS3.BitsPerPixelF = 1
                     End If
-                    If finla Then
-                        nmF.Text = ApplicationData & "\pr2fileFront_3" & cmmgid
+                    If toFile Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_3" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -371,8 +371,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS3.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_3" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_3" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -411,8 +411,8 @@ Partial Friend Class m_scanPlus
                         rdscaFR_PLUS4.BitsPerPixelF = 1
                     End If
 
-                    If finla Then
-                        nmF.Text = ApplicationData & "\pr2fileFront_4" & cmmgid
+                    If toFile Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_4" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -434,8 +434,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS4.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_4" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_4" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -473,8 +473,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS5.BitsPerPixelF = 1
                     End If
-                    If finla Then
-                        nmF.Text = ApplicationData & "\pr2fileFront_5" & cmmgid
+                    If toFile Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_5" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -495,8 +495,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS5.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_5" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_5" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -534,8 +534,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS6.BitsPerPixelF = 1
                     End If
-                    If finla Then
-                        nmF.Text = ApplicationData & "\pr2fileFront_6" & cmmgid
+                    If toFile Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_6" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -556,8 +556,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS6.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_6" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_6" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -595,9 +595,9 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS7.BitsPerPixelF = 1
                     End If
-                    If finla Then
+                    If toFile Then
 
-                        nmF.Text = ApplicationData & "\pr2fileFront_7" & cmmgid
+                        nmF.Text = ApplicationData & "\pr2fileFront_7" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -619,9 +619,9 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS7.BitsPerPixelR = 1
                     End If
-                    If finla Then
+                    If toFile Then
 
-                        nmR.Text = ApplicationData & "\pr2fileRear_7" & cmmgid
+                        nmR.Text = ApplicationData & "\pr2fileRear_7" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -660,8 +660,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS8.BitsPerPixelF = 1
                     End If
-                    If finla Then
-                        nmF.Text = ApplicationData & "\pr2fileFront_8" & cmmgid
+                    If toFile Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_8" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -682,8 +682,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS8.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_8" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_8" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -721,8 +721,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPFront.SelectedIndex = 3 Then
                         rdscaFR_PLUS9.BitsPerPixelF = 1
                     End If
-                    If finla Then
-                        nmF.Text = ApplicationData & "\pr2fileFront_9" & cmmgid
+                    If toFile Then
+                        nmF.Text = ApplicationData & "\pr2fileFront_9" & fileExt
                         Dim SliceF As New System.Text.StringBuilder
                         SliceF.EnsureCapacity(512)
                         SliceF.Insert(0, nmF.Text, 1)
@@ -743,8 +743,8 @@ Partial Friend Class m_scanPlus
                     ElseIf CmbBPPRear.SelectedIndex = 3 Then
                         rdscaFR_PLUS9.BitsPerPixelR = 1
                     End If
-                    If finla Then
-                        nmR.Text = ApplicationData & "\pr2fileRear_9" & cmmgid
+                    If toFile Then
+                        nmR.Text = ApplicationData & "\pr2fileRear_9" & fileExt
                         Dim SliceR As New System.Text.StringBuilder
                         SliceR.EnsureCapacity(512)
                         SliceR.Insert(0, nmR.Text, 1)
@@ -795,7 +795,7 @@ Partial Friend Class m_scanPlus
 
             ' Memory path only: the driver returned global memory handles instead of writing
             ' files.
-            If Not finla Then
+            If Not toFile Then
                 ' The handles and lengths go into the boxes first, because the copy steps below
                 ' read them back from the box text. All nine sets are shown, but thanks to the
                 ' reset at the top, only the set scanned on this click is nonzero.
@@ -850,53 +850,53 @@ Partial Friend Class m_scanPlus
                     ' GlobalLock returns a pointer to the block's data, or 0 on failure. Every
                     ' failure in this sequence only shows a message; the following steps still run
                     ' with whatever value came back.
-                    ggg = GlobalLock(CInt(memh1F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(1)")
+                    lockedPtr = GlobalLock(CInt(memh1F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(1)")
 
                     ' For example, mode 2 gives pr2memFront_1.jpg. The bytes are written exactly
                     ' as the driver left them in memory.
-                    comp_Plus = ApplicationData & "\pr2memFront_1" & cmmgid
+                    memFileName = ApplicationData & "\pr2memFront_1" & fileExt
                     ' Opens for write only (GENERIC_WRITE), with no sharing. CREATE_ALWAYS always
                     ' creates the file, replacing any existing one.
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     ' INVALID_HANDLE_VALUE (-1) is returned when CreateFile fails.
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(1)")
                     ' Writes llImage bytes, taken from the box text, starting at the locked
                     ' pointer.
-                    ik4 = WriteFile(hFile, ggg, CInt(limg1F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(1)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(1)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg1F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(1)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(1)")
                     ' The block must be unlocked before it is freed, and not used again once
                     ' unlocked.
-                    ig = GlobalUnlock(CInt(memh1F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(1)")
+                    unlockResult = GlobalUnlock(CInt(memh1F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(1)")
                     ' GlobalFree returns 0 on success. After this call, the handle still shown in
                     ' the box and held in the struct no longer refers to valid memory, so any
                     ' second copy must happen before this line.
-                    ih = GlobalFree(CInt(memh1F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(1)")
+                    freeResult = GlobalFree(CInt(memh1F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(1)")
                 End If
                 ' Same sequence for the rear image, written to pr2memRear_1.
                 If limg1R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh1R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(1)")
-                    comp_Plus = ApplicationData & "\pr2memRear_1" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh1R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(1)")
+                    memFileName = ApplicationData & "\pr2memRear_1" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(1)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg1R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg1R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(1)")
 
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(1)")
-                    ig = GlobalUnlock(CInt(memh1R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(1)")
-                    ih = GlobalFree(CInt(memh1R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(1)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(1)")
+                    unlockResult = GlobalUnlock(CInt(memh1R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(1)")
+                    freeResult = GlobalFree(CInt(memh1R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(1)")
                 End If
 
                 ''''''''SECONDA '''''''''''''''''''
@@ -904,299 +904,299 @@ Partial Friend Class m_scanPlus
                 If limg2F.Text <> 0 Then
                     ' Documents 2 to 9 repeat the document 1 copy sequence with their own boxes
                     ' and file suffix. Any change must be made in all eighteen blocks.
-                    ggg = GlobalLock(CInt(memh2F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(2)")
-                    comp_Plus = ApplicationData & "\pr2memFront_2" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh2F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(2)")
+                    memFileName = ApplicationData & "\pr2memFront_2" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg2F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(2)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(2)")
-                    ig = GlobalUnlock(CInt(memh2F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(2)")
-                    ih = GlobalFree(CInt(memh2F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(2)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg2F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(2)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(2)")
+                    unlockResult = GlobalUnlock(CInt(memh2F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(2)")
+                    freeResult = GlobalFree(CInt(memh2F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
                 End If
                 If limg2R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh2R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(2)")
+                    lockedPtr = GlobalLock(CInt(memh2R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(2)")
 
-                    comp_Plus = ApplicationData & "\pr2memRear_2" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    memFileName = ApplicationData & "\pr2memRear_2" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(2)")
                     End If
 
 
-                    ik4 = WriteFile(hFile, ggg, CInt(limg2R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg2R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(2)")
                     End If
 
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(2)")
-                    ig = GlobalUnlock(CInt(memh2R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(2)")
-                    ih = GlobalFree(CInt(memh2R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(2)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(2)")
+                    unlockResult = GlobalUnlock(CInt(memh2R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(2)")
+                    freeResult = GlobalFree(CInt(memh2R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
                 End If
 
 
                 ''''''''TERZA '''''''''''''''''''
 
                 If limg3F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh3F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(3)")
-                    comp_Plus = ApplicationData & "\pr2memFront_3" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh3F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(3)")
+                    memFileName = ApplicationData & "\pr2memFront_3" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg3F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(3)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(3)")
-                    ig = GlobalUnlock(CInt(memh3F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(3)")
-                    ih = GlobalFree(CInt(memh3F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(3)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg3F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(3)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(3)")
+                    unlockResult = GlobalUnlock(CInt(memh3F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(3)")
+                    freeResult = GlobalFree(CInt(memh3F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
                 End If
                 If limg3R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh3R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(3)")
-                    comp_Plus = ApplicationData & "\pr2memRear_3" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh3R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(3)")
+                    memFileName = ApplicationData & "\pr2memRear_3" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(3)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg3R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg3R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(3)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(3)")
-                    ig = GlobalUnlock(CInt(memh3R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(3)")
-                    ih = GlobalFree(CInt(memh3R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(3)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(3)")
+                    unlockResult = GlobalUnlock(CInt(memh3R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(3)")
+                    freeResult = GlobalFree(CInt(memh3R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
                 End If
 
 
                 ''''''''Quarta '''''''''''''''''''
 
                 If limg4F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh4F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(4)")
-                    comp_Plus = ApplicationData & "\pr2memFront_4" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh4F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(4)")
+                    memFileName = ApplicationData & "\pr2memFront_4" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg4F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(4)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(4)")
-                    ig = GlobalUnlock(CInt(memh4F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(4)")
-                    ih = GlobalFree(CInt(memh4F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(4)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg4F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(4)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(4)")
+                    unlockResult = GlobalUnlock(CInt(memh4F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(4)")
+                    freeResult = GlobalFree(CInt(memh4F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(4)")
                 End If
                 If limg4R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh4R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(4)")
-                    comp_Plus = ApplicationData & "\pr2memRear_4" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh4R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(4)")
+                    memFileName = ApplicationData & "\pr2memRear_4" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(4)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg4R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg4R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(4)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(4)")
-                    ig = GlobalUnlock(CInt(memh4R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(4)")
-                    ih = GlobalFree(CInt(memh4R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(4)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(4)")
+                    unlockResult = GlobalUnlock(CInt(memh4R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(4)")
+                    freeResult = GlobalFree(CInt(memh4R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(4)")
                 End If
 
                 ''''''''Quinta '''''''''''''''''''
                 If limg5F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh5F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(5)")
-                    comp_Plus = ApplicationData & "\pr2memFront_5" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh5F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(5)")
+                    memFileName = ApplicationData & "\pr2memFront_5" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg5F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(5)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(5)")
-                    ig = GlobalUnlock(CInt(memh5F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(5)")
-                    ih = GlobalFree(CInt(memh5F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(5)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg5F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(5)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(5)")
+                    unlockResult = GlobalUnlock(CInt(memh5F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(5)")
+                    freeResult = GlobalFree(CInt(memh5F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(5)")
                 End If
                 If limg5R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh5R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(5)")
-                    comp_Plus = ApplicationData & "\pr2memRear_5" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh5R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(5)")
+                    memFileName = ApplicationData & "\pr2memRear_5" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(5)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg5R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg5R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(5)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(5)")
-                    ig = GlobalUnlock(CInt(memh5R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(5)")
-                    ih = GlobalFree(CInt(memh5R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(5)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(5)")
+                    unlockResult = GlobalUnlock(CInt(memh5R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(5)")
+                    freeResult = GlobalFree(CInt(memh5R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(5)")
                 End If
                 ''''''''Sesta '''''''''''''''''''
                 If limg6F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh6F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(6)")
-                    comp_Plus = ApplicationData & "\pr2memFront_6" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh6F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(6)")
+                    memFileName = ApplicationData & "\pr2memFront_6" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg6F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(6)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(6)")
-                    ig = GlobalUnlock(CInt(memh6F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(6)")
-                    ih = GlobalFree(CInt(memh6F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(6)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg6F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(6)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(6)")
+                    unlockResult = GlobalUnlock(CInt(memh6F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(6)")
+                    freeResult = GlobalFree(CInt(memh6F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(6)")
                 End If
                 If limg6R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh6R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(6)")
-                    comp_Plus = ApplicationData & "\pr2memRear_6" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh6R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(6)")
+                    memFileName = ApplicationData & "\pr2memRear_6" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(6)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg6R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg6R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(6)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(6)")
-                    ig = GlobalUnlock(CInt(memh6R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(6)")
-                    ih = GlobalFree(CInt(memh6R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(6)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(6)")
+                    unlockResult = GlobalUnlock(CInt(memh6R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(6)")
+                    freeResult = GlobalFree(CInt(memh6R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(6)")
                 End If
                 ''''''''Settima '''''''''''''''''''
 
                 If limg7F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh7F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(7)")
-                    comp_Plus = ApplicationData & "\pr2memFront_7" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh7F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(7)")
+                    memFileName = ApplicationData & "\pr2memFront_7" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg7F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(7)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(7)")
-                    ig = GlobalUnlock(CInt(memh7F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(7)")
-                    ih = GlobalFree(CInt(memh7F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(7)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg7F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(7)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(7)")
+                    unlockResult = GlobalUnlock(CInt(memh7F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(7)")
+                    freeResult = GlobalFree(CInt(memh7F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(7)")
                 End If
                 If limg7R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh7R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(7)")
-                    comp_Plus = ApplicationData & "\pr2memRear_7" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh7R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(7)")
+                    memFileName = ApplicationData & "\pr2memRear_7" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(7)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg7R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg7R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(7)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(7)")
-                    ig = GlobalUnlock(CInt(memh7R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(7)")
-                    ih = GlobalFree(CInt(memh7R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(7)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(7)")
+                    unlockResult = GlobalUnlock(CInt(memh7R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(7)")
+                    freeResult = GlobalFree(CInt(memh7R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(7)")
                 End If
 
                 ''''''''Ottava '''''''''''''''''''
 
                 If limg8F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh8F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(8)")
-                    comp_Plus = ApplicationData & "\pr2memFront_8" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh8F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(8)")
+                    memFileName = ApplicationData & "\pr2memFront_8" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg8F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(8)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(8)")
-                    ig = GlobalUnlock(CInt(memh8F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(8)")
-                    ih = GlobalFree(CInt(memh8F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(8)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg8F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(8)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(8)")
+                    unlockResult = GlobalUnlock(CInt(memh8F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(8)")
+                    freeResult = GlobalFree(CInt(memh8F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(8)")
                 End If
                 If limg8R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh8R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(8)")
-                    comp_Plus = ApplicationData & "\pr2memRear_8" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh8R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(8)")
+                    memFileName = ApplicationData & "\pr2memRear_8" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(8)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg8R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg8R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(8)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(8)")
-                    ig = GlobalUnlock(CInt(memh8R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(8)")
-                    ih = GlobalFree(CInt(memh8R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(8)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(8)")
+                    unlockResult = GlobalUnlock(CInt(memh8R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(8)")
+                    freeResult = GlobalFree(CInt(memh8R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(8)")
                 End If
 
                 ''''''''Nona '''''''''''''''''''
 
                 If limg9F.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh9F.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(9)")
-                    comp_Plus = ApplicationData & "\pr2memFront_9" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh9F.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(9)")
+                    memFileName = ApplicationData & "\pr2memFront_9" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
-                    ik4 = WriteFile(hFile, ggg, CInt(limg9F.Text), cc4, 0)
-                    If ik4 = -1 Then MsgBox("Error on WriteFile(9)")
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(9)")
-                    ig = GlobalUnlock(CInt(memh9F.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(9)")
-                    ih = GlobalFree(CInt(memh9F.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(9)")
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg9F.Text), bytesWritten, 0)
+                    If writeResult = -1 Then MsgBox("Error on WriteFile(9)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(9)")
+                    unlockResult = GlobalUnlock(CInt(memh9F.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(9)")
+                    freeResult = GlobalFree(CInt(memh9F.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(9)")
                 End If
                 If limg9R.Text <> 0 Then
-                    ggg = GlobalLock(CInt(memh9R.Text))
-                    If ggg = 0 Then MsgBox("Error on GlobalLock(9)")
-                    comp_Plus = ApplicationData & "\pr2memRear_9" & cmmgid
-                    hFile = CreateFile(comp_Plus, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                    lockedPtr = GlobalLock(CInt(memh9R.Text))
+                    If lockedPtr = 0 Then MsgBox("Error on GlobalLock(9)")
+                    memFileName = ApplicationData & "\pr2memRear_9" & fileExt
+                    hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then
                         MsgBox("Error on CreateFile(9)")
                     End If
-                    ik4 = WriteFile(hFile, ggg, CInt(limg9R.Text), cc4, 0)
-                    If ik4 = -1 Then
+                    writeResult = WriteFile(hFile, lockedPtr, CInt(limg9R.Text), bytesWritten, 0)
+                    If writeResult = -1 Then
                         MsgBox("Error on WriteFile(9)")
                     End If
-                    ihh = CloseHandle(hFile)
-                    If ihh = -1 Then MsgBox("Error on CloseHandle(9)")
-                    ig = GlobalUnlock(CInt(memh9R.Text))
-                    If ig = 0 Then MsgBox("Error on GlobalUnlock(9)")
-                    ih = GlobalFree(CInt(memh9R.Text))
-                    If ih <> 0 Then MsgBox("Error on GlobalFree(9)")
+                    closeResult = CloseHandle(hFile)
+                    If closeResult = -1 Then MsgBox("Error on CloseHandle(9)")
+                    unlockResult = GlobalUnlock(CInt(memh9R.Text))
+                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(9)")
+                    freeResult = GlobalFree(CInt(memh9R.Text))
+                    If freeResult <> 0 Then MsgBox("Error on GlobalFree(9)")
                 End If
             End If
 
