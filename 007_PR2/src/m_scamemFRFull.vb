@@ -29,15 +29,15 @@ Friend Class m_scamemFRFull
 	Private Sub OK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OK.Click
 		
 		Dim output As String
-		Dim num As Integer
-		Dim h As Object
-		Dim wr As Object
-		Dim cl As Object
-		Dim GRR As Object
-		Dim gRF As Object
-		Dim NMBRF As Object
-		Dim NMBRR As Object
-		Dim lpNBFFR As String
+		Dim bytesWritten As Integer
+		Dim writeResult As Object
+		Dim freeResult As Object
+		Dim closeResult As Object
+		Dim lockedPtr As Object
+		Dim unlockResult As Object
+		Dim hFileF As Object
+		Dim hFileR As Object
+		Dim memFileName As String
 		rc1.Text = ""
 		tot.Text = ""
 		' Cleared before each scan, so a side that is not scanned reports length 0 and is skipped
@@ -108,38 +108,38 @@ Friend Class m_scamemFRFull
             ' and here. The order is lock, write, close, unlock, then free.
             If CDbl(limg1F.Text) Then
 
-                GRR = GlobalLock(CInt(memh1F.Text))
-                If GRR = 0 Then
+                lockedPtr = GlobalLock(CInt(memh1F.Text))
+                If lockedPtr = 0 Then
                     MsgBox("Error on GlobalLock(1)")
                 End If
 
-                lpNBFFR = (ApplicationData & "\pr2memF.bmp")
+                memFileName = (ApplicationData & "\pr2memF.bmp")
                 ' GENERIC_WRITE with no sharing and CREATE_ALWAYS, so any earlier pr2memF.bmp is
                 ' replaced.
-                NMBRF = CreateFile(lpNBFFR, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                hFileF = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
-				If NMBRF = INVALID_HANDLE_VALUE Then
+				If hFileF = INVALID_HANDLE_VALUE Then
 					MsgBox("Error on CreateFile(1)")
 				End If
 				
-                h = WriteFile(CInt(NMBRF), CInt(GRR), CInt(limg1F.Text), num, 0)
-				If h = -1 Then
+                writeResult = WriteFile(CInt(hFileF), CInt(lockedPtr), CInt(limg1F.Text), bytesWritten, 0)
+				If writeResult = -1 Then
 					MsgBox("Error on WriteFile(1)")
 				End If
 				
-				cl = CloseHandle(CInt(NMBRF))
-				If cl = -1 Then
+				closeResult = CloseHandle(CInt(hFileF))
+				If closeResult = -1 Then
 					MsgBox("Error on CloseHandle(1)")
 				End If
 				
-				gRF = GlobalUnlock(CInt(memh1F.Text))
-				If gRF = 0 Then
+				unlockResult = GlobalUnlock(CInt(memh1F.Text))
+				If unlockResult = 0 Then
 					MsgBox("Error on GlobalUnlock(1)")
 				End If
 				
-				wr = GlobalFree(CInt(memh1F.Text))
+				freeResult = GlobalFree(CInt(memh1F.Text))
 				' GlobalFree returns zero on success.
-				If wr <> 0 Then
+				If freeResult <> 0 Then
 					MsgBox("Error on GlobalFree(1)")
                 End If
 
@@ -147,35 +147,35 @@ Friend Class m_scamemFRFull
 			If CDbl(limg1R.Text) Then
 				
 				
-                GRR = GlobalLock(CInt(memh1R.Text))
-				If GRR = 0 Then
+                lockedPtr = GlobalLock(CInt(memh1R.Text))
+				If lockedPtr = 0 Then
 					MsgBox("Error on GlobalLock(1)")
 				End If
 
-                lpNBFFR = (ApplicationData & "\pr2memR.bmp")
-                NMBRR = CreateFile(lpNBFFR, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+                memFileName = (ApplicationData & "\pr2memR.bmp")
+                hFileR = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
-                If NMBRR = INVALID_HANDLE_VALUE Then
+                If hFileR = INVALID_HANDLE_VALUE Then
                     MsgBox("Error on CreateFile(1)")
                 End If
 				
-				h = WriteFile(CInt(NMBRR), CInt(GRR), CInt(limg1R.Text), num, 0)
-				If h = -1 Then
+				writeResult = WriteFile(CInt(hFileR), CInt(lockedPtr), CInt(limg1R.Text), bytesWritten, 0)
+				If writeResult = -1 Then
 					MsgBox("Error on WriteFile(1)")
 				End If
 				
-				cl = CloseHandle(CInt(NMBRR))
-				If cl = -1 Then
+				closeResult = CloseHandle(CInt(hFileR))
+				If closeResult = -1 Then
 					MsgBox("Error on CloseHandle(1)")
 				End If
 				
-				gRF = GlobalUnlock(CInt(memh1R.Text))
-				If gRF = 0 Then
+				unlockResult = GlobalUnlock(CInt(memh1R.Text))
+				If unlockResult = 0 Then
 					MsgBox("Error on GlobalUnlock(1)")
 				End If
 				
-				wr = GlobalFree(CInt(memh1R.Text))
-                If wr <> 0 Then
+				freeResult = GlobalFree(CInt(memh1R.Text))
+                If freeResult <> 0 Then
                     MsgBox("Error on GlobalFree(1)")
                 End If
 
