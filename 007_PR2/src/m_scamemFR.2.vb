@@ -57,7 +57,7 @@ Partial Friend Class m_scamemFR
         fine = Microsoft.VisualBasic.Timer()
         iniz = Microsoft.VisualBasic.Timer
         Dim a As String
-        Dim lpBuffer, ret1, ret2, ret3, hf, num As Object
+        Dim lpBuffer, ret1, ret2, ret3, hf, freeResult As Object
         Dim NumberOfBytesWritten As Integer
         Dim szFilename As String
         ' Only Unchecked counts as off, so an Indeterminate box still enables that side.
@@ -381,8 +381,8 @@ Partial Friend Class m_scamemFR
                 ' GlobalFree returns NULL on success, so a nonzero result means the block was
                 ' not freed. After this the handle in memh1F is no longer valid, even though
                 ' the box still shows it, until a new scan replaces it.
-                num = GlobalFree(memh1F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(1)")
+                freeResult = GlobalFree(memh1F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(1)")
             End If
             ' scamem1 Area memoria retro
             If limg1R.Text <> 0 Then 'Ci sono immagini?
@@ -400,8 +400,8 @@ Partial Friend Class m_scamemFR
                 If ret1 = -1 Then MsgBox("Error on CloseHandle(1)")
                 ret3 = GlobalUnlock(memh1R.Text)
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(1)")
-                num = GlobalFree(memh1R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(1)")
+                freeResult = GlobalFree(memh1R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(1)")
             End If
             ' scamem2 Area memoria fronte
             If limg2F.Text <> 0 Then 'Ci sono immagini?
@@ -419,8 +419,8 @@ Partial Friend Class m_scamemFR
                 If ret1 = -1 Then MsgBox("Error on CloseHandle(2)")
                 ret3 = GlobalUnlock(memh2F.Text)
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(2)")
-                num = GlobalFree(memh2F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(2)")
+                freeResult = GlobalFree(memh2F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
             End If
             ' scamem2 Area memoria retro
             If limg2R.Text <> 0 Then 'Ci sono immagini?
@@ -436,8 +436,8 @@ Partial Friend Class m_scamemFR
                 If ret1 = -1 Then MsgBox("Error on CloseHandle(2)")
                 ret3 = GlobalUnlock(memh2R.Text)
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(2)")
-                num = GlobalFree(memh2R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(2)")
+                freeResult = GlobalFree(memh2R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
             End If
             ' scamem3 Area memoria fronte
             If limg3F.Text <> 0 Then 'Ci sono immagini?
@@ -455,8 +455,8 @@ Partial Friend Class m_scamemFR
                 ' for every slot.
                 ret3 = GlobalUnlock(memh3F.Text)
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(3)")
-                num = GlobalFree(memh3F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(3)")
+                freeResult = GlobalFree(memh3F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
             End If
             ' scamem3 Area memoria retro
             If limg3R.Text <> 0 Then 'Ci sono immagini?
@@ -472,8 +472,8 @@ Partial Friend Class m_scamemFR
                 If ret1 = -1 Then MsgBox("Error on CloseHandle(3)")
                 ret3 = GlobalUnlock(memh3R.Text)
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(3)")
-                num = GlobalFree(memh3R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(3)")
+                freeResult = GlobalFree(memh3R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
             End If
             ' scamem4 Area memoria fronte
             If limg4F.Text <> 0 Then 'Ci sono immagini?
@@ -496,8 +496,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(4)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh4F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(4)")
+                freeResult = GlobalFree(memh4F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(4)")
             End If
             ' scamem4 Area memoria retro
             If limg4R.Text <> 0 Then 'Ci sono immagini?
@@ -518,8 +518,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(4)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh4R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(4)")
+                freeResult = GlobalFree(memh4R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(4)")
             End If
             ' scamem5 Area memoria fronte
             If limg5F.Text <> 0 Then 'Ci sono immagini?
@@ -540,8 +540,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(5)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh5F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(5)")
+                freeResult = GlobalFree(memh5F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(5)")
             End If
             ' scamem5 Area memoria retro
             If limg5R.Text <> 0 Then 'Ci sono immagini?
@@ -562,8 +562,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(5)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh5R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(5)")
+                freeResult = GlobalFree(memh5R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(5)")
             End If
             ' scamem6 Area memoria fronte
             If limg6F.Text <> 0 Then 'Ci sono immagini?
@@ -584,8 +584,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(6)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh6F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(6)")
+                freeResult = GlobalFree(memh6F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(6)")
             End If
             ' scamem6 Area memoria retro
             If limg6R.Text <> 0 Then 'Ci sono immagini?
@@ -606,8 +606,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(6)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh6R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(6)")
+                freeResult = GlobalFree(memh6R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(6)")
             End If
             ' scamem7 Area memoria fronte
             If limg7F.Text <> 0 Then 'Ci sono immagini?
@@ -628,8 +628,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(7)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh7F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(7)")
+                freeResult = GlobalFree(memh7F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(7)")
             End If
             ' scamem7 Area memoria retro
             If limg7R.Text <> 0 Then 'Ci sono immagini?
@@ -650,8 +650,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(7)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh7R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(7)")
+                freeResult = GlobalFree(memh7R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(7)")
             End If
             ' scamem8 Area memoria fronte
             If limg8F.Text <> 0 Then 'Ci sono immagini?
@@ -672,8 +672,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(8)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh8F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(8)")
+                freeResult = GlobalFree(memh8F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(8)")
             End If
             ' scamem8 Area memoria retro
             If limg8R.Text <> 0 Then 'Ci sono immagini?
@@ -694,8 +694,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(8)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh8R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(8)")
+                freeResult = GlobalFree(memh8R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(8)")
             End If
             ' scamem9 Area memoria fronte
             If limg9F.Text <> 0 Then 'Ci sono immagini?
@@ -719,8 +719,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(9)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh9F.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(9)")
+                freeResult = GlobalFree(memh9F.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(9)")
             End If
             ' scamem9 Area memoria retro
             If limg9R.Text <> 0 Then 'Ci sono immagini?
@@ -741,8 +741,8 @@ Partial Friend Class m_scamemFR
                 If ret3 = 0 Then MsgBox("Error on GlobalUnlock(9)")
 
                 ' Release the image memory block.
-                num = GlobalFree(memh9R.Text)
-                If num <> 0 Then MsgBox("Error on GlobalFree(9)")
+                freeResult = GlobalFree(memh9R.Text)
+                If freeResult <> 0 Then MsgBox("Error on GlobalFree(9)")
             End If
         End If
     End Sub
