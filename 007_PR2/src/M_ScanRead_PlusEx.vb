@@ -64,7 +64,7 @@ Friend Class M_ScanRead_PlusEx
   Private Sub OK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OK.Click
     Dim i As Integer
 
-    Dim Pen As Object
+    Dim hFile As Object
     Dim stringa As String
 
     Dim flm As Boolean
@@ -237,19 +237,19 @@ Friend Class M_ScanRead_PlusEx
 
       stringa = ApplicationData & "\pr2memFront" & estensione
       ' GENERIC_WRITE with CREATE_ALWAYS, so an existing pr2mem file is overwritten.
-      pen = CreateFile(stringa, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-      If pen = INVALID_HANDLE_VALUE Then
+      hFile = CreateFile(stringa, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+      If hFile = INVALID_HANDLE_VALUE Then
         MsgBox("Error on CreateFile(1)")
       End If
 
       ' The pointer returned by GlobalLock is the source buffer. The byte count is the size the
       ' driver reported.
-      res = WriteFile(pen, res, CInt(limg1F.Text), i, 0)
+      res = WriteFile(hFile, res, CInt(limg1F.Text), i, 0)
       If res = -1 Then
         MsgBox("Error on WriteFile(1)")
       End If
 
-      res = CloseHandle(pen)
+      res = CloseHandle(hFile)
       If res = -1 Then
         MsgBox("Error on CloseHandle(1)")
       End If
@@ -275,17 +275,17 @@ Friend Class M_ScanRead_PlusEx
       End If
 
       stringa = ApplicationData & "\pr2memRear" & estensione
-      pen = CreateFile(stringa, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
-      If pen = INVALID_HANDLE_VALUE Then
+      hFile = CreateFile(stringa, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
+      If hFile = INVALID_HANDLE_VALUE Then
         MsgBox("Error on CreateFile(1)")
       End If
 
-      res = WriteFile(pen, res, CInt(limg1R.Text), i, 0)
+      res = WriteFile(hFile, res, CInt(limg1R.Text), i, 0)
       If res = -1 Then
         MsgBox("Error on WriteFile(1)")
       End If
 
-      res = CloseHandle(pen)
+      res = CloseHandle(hFile)
       If res = -1 Then
         MsgBox("Error on CloseHandle(1)")
       End If
