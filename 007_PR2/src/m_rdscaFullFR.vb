@@ -46,14 +46,14 @@ Partial Friend Class m_rdscaFullFR
         Dim llImageR As Object
         Dim hFile As Object
         Dim swrc As Object
-        Dim y As Object
-        Dim retunValue As Object
+        Dim unlockResult As Object
+        Dim returnValue As Object
 
         Dim sTmp2 As String
         Dim bytesWritten As Integer
         Dim fname As String
 
-        Dim hMemFileGlobal As Object
+        Dim lockedPtr As Object
 
         rc1.Text = ""
         tot.Text = ""
@@ -142,8 +142,8 @@ Partial Friend Class m_rdscaFullFR
         If llImageF <> 0 Then
             ' Saving front image
 
-            hMemFileGlobal = GlobalLock(pImageF)
-            If hMemFileGlobal = 0 Then MsgBox("Error on GlobalLock(1)")
+            lockedPtr = GlobalLock(pImageF)
+            If lockedPtr = 0 Then MsgBox("Error on GlobalLock(1)")
             fname = ApplicationData + "\pr2memF.bmp"
 
             hFile = CreateFile(fname, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
@@ -152,28 +152,28 @@ Partial Friend Class m_rdscaFullFR
                 MsgBox("Error on CreateFile(1)")
             End If
 
-            swrc = WriteFile(hFile, hMemFileGlobal, llImageF, bytesWritten, 0)
+            swrc = WriteFile(hFile, lockedPtr, llImageF, bytesWritten, 0)
 
             If swrc = -1 Then
                 MsgBox("Error on WriteFile(1)")
             End If
 
-            retunValue = CloseHandle(hFile)
+            returnValue = CloseHandle(hFile)
 
-            If retunValue = INVALID_HANDLE_VALUE Then
+            If returnValue = INVALID_HANDLE_VALUE Then
                 MsgBox("Error on CloseHandle(1)")
             End If
 
-            y = GlobalUnlock(pImageF)
+            unlockResult = GlobalUnlock(pImageF)
 
 
-            If y = 0 Then
+            If unlockResult = 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
 
-            retunValue = GlobalFree(pImageF)
+            returnValue = GlobalFree(pImageF)
 
-            If retunValue <> 0 Then
+            If returnValue <> 0 Then
                 MsgBox("Error on GlobalFree(1)")
             End If
 
@@ -182,8 +182,8 @@ Partial Friend Class m_rdscaFullFR
         If llImageR <> 0 Then
             ' Saving image rear
 
-            hMemFileGlobal = GlobalLock(pImageR)
-            If hMemFileGlobal = 0 Then MsgBox("Error on GlobalLock(1)")
+            lockedPtr = GlobalLock(pImageR)
+            If lockedPtr = 0 Then MsgBox("Error on GlobalLock(1)")
             fname = ApplicationData + "\pr2memR.bmp"
 
             hFile = CreateFile(fname, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
@@ -192,26 +192,26 @@ Partial Friend Class m_rdscaFullFR
                 MsgBox("Error on CreateFile(1)")
             End If
 
-            swrc = WriteFile(hFile, hMemFileGlobal, llImageR, bytesWritten, 0)
+            swrc = WriteFile(hFile, lockedPtr, llImageR, bytesWritten, 0)
 
             If swrc = -1 Then
                 MsgBox("Error on WriteFile(1)")
             End If
 
-            retunValue = CloseHandle(hFile)
+            returnValue = CloseHandle(hFile)
 
-            If retunValue = INVALID_HANDLE_VALUE Then
+            If returnValue = INVALID_HANDLE_VALUE Then
                 MsgBox("Error on CloseHandle(1)")
             End If
 
-            y = GlobalUnlock(pImageR)
-            If y = 0 Then
+            unlockResult = GlobalUnlock(pImageR)
+            If unlockResult = 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
 
-            retunValue = GlobalFree(pImageR)
+            returnValue = GlobalFree(pImageR)
 
-            If retunValue <> 0 Then
+            If returnValue <> 0 Then
                 MsgBox("Error on GlobalFree(1)")
             End If
 
