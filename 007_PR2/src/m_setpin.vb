@@ -25,7 +25,7 @@ Friend Class m_setpin
         ' CInt throws on empty or non-numeric pin text.
         rc = PrtSetPins(cha, CInt(pin.Text))
         Dim s As String = New String(" "c, 20)
-        s = CStr(CInt(rc))
+        s = CStr(rc)
         rc1.Text = s & "  " & Getrc(rc)
         ' Any of these four reply codes counts as success; other codes leave num_pins unchanged.
         If (rc = 0) Or (rc = 830) Or (rc = 814) Or (rc = 832) Then
