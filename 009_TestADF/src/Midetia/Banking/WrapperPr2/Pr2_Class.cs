@@ -573,7 +573,7 @@ namespace Midetia.Banking.WrapperPr2
 
             // Only names containing "COM" are accepted here. Anything else returns 652 before the
             // driver is called.
-            if (!Port.Contains("COM")) return 652;
+            if (!Port.Contains("COM")) return (Int16)PR2_ErrorCode.PR_BAD_PARAMETER;
 
             gPort.Global = Port;
 
@@ -671,7 +671,7 @@ namespace Midetia.Banking.WrapperPr2
                 // Code 797 from MicrSet is reported to the caller as the reader being absent.
                 // Every other failure gets a generic message. In both cases the text goes into
                 // MicrDataOut and the method returns false.
-                if (res == 797)
+                if (res == (Int16)PR2_ErrorCode.PR_NOMICR)
                     MicrDataOut = "Micr is not present";
                 else
                     MicrDataOut = "Micr set Failure";
@@ -690,10 +690,10 @@ namespace Midetia.Banking.WrapperPr2
                 // These four read codes share one "UNRECOVERABLE ERROR" text. Any other non-zero
                 // code gets the generic text. The method never passes the numeric code back, only
                 // the message.
-                case 650:
-                case 713:
-                case 810:
-                case 815:
+                case (Int16)PR2_ErrorCode.PR_ERR_COMMAPI:
+                case (Int16)PR2_ErrorCode.PR_PAPJAM:
+                case (Int16)PR2_ErrorCode.PR_LOCAL:
+                case (Int16)PR2_ErrorCode.PR_NO_DOC:
                     MicrDataOut = "UNRECOVERABLE ERROR";
                     break;
                 default:
@@ -985,7 +985,7 @@ namespace Midetia.Banking.WrapperPr2
             StringBuilder magnData = new StringBuilder(" ", length);
 
             // 801 is returned when open found no stripe reader of any kind.
-            if (!gPort.HasMagneticH && !gPort.HasMagneticV80 && !gPort.HasMagneticV160) return 801;
+            if (!gPort.HasMagneticH && !gPort.HasMagneticV80 && !gPort.HasMagneticV160) return (Int16)PR2_ErrorCode.PR_NOMAGN;
 
             // The horizontal reader takes priority. Otherwise the vertical form is used, with
             // density VERT080BPI for the 80 bpi reader and 0 for the 160 bpi reader.
@@ -1026,8 +1026,8 @@ namespace Midetia.Banking.WrapperPr2
             UInt16 length = (UInt16)buffer.Length;
 
             // An empty buffer returns 652 before the reader check or any driver call.
-            if (length == 0) return 652;
-            if (!gPort.HasMagneticH && !gPort.HasMagneticV80 && !gPort.HasMagneticV160) return 801;
+            if (length == 0) return (Int16)PR2_ErrorCode.PR_BAD_PARAMETER;
+            if (!gPort.HasMagneticH && !gPort.HasMagneticV80 && !gPort.HasMagneticV160) return (Int16)PR2_ErrorCode.PR_NOMAGN;
 
             if (gPort.HasMagneticH)
             {
@@ -1104,7 +1104,7 @@ namespace Midetia.Banking.WrapperPr2
         public Int16 Print(string buffer)
         {
             uint length = (uint)buffer.Length;
-            if (length == 0) return 652;
+            if (length == 0) return (Int16)PR2_ErrorCode.PR_BAD_PARAMETER;
             return PrtWrite(gPort.Global, buffer, length);
         }
 
@@ -1263,12 +1263,12 @@ namespace Midetia.Banking.WrapperPr2
                 // the second flag 0. A first-read result of 713 is allowed to go on to the rear
                 // read.
                 res = ScanRead_Plus(gPort.Global, ref scanFront, ref bmpPlus, 2, (Int16)OutputFomat, 1);
-                if (res != 0 && res != 713) return res;
+                if (res != 0 && res != (Int16)PR2_ErrorCode.PR_PAPJAM) return res;
                 res = ScanRead_Plus(gPort.Global, ref scanRear, ref bmpPlus, 2, (Int16)OutputFomat, 0);
             }
             else
             {
-                return 652;
+                return (Int16)PR2_ErrorCode.PR_BAD_PARAMETER;
             }
             return res;
         }
