@@ -729,7 +729,7 @@ namespace Midetia.Banking.WrapperPr2
 
             // ScanMode 0 is the front side. The front fields are filled for front-only and
             // front+rear, and the rear fields for rear-only and front+rear.
-            if (ScanMode == 0 || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
+            if (ScanMode == PR2_ScanMode.SCAN_FRONT || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
             {
                 scanFull.ScanMode = (Int16)ScanMode;
                 scanFull.LuminF = 100;
@@ -773,7 +773,7 @@ namespace Midetia.Banking.WrapperPr2
             // Set before the scan runs, so it reads true even if the scan then fails.
             gPort.ScanToMem = true;
 
-            if (ScanMode == 0 || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
+            if (ScanMode == PR2_ScanMode.SCAN_FRONT || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
             {
                 scanFull.ScanMode = (Int16)ScanMode;
                 scanFull.LuminF = 100;
@@ -853,7 +853,7 @@ namespace Midetia.Banking.WrapperPr2
                 bmpPlus.BitmapNameR = nomeFile + "R.bmp";
             }
 
-            if (ScanMode == 0 || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
+            if (ScanMode == PR2_ScanMode.SCAN_FRONT || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
             {
                 scanPlus.ScanMode = (Int16)ScanMode;
                 scanPlus.LuminF = 100;
@@ -918,7 +918,7 @@ namespace Midetia.Banking.WrapperPr2
         public bool Eject()
         {
             // The driver result is ignored, so this overload always returns true.
-            PrtOutput(gPort.Global, 1);
+            PrtOutput(gPort.Global, (int)PR2_EjectDev.OSP);
             return true;
         }
 
@@ -973,7 +973,7 @@ namespace Midetia.Banking.WrapperPr2
             if (res != 0) return false;
 
             // The eject result is ignored. Success depends only on the write.
-            PrtOutput(gPort.Global, 1);
+            PrtOutput(gPort.Global, (int)PR2_EjectDev.OSP);
             return true;
         }
 
@@ -1207,7 +1207,7 @@ namespace Midetia.Banking.WrapperPr2
             else if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF) extension = ".pdf";
             else extension = ".bmp";
 
-            if (ScanMode == 0 || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
+            if (ScanMode == PR2_ScanMode.SCAN_FRONT || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
             {
                 // The front structure uses ScanMode 0 and the rear structure ScanMode 1, whatever
                 // the caller passed. Each window has its own coordinates and clamp.
@@ -1249,7 +1249,7 @@ namespace Midetia.Banking.WrapperPr2
 
             // Any ScanMode outside front, rear and front+rear returns 652 without a read. The
             // scanner settings have already been applied by then.
-            if (ScanMode == 0)
+            if (ScanMode == PR2_ScanMode.SCAN_FRONT)
             {
                 res = ScanRead_Plus(gPort.Global, ref scanFront, ref bmpPlus, 1, (Int16)OutputFomat, 0);
             }
