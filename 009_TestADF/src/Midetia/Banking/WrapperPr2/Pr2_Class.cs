@@ -446,16 +446,12 @@ namespace Midetia.Banking.WrapperPr2
   
         public Int16 Convert_Jpeg2Pdf(string FileNamePdf, string DirToSave, string DirToLoad, Int32 PdfW, Int32 PdfH)
         {
-            Int16 res;
-            res = OL_Jpeg2Pdf(FileNamePdf, DirToSave, DirToLoad, PdfW, PdfH);
-            return res;
+            return OL_Jpeg2Pdf(FileNamePdf, DirToSave, DirToLoad, PdfW, PdfH);
         }
 
         public Int16 PR_Jpeg2Pdf(string PathFolder, string Pdfname, Int32 DocType)
         {
-            Int16 res;
-            res = Jpeg2Pdf(PathFolder, Pdfname, DocType);
-            return res;
+            return Jpeg2Pdf(PathFolder, Pdfname, DocType);
         }
 
         #endregion
@@ -911,8 +907,7 @@ namespace Midetia.Banking.WrapperPr2
             if (res != 0) return res;
 
             // A single window (1) is read with flag 0, using the file names set above.
-            res = ScanRead_Plus(gPort.Global, ref scanPlus, ref bmpPlus, 1, (Int16)OutputFomat, 0);
-            return res;
+            return ScanRead_Plus(gPort.Global, ref scanPlus, ref bmpPlus, 1, (Int16)OutputFomat, 0);
         }
 
         public bool Eject()
