@@ -812,7 +812,7 @@ namespace Midetia.Banking.WrapperPr2
             return res;
         }
 
-        public Int16 ScanPlus(string nomeFile, PR2_ScanMode ScanMode, PR2_ImageBPP ImageBPP, PR2_ScanDPI DPI, PR2_AcquisitionType AcqType, bool AutomaticEject, float StartX, float StartY, float EndX, float EndY, PR2_OutputFormatType OutputFomat)
+        public Int16 ScanPlus(string nomeFile, PR2_ScanMode ScanMode, PR2_ImageBPP ImageBPP, PR2_ScanDPI DPI, PR2_AcquisitionType AcqType, bool AutomaticEject, float StartX, float StartY, float EndX, float EndY, PR2_OutputFormatType OutputFormat)
         {
             Int16 res;
             int maxHeight, maxWidth, resolution;
@@ -833,12 +833,12 @@ namespace Midetia.Banking.WrapperPr2
 
             // The extension follows the output format. Memory formats and plain BMP both fall to
             // ".bmp".
-            if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG)
+            if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG)
             {
                 bmpPlus.BitmapNameF = nomeFile + "F.jpg";
                 bmpPlus.BitmapNameR = nomeFile + "R.jpg";
             }
-            else if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF)
+            else if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF)
             {
                 bmpPlus.BitmapNameF = nomeFile + "F.pdf";
                 bmpPlus.BitmapNameR = nomeFile + "R.pdf";
@@ -907,7 +907,7 @@ namespace Midetia.Banking.WrapperPr2
             if (res != 0) return res;
 
             // A single window (1) is read with flag 0, using the file names set above.
-            return ScanRead_Plus(gPort.Global, ref scanPlus, ref bmpPlus, 1, (Int16)OutputFomat, 0);
+            return ScanRead_Plus(gPort.Global, ref scanPlus, ref bmpPlus, 1, (Int16)OutputFormat, 0);
         }
 
         public bool Eject()
@@ -1156,7 +1156,7 @@ namespace Midetia.Banking.WrapperPr2
             return PrtTestDoc(gPort.Global, ref pDocStatus);
         }
 
-        public Int16 ScanPlusWindow(string nomeFile, PR2_ScanMode ScanMode, PR2_ImageBPP ImageBPP, PR2_ScanDPI DPI, PR2_AcquisitionType AcqType, bool AutomaticEject, float StartX_Front, float StartY_Front, float EndX_Front, float EndY_Front, float StartX_Rear, float StartY_Rear, float EndX_Rear, float EndY_Rear, PR2_OutputFormatType OutputFomat)
+        public Int16 ScanPlusWindow(string nomeFile, PR2_ScanMode ScanMode, PR2_ImageBPP ImageBPP, PR2_ScanDPI DPI, PR2_AcquisitionType AcqType, bool AutomaticEject, float StartX_Front, float StartY_Front, float EndX_Front, float EndY_Front, float StartX_Rear, float StartY_Rear, float EndX_Rear, float EndY_Rear, PR2_OutputFormatType OutputFormat)
         {
             Int16 res;
             int maxHeight, maxWidth, resolution;
@@ -1198,8 +1198,8 @@ namespace Midetia.Banking.WrapperPr2
             }
 
             string extension;
-            if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG) extension = ".jpg";
-            else if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF) extension = ".pdf";
+            if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG) extension = ".jpg";
+            else if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF) extension = ".pdf";
             else extension = ".bmp";
 
             if (ScanMode == PR2_ScanMode.SCAN_FRONT || ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
@@ -1246,20 +1246,20 @@ namespace Midetia.Banking.WrapperPr2
             // scanner settings have already been applied by then.
             if (ScanMode == PR2_ScanMode.SCAN_FRONT)
             {
-                res = ScanRead_Plus(gPort.Global, ref scanFront, ref bmpPlus, 1, (Int16)OutputFomat, 0);
+                res = ScanRead_Plus(gPort.Global, ref scanFront, ref bmpPlus, 1, (Int16)OutputFormat, 0);
             }
             else if (ScanMode == PR2_ScanMode.SCAN_REAR)
             {
-                res = ScanRead_Plus(gPort.Global, ref scanRear, ref bmpPlus, 1, (Int16)OutputFomat, 0);
+                res = ScanRead_Plus(gPort.Global, ref scanRear, ref bmpPlus, 1, (Int16)OutputFormat, 0);
             }
             else if (ScanMode == PR2_ScanMode.SCAN_FRONT_REAR)
             {
                 // Front+rear needs two reads with a window count of 2. The first uses flag 1 and
                 // the second flag 0. A first-read result of 713 is allowed to go on to the rear
                 // read.
-                res = ScanRead_Plus(gPort.Global, ref scanFront, ref bmpPlus, 2, (Int16)OutputFomat, 1);
+                res = ScanRead_Plus(gPort.Global, ref scanFront, ref bmpPlus, 2, (Int16)OutputFormat, 1);
                 if (res != 0 && res != (Int16)PR2_ErrorCode.PR_PAPJAM) return res;
-                res = ScanRead_Plus(gPort.Global, ref scanRear, ref bmpPlus, 2, (Int16)OutputFomat, 0);
+                res = ScanRead_Plus(gPort.Global, ref scanRear, ref bmpPlus, 2, (Int16)OutputFormat, 0);
             }
             else
             {
@@ -1349,7 +1349,7 @@ namespace Midetia.Banking.WrapperPr2
             return PrtSetupDoubleFeed(gPort.Global, enable, mode, threshold, thickness);
         }
 
-        public Int16 ScanPlusEx(string nomeFile, PR2_ScanMode ScanMode, PR2_ImageBPP ImageBPP, PR2_ScanDPI DPI, PR2_AcquisitionType AcqType, bool AutomaticEject, float StartX, float StartY, float EndX, float EndY, PR2_OutputFormatType OutputFomat, int ExtImgType)
+        public Int16 ScanPlusEx(string nomeFile, PR2_ScanMode ScanMode, PR2_ImageBPP ImageBPP, PR2_ScanDPI DPI, PR2_AcquisitionType AcqType, bool AutomaticEject, float StartX, float StartY, float EndX, float EndY, PR2_OutputFormatType OutputFormat, int ExtImgType)
         {
             Int16 res;
             int maxHeight, maxWidth, resolution;
@@ -1391,9 +1391,9 @@ namespace Midetia.Banking.WrapperPr2
             // Memory output formats get no extension. All six image names are then empty, which
             // makes the file names depend only on the output format.
             string extension = "";
-            if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP) extension = ".bmp";
-            else if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG) extension = ".jpg";
-            else if (OutputFomat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF) extension = ".pdf";
+            if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP) extension = ".bmp";
+            else if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_JPEG) extension = ".jpg";
+            else if (OutputFormat == PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_PDF) extension = ".pdf";
 
             if (extension.Length > 0)
             {
@@ -1444,7 +1444,7 @@ namespace Midetia.Banking.WrapperPr2
             if (scanPlusEx.dwEndY > maxHeight) scanPlusEx.dwEndY = maxHeight;
             if (scanPlusEx.dwEndX > maxWidth) scanPlusEx.dwEndX = maxWidth;
 
-            return ScanRead_PlusEx(gPort.Global, ref scanPlusEx, (Int16)OutputFomat);
+            return ScanRead_PlusEx(gPort.Global, ref scanPlusEx, (Int16)OutputFormat);
         }
 
         #endregion
