@@ -335,13 +335,13 @@ namespace Midetia.Banking.WrapperPr2
         private bool BitIsSet(Int64 Value, int Bit)
         {
             if (Bit <= 0) return false;
-            int te = 2;
-            if (Bit == SINGLEDOC) te = -2;
-            else te = 2;
+            int powerBase = 2;
+            if (Bit == SINGLEDOC) powerBase = -2;
+            else powerBase = 2;
 
             // Math.Pow returns a double, and the cast truncates it to an Int64 mask. The result is
             // true when any masked bit of Value is set.
-            return (((Int64)Math.Pow(te, Bit - 1) & Value) > 0);
+            return (((Int64)Math.Pow(powerBase, Bit - 1) & Value) > 0);
         }
 
         /// <summary>
