@@ -10,8 +10,8 @@ namespace Test_ADF
         [STAThread]
         private static void Main()
         {
-            int num = 0;
-            string str = "";
+            int copiesRunning = 0;
+            string startFormName = "";
             foreach (Process process in Process.GetProcesses())
             {
                 string name;
@@ -26,11 +26,11 @@ namespace Test_ADF
                 }
                 if (name.Contains("NETWrapperTest"))
                 {
-                    num++;
+                    copiesRunning++;
                     // The count includes this process when its own name matches, so reaching two
                     // means one other copy is running. Contains also matches longer names that
                     // embed the text.
-                    if (num == 2)
+                    if (copiesRunning == 2)
                     {
                         MessageBox.Show("App already running!", "NETWrapperTest");
                         return;
@@ -49,15 +49,15 @@ namespace Test_ADF
                 XmlNode node = document.SelectSingleNode("/configuration/IniForm");
                 if (node != null)
                 {
-                    str = node.InnerText.Trim();
+                    startFormName = node.InnerText.Trim();
                 }
             }
             catch (Exception exception)
             {
                 Console.WriteLine("[ADF_DemoApp][GetString] Caught: {0}", exception.Message);
             }
-            // An empty, missing or unreadable setting leaves str empty, which opens Demo_MPS.
-            if (str == "ADFTest1")
+            // An empty, missing or unreadable setting leaves startFormName empty, which opens Demo_MPS.
+            if (startFormName == "ADFTest1")
             {
                 Application.Run(new ADFTest1());
             }
