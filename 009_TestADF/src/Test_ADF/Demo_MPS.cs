@@ -105,7 +105,7 @@ namespace Test_ADF
         private void ExitStrategy(bool ADFenabled)
         {
             if (ADFenabled)
-                Pr2obj.ADF_SetStatus(0); //disable ADF device
+                Pr2obj.ADF_SetStatus((int)PR2_State.DISABLED); //disable ADF device
          }
 
         private void Demo_MPS_Load(object sender, EventArgs e)
@@ -403,7 +403,7 @@ namespace Test_ADF
             switch (ret) //possibili valori: 0 = connessione ok, 601 = connessione gia aperta
             {
                 case 0:
-                case 601:this.Cursor = Cursors.Default;
+                case (int)PR2_ErrorCode.PR_ALR_OPEN:this.Cursor = Cursors.Default;
                     return 0;
                      
                default:
