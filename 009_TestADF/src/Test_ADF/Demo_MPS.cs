@@ -262,19 +262,19 @@ namespace Test_ADF
                 // width 20.0.
                 if ((doc_width_mm + left_margin_mm) > 210.0F)
                 {
-                    float diffA4 = (float)(doc_width_mm + left_margin_mm - 210.0F); //sforamento oltre formato a4 in mm
-                    float doc_width_sens_a4_mm = (float)(doc_width_mm - diffA4); //larghezza documento sensibile nel formato a4
+                    float diffA4 = doc_width_mm + left_margin_mm - 210.0F; //sforamento oltre formato a4 in mm
+                    float doc_width_sens_a4_mm = doc_width_mm - diffA4; //larghezza documento sensibile nel formato a4
 
                     margine_dx_offset_mm = 0F;
                     margine_sx_offset_mm = 0F;
                     //**********  settaggio top/left margin in mm e window x e dimy in 1/10di mm  ************
 
-                    X_window_pdf = (float)doc_width_sens_a4_mm / 10.0F;
+                    X_window_pdf = doc_width_sens_a4_mm / 10.0F;
                     // The height passed is 30.0 in both branches.
                     yDimy_mm = 30.0F;
-                    offset_x_mm = (float)diffA4 / 10.0F;
+                    offset_x_mm = diffA4 / 10.0F;
                     offset_y_mm = 0.0F;
-                    width_mm = (float)(doc_width_mm) / 10.0F;
+                    width_mm = doc_width_mm / 10.0F;
                     dimy = 30.0F;
 
 
