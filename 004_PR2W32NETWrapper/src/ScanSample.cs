@@ -729,7 +729,7 @@ namespace PR2W32_NETWrapper
             bttViewImgF.Enabled = false;
             bttViewImgR.Enabled = false;
             short runerror;
-            float starty=0, startx=0, endy=0, endx=0, tmpx0, tmpx1, tmpx2, tmpx3, tmpx4, tmpy0, tmpy3;
+            float starty=0, startx=0, endy=0, endx=0, docWidth, leftDistanceMm, widthWithinA4Mm, overrunMm, secondStartX, secondStartY, secondEndY;
             uint dwidth, dleft;
                       
             // Each special-document attribute is set or cleared on every scan, so the current
@@ -877,32 +877,32 @@ namespace PR2W32_NETWrapper
                             // dwidth and dleft are taken as counts of 1/240 inch, so multiplying
                             // by 25.4 and dividing by 240 gives millimetres; for example 1920
                             // gives 1920 × 25.4 / 240 = 203.2 mm, and 240 gives 25.4 mm.
-                            tmpx0 = (float)(((float)dwidth * 25.4) / 240);  //mm
-                            tmpx1 = (float)(((float)dleft * 25.4) / 240);  //mm
+                            docWidth = (float)(((float)dwidth * 25.4) / 240);  //mm
+                            leftDistanceMm = (float)(((float)dleft * 25.4) / 240);  //mm
 
                                 // When the left distance plus the width passes 210 mm, the A4
                                 // width, the scan is split into two windows; with 203.2 + 25.4 =
-                                // 228.6 mm, the overrun tmpx3 is 18.6 mm.
-                                if ((tmpx0 + tmpx1) > 210)
+                                // 228.6 mm, the overrun (overrunMm) is 18.6 mm.
+                                if ((docWidth + leftDistanceMm) > 210)
                                 {
-                                    tmpx3 = tmpx0 + tmpx1 - 210; //mm (Part of istogram refers to scan)
-                                    // tmpx2 is the document width less the overrun, so in the
+                                    overrunMm = docWidth + leftDistanceMm - 210; //mm (Part of istogram refers to scan)
+                                    // widthWithinA4Mm is the document width less the overrun, so in the
                                     // example 203.2 − 18.6 = 184.6 mm and the first window runs
                                     // from 0 to 18.46 cm in X.
-                                    tmpx2 = tmpx0 - tmpx3;  //mm
+                                    widthWithinA4Mm = docWidth - overrunMm;  //mm
                                     //1 - INITIAL VALUES                  
                                     starty = 0;       //cm
                                     startx = 0;       //cm
-                                    endx = (float)(tmpx2 / 10.0); //cm
+                                    endx = (float)(widthWithinA4Mm / 10.0); //cm
                                     endy = (float)(30.0);    //cm
                                     //2 - 1)
-                                    tmpy0 = 0;        //cm
+                                    secondStartY = 0;        //cm
                                     // The second window starts at the overrun in cm, 1.86 cm in
                                     // the example, and ends at the full document width, 20.32 cm.
-                                    tmpx4 = (float)(tmpx3 / 10.0);  //cm
+                                    secondStartX = (float)(overrunMm / 10.0);  //cm
                                     //3 - 2)
-                                    tmpx0 = (float)(tmpx0 / 10.0); //cm
-                                    tmpy3 = (float)(30.0);   //cm
+                                    docWidth = (float)(docWidth / 10.0); //cm
+                                    secondEndY = (float)(30.0);   //cm
 
                                     // ScanPlusWindow takes the first window's start x, start y,
                                     // end x and end y, then the second window's four values in the
@@ -917,10 +917,10 @@ namespace PR2W32_NETWrapper
                                             starty,     //First start point scan (y)                
                                             endx,       //First end point scan (x)
                                             endy,       //First end point scan (y)
-                                            tmpx4,      //Second start point scan (x)
-                                            tmpy0,      //Second start point scan (y)
-                                            tmpx0,      //Second end point scan (x)
-                                            tmpy3,      //Second end point scan (y)
+                                            secondStartX,      //Second start point scan (x)
+                                            secondStartY,      //Second start point scan (y)
+                                            docWidth,      //Second end point scan (x)
+                                            secondEndY,      //Second end point scan (y)
                                             PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);                                                            
                                 }
                                 else
