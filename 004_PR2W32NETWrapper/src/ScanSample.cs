@@ -1061,9 +1061,9 @@ namespace PR2W32_NETWrapper
         //the function shows the front image previously saved on scan image process
         private void bttViewImgF_Click(object sender, EventArgs e)
         {
-            int ptr;
+            int result;
             string name_file;
-            int move_offset,size_object;
+            int imageSize,imageAddress;
             Form tmp_form;
 
             // In memory mode, the data passed as gPort.pImageF and gPort.llImageF is saved as
@@ -1071,32 +1071,32 @@ namespace PR2W32_NETWrapper
             if (gPort.ScanToMem == true) 
             {
                 name_file = null;
-                move_offset = 0;
-                size_object = 0;
+                imageSize = 0;
+                imageAddress = 0;
 
                 //Init Library
-                ptr = IMAGEPROCAPI.OL_Init(name_file);
-                if (ptr != 0)
+                result = IMAGEPROCAPI.OL_Init(name_file);
+                if (result != 0)
                 { 
                     TxtPrinterReplay.Text = "OL_Init failed";
                     return;
                 }
 
                 //Put image in PTR
-                ptr = IMAGEPROCAPI.OL_Put_BMP(gPort.pImageF, gPort.llImageF);
-                if (ptr != 0) TxtPrinterReplay.Text = "OL_Put_BMP failed";
+                result = IMAGEPROCAPI.OL_Put_BMP(gPort.pImageF, gPort.llImageF);
+                if (result != 0) TxtPrinterReplay.Text = "OL_Put_BMP failed";
 
                 //Save on memory
-                ptr = IMAGEPROCAPI.OL_SaveMemory(-1, 0, ref size_object, ref move_offset);
-                if (ptr != 0)
+                result = IMAGEPROCAPI.OL_SaveMemory(-1, 0, ref imageAddress, ref imageSize);
+                if (result != 0)
                 {
                     TxtPrinterReplay.Text = "OL_SaveMemory failed";
                     return;
                 }
 
                 //Save to File
-                ptr = IMAGEPROCAPI.OL_Save_File(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures) + "\\ScanPictureF.tiff");
-                if (ptr != 0)
+                result = IMAGEPROCAPI.OL_Save_File(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures) + "\\ScanPictureF.tiff");
+                if (result != 0)
                 {
                     TxtPrinterReplay.Text = "OL_Save_File failed";
                     return;
@@ -1121,9 +1121,9 @@ namespace PR2W32_NETWrapper
         //the function shows the rear image previously saved on scan image process
         private void bttViewImgR_Click(object sender, EventArgs e)
         {
-            int ptr;
+            int result;
             string name_file = null;
-            int move_offset = 0, size_object = 0;
+            int imageSize = 0, imageAddress = 0;
             Form tmp_form;
 
             // After a file scan the viewer opens ScanPictureR.bmp at once. In memory mode the image
@@ -1135,24 +1135,24 @@ namespace PR2W32_NETWrapper
                 tmp_form.Show();
                 return;
             }
-            ptr = IMAGEPROCAPI.OL_Init(name_file);
-            if (ptr != 0)
+            result = IMAGEPROCAPI.OL_Init(name_file);
+            if (result != 0)
                 TxtPrinterReplay.Text = "OL_Init failed";
             else
             {
-                ptr = IMAGEPROCAPI.OL_Put_BMP(gPort.pImageR, gPort.llImageR);
-                if (ptr != 0)
+                result = IMAGEPROCAPI.OL_Put_BMP(gPort.pImageR, gPort.llImageR);
+                if (result != 0)
                     TxtPrinterReplay.Text = "OL_Put_BMP failed";
                 else
                 {
 
-                    ptr = IMAGEPROCAPI.OL_SaveMemory(-1, 0, ref size_object, ref move_offset);
-                    if (ptr != 0)
+                    result = IMAGEPROCAPI.OL_SaveMemory(-1, 0, ref imageAddress, ref imageSize);
+                    if (result != 0)
                         TxtPrinterReplay.Text = "OL_SaveMemory failed";
                     else
                     {
-                        ptr = IMAGEPROCAPI.OL_Save_File(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures) + "\\ScanPictureR.tiff");
-                        if (ptr != 0)
+                        result = IMAGEPROCAPI.OL_Save_File(System.Environment.GetFolderPath(System.Environment.SpecialFolder.MyPictures) + "\\ScanPictureR.tiff");
+                        if (result != 0)
                             TxtPrinterReplay.Text = "OL_Save_File failed";
                         else
                         {
