@@ -217,7 +217,7 @@ namespace PR2W32_NETWrapper
             }
             StringBuilder CMC7_RIS_OCR = new StringBuilder(256);
             int Ris;
-            int CodiceErroreOCR = 0;
+            int rotation = 0;
             toolStripStatusLabel1.Text = "Please wait untill the process finish";
             Cursor.Current = Cursors.WaitCursor;
             // Lets the status text and cursor repaint before the loop blocks the UI thread.
@@ -233,7 +233,7 @@ namespace PR2W32_NETWrapper
             {
                 procedingFileName = file;
                 Ris = IMAGEPROCAPI.OL_Put_File(file);
-                Ris = IMAGEPROCAPI.OL_Get_OCR_String(CMC7_RIS_OCR, ref CodiceErroreOCR);
+                Ris = IMAGEPROCAPI.OL_Get_OCR_String(CMC7_RIS_OCR, ref rotation);
                 if (Ris == OLERRORS.OL_NO_ERROR)
                 {
                     dataGridView1[0, i].Value = procedingFileName;

@@ -340,10 +340,10 @@ namespace PR2W32_NETWrapper
             }
             RisOCR = IMAGEPROCAPI.OL_Set_OCR_Type(TipoOCR);
             RisOCR = IMAGEPROCAPI.OL_Put_File(Filename+"R.bmp");
-            int ConfidenceCmc7 = 0;
-            // The buffer, with capacity 256, receives the OCR text; ConfidenceCmc7 is filled by
+            int rotation = 0;
+            // The buffer, with capacity 256, receives the OCR text; rotation is filled by
             // reference.
-            RisOCR = IMAGEPROCAPI.OL_Get_OCR_String(CMC7_RIS_OCR, ref ConfidenceCmc7);
+            RisOCR = IMAGEPROCAPI.OL_Get_OCR_String(CMC7_RIS_OCR, ref rotation);
             txtOcrReply.Text = CMC7_RIS_OCR.ToString();
           }
 

@@ -290,8 +290,8 @@ namespace PR2W32_NETWrapper
             sFilename = TxtNameFile.Text+"F.bmp";
             err = IMAGEPROCAPI.OL_Put_File(sFilename);
 
-            int nOCRLen = 0;
-            err = IMAGEPROCAPI.OL_Get_OCR_String(str, ref nOCRLen);
+            int rotation = 0;
+            err = IMAGEPROCAPI.OL_Get_OCR_String(str, ref rotation);
 
             if (err != 0)
                 str.Append("");
