@@ -66,7 +66,7 @@ namespace PR2W32_NETWrapper
 
             float StartX, StartY, EndX, EndY;
             float StartX1, StartY1, EndX1, EndY1,porzione1,porzione2,porzione;
-            float db1, db2, misui, db3, db4;
+            float secondStartX, secondStartY, misui, secondEndX, secondEndY;
 
             // Each special-doc attribute is set or cleared on every scan, so a setting from an
             // earlier scan does not carry over.
@@ -210,10 +210,10 @@ namespace PR2W32_NETWrapper
 
                         // The second window runs from the overrun to the full width. With the
                         // example numbers it spans 3.13 to 19.05 cm across and 0 to 30 cm down.
-                        db1 = misui / 10;
-                        db2 = 0;
-                        db3 = porzione1 / 10;
-                        db4 = 30;
+                        secondStartX = misui / 10;
+                        secondStartY = 0;
+                        secondEndX = porzione1 / 10;
+                        secondEndY = 30;
 
                      result = Pr2obj.ScanPlusWindow(TxtNameFile.Text,
                             gScanProperty.Scan_Mode,
@@ -223,8 +223,8 @@ namespace PR2W32_NETWrapper
                             chkAutomatic.Checked,
                             StartX1, StartY1,
                             EndX1, EndY1,
-                            db1, db2,
-                            db3, db4, Midetia.Banking.WrapperPr2.PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);
+                            secondStartX, secondStartY,
+                            secondEndX, secondEndY, Midetia.Banking.WrapperPr2.PR2_OutputFormatType.SCAN_OUTPUT_FORMAT_FILE_BMP);
                     }
                     else
                     {
