@@ -52,7 +52,7 @@ namespace PR2W32_NETWrapper
         private void BttScan_Click(object sender, EventArgs e)
         {
             short result = 0;
-            StringBuilder str = new StringBuilder(256);
+            StringBuilder ocrText = new StringBuilder(256);
             
             TxtPrinterReplay.Text = "Please Wait";
             // Update repaints the status box now, because the scan call blocks the UI thread until
@@ -291,12 +291,12 @@ namespace PR2W32_NETWrapper
             err = IMAGEPROCAPI.OL_Put_File(sFilename);
 
             int rotation = 0;
-            err = IMAGEPROCAPI.OL_Get_OCR_String(str, ref rotation);
+            err = IMAGEPROCAPI.OL_Get_OCR_String(ocrText, ref rotation);
 
             if (err != 0)
-                str.Append("");
+                ocrText.Append("");
             
-            txtCodeLine.Text = str.ToString();
+            txtCodeLine.Text = ocrText.ToString();
 
             //--------------------------------------------------
 
@@ -460,16 +460,16 @@ namespace PR2W32_NETWrapper
 
             if (openFileDialog1.ShowDialog() == DialogResult.OK)
             {
-                string str = openFileDialog1.FileName;
+                string modelPath = openFileDialog1.FileName;
                 // Only the text before the first dot of the last path part is kept. For example,
                 // C:\m\OCRB_NEW.tif gives OCRB_NEW, and a.b.tif gives a.
-                string[] arr1=str.Split('\\', '/');
+                string[] pathParts=modelPath.Split('\\', '/');
 
-                int n = arr1.Length;
-                string s1 =arr1[n-1];
-                string[] arr2 = s1.Split('.');
+                int n = pathParts.Length;
+                string lastPart =pathParts[n-1];
+                string[] nameParts = lastPart.Split('.');
 
-                txtOcrType.Text = arr2[0].ToString();
+                txtOcrType.Text = nameParts[0].ToString();
             }
         }
     }
