@@ -120,7 +120,7 @@ namespace PR2W32_NETWrapper
                 string TifFileName = FileNameElems[Offset - 1];
                 Seperators[0] = '.';
                 OcrTypeElement = TifFileName.Split(Seperators);
-                txtOcrType.Text = OcrTypeElement[0].ToString();
+                txtOcrType.Text = OcrTypeElement[0];
             }
         }
 

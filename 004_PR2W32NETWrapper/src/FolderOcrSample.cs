@@ -299,7 +299,7 @@ namespace PR2W32_NETWrapper
                 // Only the file name before its first dot becomes the OCR type: a path ending in
                 // OCRB_NEW.tif gives "OCRB_NEW", and E13B.v2.tif gives "E13B".
                 string[] TempString1 = LastNameString.Split('.');
-                txtOcrType.Text = TempString1[0].ToString();
+                txtOcrType.Text = TempString1[0];
             }
         }
 

@@ -469,7 +469,7 @@ namespace PR2W32_NETWrapper
                 string lastPart =pathParts[n-1];
                 string[] nameParts = lastPart.Split('.');
 
-                txtOcrType.Text = nameParts[0].ToString();
+                txtOcrType.Text = nameParts[0];
             }
         }
     }
