@@ -35,7 +35,7 @@ namespace PR2W32_NETWrapper
         /// <summary>
         /// Null until a folder is confirmed with OK; Process returns at once while it is null.
         /// </summary>
-        private string[] filesToPrecess;
+        private string[] filesToProcess;
         
         protected override void Dispose(bool disposing)
         {
@@ -211,7 +211,7 @@ namespace PR2W32_NETWrapper
 
         private void BttScan_Click(object sender, EventArgs e)
         {
-            if (filesToPrecess == null)
+            if (filesToProcess == null)
             {
                 return;
             }
@@ -224,12 +224,12 @@ namespace PR2W32_NETWrapper
             Application.DoEvents();
             // One row per file, sized before the loop; i advances on success and failure alike, so
             // every row is written. An empty folder leaves the grid empty.
-            dataGridView1.RowCount = filesToPrecess.Length;
+            dataGridView1.RowCount = filesToProcess.Length;
             // The OCR type is the text in txtOcrType, "OCRB_NEW" until a model file is picked.
             Ris = IMAGEPROCAPI.OL_Set_OCR_Type(txtOcrType.Text);
             int i = 0;
             string procedingFileName;
-            foreach (string file in filesToPrecess)
+            foreach (string file in filesToProcess)
             {
                 procedingFileName = file;
                 Ris = IMAGEPROCAPI.OL_Put_File(file);
@@ -313,7 +313,7 @@ namespace PR2W32_NETWrapper
             {
                 // Only .bmp files directly in the folder are listed, not those in subfolders. On
                 // Cancel the previous list is kept.
-                filesToPrecess = Directory.GetFiles(fbd.SelectedPath, "*.bmp");
+                filesToProcess = Directory.GetFiles(fbd.SelectedPath, "*.bmp");
             }
            string PathOCR=null;
             int ris;
