@@ -103,7 +103,7 @@ namespace PR2W32_NETWrapper
         {
             OpenFileDialog openFileDialog1 = new OpenFileDialog();
             string[] FileNameElems, OcrTypeElement;
-            char[] Seperators = new char[1];
+            char[] separators = new char[1];
 
             openFileDialog1.InitialDirectory = System.IO.Path.GetDirectoryName(System.Windows.Forms.Application.ExecutablePath); ;
             openFileDialog1.Filter = "tif files (*.tif)|*.tif";
@@ -118,8 +118,8 @@ namespace PR2W32_NETWrapper
                 FileNameElems = FileNameLoad.Split('\\', '/');
                 int Offset = FileNameElems.Length;
                 string TifFileName = FileNameElems[Offset - 1];
-                Seperators[0] = '.';
-                OcrTypeElement = TifFileName.Split(Seperators);
+                separators[0] = '.';
+                OcrTypeElement = TifFileName.Split(separators);
                 txtOcrType.Text = OcrTypeElement[0];
             }
         }
