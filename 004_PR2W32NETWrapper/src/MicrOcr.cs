@@ -278,8 +278,7 @@ namespace PR2W32_NETWrapper
             res = Pr2obj.ReadMicr(TipoFontMicr, ref StringaMicr);
             if (res == true)
             {
-                string st = "Dati Micr : " + StringaMicr;
-                txtMicrReplay.Text = st;
+                txtMicrReplay.Text = "Dati Micr : " + StringaMicr;
                 txtMicrReplay.Update();
             }
             else

@@ -345,8 +345,7 @@ namespace PR2W32_NETWrapper
 
             if (iRetCode == true)
             {
-                string sDato = "Dati Micr : " + Data;
-                txtMicrReplay.Text = sDato;
+                txtMicrReplay.Text = "Dati Micr : " + Data;
                 // Update repaints at once, because the print and scan calls that follow keep the
                 // UI thread busy.
                 txtMicrReplay.Update();
