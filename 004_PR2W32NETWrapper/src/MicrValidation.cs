@@ -323,7 +323,7 @@ namespace PR2W32_NETWrapper
 
         private void BttScan_Click(object sender, EventArgs e)
         {
-            bool iRetCode;
+            bool ok;
             short nRetCode;
             PR2_ScanMode ScanningMode;
             string Data = " ";
@@ -341,9 +341,9 @@ namespace PR2W32_NETWrapper
             
             // Data starts as a single space and is passed by reference, so whatever ReadMicr
             // leaves in it is what gets shown and printed below.
-            iRetCode = Pr2obj.ReadMicr(FontMicr, ref Data);
+            ok = Pr2obj.ReadMicr(FontMicr, ref Data);
 
-            if (iRetCode == true)
+            if (ok == true)
             {
                 txtMicrReplay.Text = "Dati Micr : " + Data;
                 // Update repaints at once, because the print and scan calls that follow keep the
@@ -361,14 +361,14 @@ namespace PR2W32_NETWrapper
             // stands after ReadMicr.
             if (chkValidate.Checked == true)
             {
-                      iRetCode = Pr2obj.PrintText("INVALIDATE",1,1,60, 2,PR2_CHARSET.International1);
-                      if (iRetCode == false)
+                      ok = Pr2obj.PrintText("INVALIDATE",1,1,60, 2,PR2_CHARSET.International1);
+                      if (ok == false)
                       {
                          txtPrinterReplay.Text = "Failed to invalidate";
                          txtMicrReplay.Update();
                       }
-                   iRetCode = Pr2obj.PrintText(Data, 1, 2, 60, 2, PR2_CHARSET.International1);
-                   if (iRetCode == false)
+                   ok = Pr2obj.PrintText(Data, 1, 2, 60, 2, PR2_CHARSET.International1);
+                   if (ok == false)
                    {
                        txtPrinterReplay.Text = "Failed to invalidate";
                        txtMicrReplay.Update();
