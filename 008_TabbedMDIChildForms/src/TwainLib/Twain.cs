@@ -451,7 +451,7 @@ public class Twain {
         }
         // The container comes back as a global handle. It must be locked before reading and
         // unlocked on every return path.
-        pTW_ONEALUE item = (pTW_ONEALUE) Marshal.PtrToStructure(GlobalLock(cap1.Handle), typeof(pTW_ONEALUE));
+        TW_ONEVALUE item = (TW_ONEVALUE) Marshal.PtrToStructure(GlobalLock(cap1.Handle), typeof(TW_ONEVALUE));
         uint conditionCode = item.Item;
         // A zero result means no operation is supported on this capability.
         if(conditionCode == 0) { 
@@ -542,7 +542,7 @@ public class Twain {
                 CloseSrc();
                 return -1;
         }
-        pTW_ONEALUE item1 = (pTW_ONEALUE) Marshal.PtrToStructure(GlobalLock(cap.Handle), typeof(pTW_ONEALUE));
+        TW_ONEVALUE item1 = (TW_ONEVALUE) Marshal.PtrToStructure(GlobalLock(cap.Handle), typeof(TW_ONEVALUE));
         uint itemFeederEnable = item1.Item;
         GlobalUnlock(cap.Handle);            
 
@@ -570,7 +570,7 @@ public class Twain {
             id = pEnum.CurrentIndex;
             GlobalUnlock(cap.Handle);
         } else { // One_value
-            pTW_ONEALUE item1 = (pTW_ONEALUE) Marshal.PtrToStructure(GlobalLock(cap.Handle), typeof(pTW_ONEALUE));
+            TW_ONEVALUE item1 = (TW_ONEVALUE) Marshal.PtrToStructure(GlobalLock(cap.Handle), typeof(TW_ONEVALUE));
             id = (int) item1.Item;
             GlobalUnlock(cap.Handle);            
         }

@@ -263,7 +263,7 @@ namespace TwainLib {
     }
 
     [StructLayout(LayoutKind.Sequential, Pack = 2)]
-    public struct pTW_ONEALUE {
+    public struct TW_ONEVALUE {
         public short ItemType;
         public uint Item;
     }
