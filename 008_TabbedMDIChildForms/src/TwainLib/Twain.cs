@@ -472,7 +472,7 @@ public class Twain {
         TwCC rc = CapSupported(TwCap.CAP_AUTOFEED);
         if ( rc != TwCC.Success ) {
             CloseSrc();
-            return (int) 13; // autofeed non supportata
+            return (int)TwCC.CapUnsupported; // autofeed non supportata
         }        
         cap1 = new TwCapability(TwCap.CAP_AUTOFEED, AutoFeedEnable, TwType.BOOL);
         res = DScap(appid, srcds, TwDG.Control, TwDAT.Capability, TwMSG.Set, cap1);
@@ -533,7 +533,7 @@ public class Twain {
         TwCC conditionCode = CapSupported(TwCap.CAP_FEEDERENABLED);
         if(conditionCode != TwCC.Success) {
             CloseSrc();
-            return (int) 13; // FEEDERENABLED non supportata
+            return (int)TwCC.CapUnsupported; // FEEDERENABLED non supportata
         }
         
         cap        = new TwCapability(TwCap.CAP_FEEDERENABLED, (short) 1, TwType.BOOL);
