@@ -226,23 +226,23 @@ public class Twain {
         // Id starts at 0 so that the DSM fills it in when OpenDSM succeeds.
         appid = new TwIdentity();
         appid.Id                    = 0;
-        appid.Version.MajorNum      = (short) 1;
-        appid.Version.MinorNum      = (short) 800;
+        appid.Version.MajorNum      = 1;
+        appid.Version.MinorNum      = 800;
         appid.Version.Language      = LanguageUSA;
         appid.Version.Country       = CountryUSA;
         appid.Version.Info          = "Scan2File 2.00";
-        appid.SupportedGroups =    (int) (TwGroups) (TwGroups.DG_IMAGE | TwGroups.DG_CONTROL);
+        appid.SupportedGroups =    (int) (TwGroups.DG_IMAGE | TwGroups.DG_CONTROL);
         // The global flag picks the declared protocol: 1.9 by default, or 2.0 together with the
         // MICR-enabled group flag.
         if (!Sca2File_Global.g_bTWAIN20)
         {
-            appid.ProtocolMajor = (short) 1;
-            appid.ProtocolMinor = (short) 9;
+            appid.ProtocolMajor = 1;
+            appid.ProtocolMinor = 9;
         }
         else
         {
-            appid.ProtocolMajor = (short) 2;
-            appid.ProtocolMinor = (short) 0;
+            appid.ProtocolMajor = 2;
+            appid.ProtocolMinor = 0;
             appid.SupportedGroups |= (int) TwGroups.DF_MICRENABLED;
         }
         appid.Manufacturer        = "Midetia";
@@ -373,10 +373,10 @@ public class Twain {
     public void getPictureInfo() {
         TwEXImageInfo   imageinfo = new TwEXImageInfo();
         TW_INFO         infomy = new TW_INFO();
-        infomy.InfoID             = (short) 18048;
-        infomy.ItemType           = (short) 0;
+        infomy.InfoID             = 18048;
+        infomy.ItemType           = 0;
         infomy.NumItems           = 1;
-        infomy.ReturnCode         = (short) 0;
+        infomy.ReturnCode         = 0;
         imageinfo.Info            = infomy;
         TwRC rc = DSeiinf(appid, srcds, TwDG.Image, TwDAT.ExtImageInfo, TwMSG.Get, imageinfo);
         if(rc != TwRC.SUCCESS) { 
@@ -687,10 +687,10 @@ public class Twain {
             {
                 TwEXImageInfo imageinfo = new TwEXImageInfo();
                 TW_INFO infomy = new TW_INFO();
-                infomy.InfoID = (short)4675;
-                infomy.ItemType = (short)0;
+                infomy.InfoID = 4675;
+                infomy.ItemType = 0;
                 infomy.NumItems = 0;
-                infomy.ReturnCode = (short)0;
+                infomy.ReturnCode = 0;
                 // GlobalAlloc flag 0 asks for fixed memory. The source writes the MICR text here
                 // as a null-terminated ANSI string.
                 IntPtr hdl = GlobalAlloc(0, 256);
@@ -789,10 +789,10 @@ public class Twain {
             if (TabbedMDIChildForms.Globale.MicrEnable) {
                 TwEXImageInfo imageinfo = new TwEXImageInfo();
                 TW_INFO infomy = new TW_INFO();
-                infomy.InfoID       = (short) 4675;
-                infomy.ItemType     = (short) 0;
+                infomy.InfoID       = 4675;
+                infomy.ItemType     = 0;
                 infomy.NumItems     = 0;
-                infomy.ReturnCode   = (short) 0;
+                infomy.ReturnCode   = 0;
                 IntPtr hdl = GlobalAlloc(0, 128);
                 IntPtr pdl = GlobalLock(hdl);
                 infomy.Item         = pdl;
@@ -865,7 +865,7 @@ public class Twain {
             // freed here and passed as a locked pointer.
             memoria.Flags = (short)TwMF.AppOwns | (short)TwMF.Pointer;
             memoria.Length = setuppic.MaxBufSize;
-            hbitmap = GlobalAlloc(0x0000, (int)setuppic.MaxBufSize);
+            hbitmap = GlobalAlloc(0x0000, setuppic.MaxBufSize);
             IntPtr imagedata = GlobalLock(hbitmap);
             memoria.TheMem = imagedata;
             imagepic.Memory = memoria;
@@ -899,10 +899,10 @@ public class Twain {
             {
                 TwEXImageInfo imageinfo = new TwEXImageInfo();
                 TW_INFO infomy = new TW_INFO();
-                infomy.InfoID = (short)4675;
-                infomy.ItemType = (short)0;
+                infomy.InfoID = 4675;
+                infomy.ItemType = 0;
                 infomy.NumItems = 0;
-                infomy.ReturnCode = (short)0;
+                infomy.ReturnCode = 0;
                 IntPtr hdl = GlobalAlloc(0, 128);
                 IntPtr pdl = GlobalLock(hdl);
                 infomy.Item = pdl;
@@ -940,8 +940,8 @@ public class Twain {
                                                        imagepic.Memory.Length,
                                                        imagepic.Rows,
                                                        imagepic.Columns,
-                                                       (int)imgInfo.PixelType,
-                                                       (int)imgInfo.SamplesPerPixel);
+                                                       imgInfo.PixelType,
+                                                       imgInfo.SamplesPerPixel);
             pics.Add(img);
             counter++;
 
