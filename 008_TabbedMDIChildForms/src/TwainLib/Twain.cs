@@ -264,10 +264,10 @@ public class Twain {
         // closes a file in the current working directory. "hh" is a 12-hour hour with no AM/PM
         // marker.
         if (TabbedMDIChildForms.Globale.DebugFileEnable == 1) {
-            string s11 = DateTime.Now.ToString("dd/MM/yy hh.mm.ss") + "---Twainlib - " + message;
-            TextWriter t1 = new StreamWriter("Scan2FileDBG.txt", true);
-            t1.WriteLine( s11);
-            t1.Close();
+            string logLine = DateTime.Now.ToString("dd/MM/yy hh.mm.ss") + "---Twainlib - " + message;
+            TextWriter logWriter = new StreamWriter("Scan2FileDBG.txt", true);
+            logWriter.WriteLine( logLine);
+            logWriter.Close();
         }
     }
     /// <summary>
@@ -595,7 +595,7 @@ public class Twain {
         TwRC   rc,res;
         TwCapability  cap;
         TwUserInterface  guif;
-        short X=1;
+        short transferCount=1;
         
         if (TabbedMDIChildForms.Globale.MicrEnable) {
             MicrEnable();
@@ -604,9 +604,9 @@ public class Twain {
         if (MultiImage) {
             // An XFERCOUNT of -1 lets the source deliver any number of pages; 1 limits the batch
             // to a single page.
-            X = -1;
+            transferCount = -1;
         }
-        cap        = new TwCapability(TwCap.XFERCOUNT, X);
+        cap        = new TwCapability(TwCap.XFERCOUNT, transferCount);
         res        = DScap(appid, srcds, TwDG.Control, TwDAT.Capability, TwMSG.Set, cap);
         if(TwRC.SUCCESS != res) {
             CloseSrc();
@@ -834,7 +834,7 @@ public class Twain {
         DebugWrite("TransferMemoryPictures");
         int counter = 0;
         ArrayList pics = new ArrayList();
-        IntPtr hbitmap = IntPtr.Zero;
+        IntPtr hBuffer = IntPtr.Zero;
         TwRC rc;
         TwPendingXfers pendingXfer = new TwPendingXfers();
         DAT_SETUPMEMXFER setuppic = new DAT_SETUPMEMXFER();
@@ -865,8 +865,8 @@ public class Twain {
             // freed here and passed as a locked pointer.
             memoria.Flags = (short)TwMF.AppOwns | (short)TwMF.Pointer;
             memoria.Length = setuppic.MaxBufSize;
-            hbitmap = GlobalAlloc(0x0000, setuppic.MaxBufSize);
-            IntPtr imagedata = GlobalLock(hbitmap);
+            hBuffer = GlobalAlloc(0x0000, setuppic.MaxBufSize);
+            IntPtr imagedata = GlobalLock(hBuffer);
             memoria.TheMem = imagedata;
             imagepic.Memory = memoria;
 
@@ -879,16 +879,16 @@ public class Twain {
                     if (TwRC.SUCCESS != rc)
                     {
                         DebugWrite("TransferMemoryPictures - DSixfer KO");
-                        GlobalUnlock(hbitmap);
-                        GlobalFree(hbitmap);
+                        GlobalUnlock(hBuffer);
+                        GlobalFree(hBuffer);
                         CloseSrc();
                         return pics;
                     }
                     else
                     {
                         // The next strip is placed right after the bytes already written.
-                        IntPtr i = new IntPtr(imagedata.ToInt64() + imagepic.BytesWritten);
-                        memoria.TheMem = i;
+                        IntPtr nextStrip = new IntPtr(imagedata.ToInt64() + imagepic.BytesWritten);
+                        memoria.TheMem = nextStrip;
                         imagepic.Memory = memoria;
                     }
 
@@ -929,8 +929,8 @@ public class Twain {
             if (TwRC.SUCCESS != rc)
             {
                 DebugWrite("TransferMemoryPictures - DSpxfer KO");
-                GlobalUnlock(hbitmap);
-                GlobalFree(hbitmap);
+                GlobalUnlock(hBuffer);
+                GlobalFree(hBuffer);
                 CloseSrc();
                 return pics;
             }
@@ -945,8 +945,8 @@ public class Twain {
             pics.Add(img);
             counter++;
 
-            GlobalUnlock(hbitmap);
-            GlobalFree(hbitmap);
+            GlobalUnlock(hBuffer);
+            GlobalFree(hBuffer);
 
         } while (pendingXfer.Count != 0);
         rc = DSpxfer(appid, srcds, TwDG.Control, TwDAT.PendingXfers, TwMSG.Reset, pendingXfer);
