@@ -73,12 +73,12 @@ namespace TabbedMDIChildForms
       public static extern short OL_Process_Image([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)] string TypeProc);
 
       /// <summary>
-      /// Both StringBuilders need capacity set beforehand; Rotation is written back through the
+      /// Both StringBuilders need capacity set beforehand; CodeLineCount is written back through the
       /// reference.
       /// </summary>
       [System.Runtime.InteropServices.DllImport("OLImageProc.dll", EntryPoint = "OL_Get_ExOCR", CharSet = System.Runtime.InteropServices.CharSet.Ansi)]
       public static extern int OL_Get_ExOCR([System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)] StringBuilder OCRstring,
-                 [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)] StringBuilder ExOCRstring, ref int Rotation);
+                 [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)] StringBuilder ExOCRstring, ref int CodeLineCount);
 
       [System.Runtime.InteropServices.DllImport("OLImageProc.dll", EntryPoint = "OL_Set_Conv_Type", CharSet = System.Runtime.InteropServices.CharSet.Ansi)]
       public static extern int OL_Set_Conv_Type(int ImageFormat, int JPEGQual);
