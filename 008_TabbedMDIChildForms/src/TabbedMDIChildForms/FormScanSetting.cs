@@ -320,15 +320,15 @@ namespace TabbedMDIChildForms {
             // These codes must match the switch in FormScanSetting_Load: 0 TIFF, 2 BMP, 4 JPEG.
             if (rdbBMP.Checked)
             {
-                Globale.FileType = 2;
+                Globale.FileType = (int)TwainLib.TwFF.BMP;
             }
             if (rdbJPEG.Checked)
             {
-                Globale.FileType = 4;
+                Globale.FileType = (int)TwainLib.TwFF.JFIF;
             }
             if (rdbTIFF.Checked)
             {
-                Globale.FileType = 0;
+                Globale.FileType = (int)TwainLib.TwFF.TIFF;
             }
             this.DialogResult = DialogResult.OK;
             this.Close();
