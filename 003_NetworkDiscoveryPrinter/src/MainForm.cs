@@ -210,19 +210,19 @@ namespace NetworkDiscoveryPrinter
 			SetupDataGridView();
 			IPAddress NetMask = IPAddress.Parse(cmbSubnetMask.Text);
 			IPAddress BroadCast = UtilityClass.GetBroadcastAddress(myNetClass.TCPAdd, NetMask);
-			string str = "";
+			string checkedTimeout = "";
 			if (setTimeoutToolStripMenuItem.HasDropDownItems)
 			{
 				foreach (ToolStripMenuItem item in setTimeoutToolStripMenuItem.DropDownItems.Cast<ToolStripMenuItem>())
 				{
 					if (item.Checked)
-						str = item.ToString();
+						checkedTimeout = item.ToString();
 				}
 			}
 			int Delay;
 			// item.ToString() returns the menu text, so these cases must match the item texts
 			// exactly. With no checked item, or an unknown text, the delay falls back to 2000 ms.
-			switch (str)
+			switch (checkedTimeout)
 			{
 				case "1 Sec":
 					Delay = 1000;
@@ -838,8 +838,8 @@ namespace NetworkDiscoveryPrinter
 				}
 			}
 			string MacAddr = NetDataGridView.CurrentRow.Cells["Mac Address"].FormattedValue.ToString();
-			IPAddress ip1 = IPAddress.Parse(cmbSubnetMask.Text);
-			IPAddress BroadCast = UtilityClass.GetBroadcastAddress(myNetClass.TCPAdd, ip1);
+			IPAddress subnetMask = IPAddress.Parse(cmbSubnetMask.Text);
+			IPAddress BroadCast = UtilityClass.GetBroadcastAddress(myNetClass.TCPAdd, subnetMask);
 			// WriteIPAdd is given the MAC of the selected row and the broadcast derived from the
 			// local address and the mask in the combo.
 			toolStripStatusLabel1.Text = myNetClass.WriteIPAdd(IPAddress.Parse(txtIPAdd.Text), MacAddr, BroadCast);
@@ -941,13 +941,13 @@ namespace NetworkDiscoveryPrinter
 			}
 			if (Gw_Change)
 			{
-				string[] test = null;
-				test = txtGateway.Text.Split(".".ToCharArray());
-				int b = 0;
-				foreach (string str in test)
+				string[] gatewayOctets = null;
+				gatewayOctets = txtGateway.Text.Split(".".ToCharArray());
+				int octetIndex = 0;
+				foreach (string octet in gatewayOctets)
 				{
-					Qreply[16 + b] = (byte)Convert.ToInt32(str);
-					b++;
+					Qreply[16 + octetIndex] = (byte)Convert.ToInt32(octet);
+					octetIndex++;
 				}
 			}
 			bRet = myNetClass.WriteSetupRecord(Ipvar, Qreply);
@@ -956,8 +956,8 @@ namespace NetworkDiscoveryPrinter
 				NetDataGridView.CurrentRow.Cells["TCP Port"].Value = TxtTCPPort.Text;
 			}
 			string MacAddr = NetDataGridView.CurrentRow.Cells["Mac Address"].FormattedValue.ToString();
-			IPAddress ip1 = IPAddress.Parse(cmbSubnetMask.Text);
-			IPAddress BroadCast = UtilityClass.GetBroadcastAddress(myNetClass.TCPAdd, ip1);
+			IPAddress subnetMask = IPAddress.Parse(cmbSubnetMask.Text);
+			IPAddress BroadCast = UtilityClass.GetBroadcastAddress(myNetClass.TCPAdd, subnetMask);
 			toolStripStatusLabel1.Text = myNetClass.WriteIPAdd(IPAddress.Parse(txtIPAdd_1.Text), MacAddr, BroadCast);
 			toolStripStatusLabel1.Text = "Configuration written";
 		}
