@@ -109,16 +109,15 @@ Module PublicFunc
         hProcess = PublicVar.GetCurrentProcess() 'initialize our pseudo handle to our current process
 
         If hProcess Then 'got a good handle?
-            ' 32 is TOKEN_ADJUST_PRIVILEGES, the access needed to change the token's privileges.
-            If PublicVar.OpenProcessToken(hProcess, 32, hToken) Then 'opening our token was successful
+            ' TOKEN_ADJUST_PRIVILEGES is the access needed to change the token's privileges.
+            If PublicVar.OpenProcessToken(hProcess, PublicVar.TOKEN_ADJUST_PRIVILEGES, hToken) Then 'opening our token was successful
                 ' A null system name looks the privilege up on the local machine.
                 If PublicVar.LookupPrivilegeValue(vbNullString, "SeShutdownPrivilege", LocalUid) Then  'get the locally unique id
                     With PrevTokenPriv
                         .Initialize()
                         .PrivilegeCount = 1
                         .Privileges(0).pLuid = LocalUid  'add shutdown privileges
-                        ' 2 is SE_PRIVILEGE_ENABLED.
-                        .Privileges(0).Attributes = 2
+                        .Privileges(0).Attributes = PublicVar.SE_PRIVILEGE_ENABLED
                         EnableShutdownPrivledges = True
                     End With
                 Else
@@ -140,19 +139,19 @@ Module PublicFunc
         If PublicVar.GetVersionEx(vi) Then
             ' Platform 1 is the 9x family, told apart by minor version. Platform 2 is NT, told
             ' apart by major and minor version.
-            If vi.dwPlatformId = 0 Then
+            If vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32s Then
                 version = PublicVar.OS_VERSION.OS_W32
-            ElseIf vi.dwPlatformId = 1 And vi.dwMinorVersion = 0 Then
+            ElseIf vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32_WINDOWS And vi.dwMinorVersion = 0 Then
                 version = PublicVar.OS_VERSION.OS_W95
-            ElseIf vi.dwPlatformId = 1 And vi.dwMinorVersion = 10 Then
+            ElseIf vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32_WINDOWS And vi.dwMinorVersion = 10 Then
                 version = PublicVar.OS_VERSION.OS_W98
-            ElseIf vi.dwPlatformId = 1 And vi.dwMinorVersion = 90 Then
+            ElseIf vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32_WINDOWS And vi.dwMinorVersion = 90 Then
                 version = PublicVar.OS_VERSION.OS_WME
-            ElseIf vi.dwPlatformId = 2 And vi.dwMajorVersion < 5 Then
+            ElseIf vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32_NT And vi.dwMajorVersion < 5 Then
                 version = PublicVar.OS_VERSION.OS_WNT
-            ElseIf vi.dwPlatformId = 2 And vi.dwMajorVersion = 5 And vi.dwMinorVersion = 0 Then
+            ElseIf vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32_NT And vi.dwMajorVersion = 5 And vi.dwMinorVersion = 0 Then
                 version = PublicVar.OS_VERSION.OS_W2K
-            ElseIf vi.dwPlatformId = 2 And vi.dwMajorVersion = 5 And vi.dwMinorVersion = 1 Then
+            ElseIf vi.dwPlatformId = PublicVar.VER_PLATFORM_WIN32_NT And vi.dwMajorVersion = 5 And vi.dwMinorVersion = 1 Then
                 version = PublicVar.OS_VERSION.OS_WXP
             End If
         End If
