@@ -74,17 +74,17 @@ Module PublicFunc
     'Returns:   Which button (int) preessed
     '=======================================================================================================
     Public Function ShowMsg(ByRef Msg As String, ByRef OwnerForm As System.Windows.Forms.Form, Optional ByRef MsgStyle As MsgBoxStyle = MsgBoxStyle.OkOnly) As MsgBoxResult
-        Dim MsgBox As frmMsg
+        Dim msgForm As frmMsg
 
         ' A fresh frmMsg per call keeps one message's style and result out of the next.
-        MsgBox = New frmMsg()
-        MsgBox.MsgStyle = MsgStyle
-        MsgBox.Msg = Msg
+        msgForm = New frmMsg()
+        msgForm.MsgStyle = MsgStyle
+        msgForm.Msg = Msg
         ' Style 1 shows the dialog modally, so MsgResult is read only after the user has closed
         ' it.
-        Compatibility.VB6.ShowForm(MsgBox, 1, OwnerForm)
-        ShowMsg = MsgBox.MsgResult
-        MsgBox = Nothing
+        Compatibility.VB6.ShowForm(msgForm, 1, OwnerForm)
+        ShowMsg = msgForm.MsgResult
+        msgForm = Nothing
     End Function
 
     ' Find Twain Window (used in frmTwain)
