@@ -80,9 +80,9 @@ Module PublicFunc
         msgForm = New frmMsg()
         msgForm.MsgStyle = MsgStyle
         msgForm.Msg = Msg
-        ' Style 1 shows the dialog modally, so MsgResult is read only after the user has closed
+        ' Shown modally, so MsgResult is read only after the user has closed
         ' it.
-        Compatibility.VB6.ShowForm(msgForm, 1, OwnerForm)
+        Compatibility.VB6.ShowForm(msgForm, Compatibility.VB6.FormShowConstants.Modal, OwnerForm)
         ShowMsg = msgForm.MsgResult
         msgForm = Nothing
     End Function
