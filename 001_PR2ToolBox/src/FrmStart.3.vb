@@ -10,12 +10,12 @@ Partial Class frmStart
 
     Private Sub frmStart_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim Idx As Short
-        Dim obj As Object
+        Dim componentFlag As Object
         Dim ButName As String
         Dim TmpPicPath As String
         Dim TmpPicIconName As String
         Dim g As System.Drawing.Graphics
-        Dim i As Integer
+        Dim primaryLangId As Integer
         Dim TmpStr As String
 
         ' GetProcessesByName also returns this process, so an upper bound above 0 means at least
@@ -35,8 +35,8 @@ Partial Class frmStart
             If VB.Mid(MyPath, VB.Len(MyPath), 1) <> "\" Then MyPath = MyPath & "\"
             Me.Text = My.Application.Info.Title
             'setting up library to load language
-            i = GetUserDefaultUILanguage() And 1023
-            If i = 16 Then
+            primaryLangId = GetUserDefaultUILanguage() And 1023
+            If primaryLangId = 16 Then
                 UserPrimaryLangID = 16
                 TmpStr = MyPath & "ITALang.dll"
                 hLangLibInst = LoadLibrary(TmpStr)
@@ -210,15 +210,15 @@ Partial Class frmStart
                     Case "RES_KIT"
                         ' A missing INI file or key yields the default 0, which leaves the
                         ' component's icon disabled.
-                        obj = GetPrivateProfileInt("COMPONENTS", "ResourceKit", 0, InstallToolkitINIPath)
-                        If obj <> 0 Then
+                        componentFlag = GetPrivateProfileInt("COMPONENTS", "ResourceKit", 0, InstallToolkitINIPath)
+                        If componentFlag <> 0 Then
                             PicIconInfo(Idx).Enabled_Renamed = True
                         Else
                             PicIconInfo(Idx).Enabled_Renamed = False
                         End If
                     Case "DEMO"
-                        obj = GetPrivateProfileInt("COMPONENTS", "Demo", 0, InstallToolkitINIPath)
-                        If obj <> 0 Then
+                        componentFlag = GetPrivateProfileInt("COMPONENTS", "Demo", 0, InstallToolkitINIPath)
+                        If componentFlag <> 0 Then
                             PicIconInfo(Idx).Enabled_Renamed = True
                         Else
                             PicIconInfo(Idx).Enabled_Renamed = False
