@@ -36,12 +36,12 @@ Partial Class frmStart
             Me.Text = My.Application.Info.Title
             'setting up library to load language
             primaryLangId = GetUserDefaultUILanguage() And 1023
-            If primaryLangId = 16 Then
-                UserPrimaryLangID = 16
+            If primaryLangId = LANG_ITALIAN Then
+                UserPrimaryLangID = LANG_ITALIAN
                 TmpStr = MyPath & "ITALang.dll"
                 hLangLibInst = LoadLibrary(TmpStr)
             Else
-                UserPrimaryLangID = 9
+                UserPrimaryLangID = LANG_ENGLISH
                 TmpStr = MyPath & "USALang.dll"
                 hLangLibInst = LoadLibrary(TmpStr)
             End If
