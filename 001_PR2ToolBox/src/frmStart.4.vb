@@ -265,9 +265,9 @@ Partial Friend Class frmStart
             ' The path is quoted so spaces in the install folder do not split the command line.
             ' Every tool receives the /tb switch.
             CmdStr = Chr(34) & seldir & Path & Chr(34) & " /tb"
-            ' The value 32 is NORMAL_PRIORITY_CLASS, and handles are not inherited. The tool's own
+            ' It runs at NORMAL_PRIORITY_CLASS, and handles are not inherited. The tool's own
             ' folder is its working directory, so it can find files beside itself.
-            rc = CreateProcessA(vbNullString, CmdStr, 0, 0, 0, 32, 0&, seldir, StartInfo, Proces)
+            rc = CreateProcessA(vbNullString, CmdStr, 0, 0, 0, NORMAL_PRIORITY_CLASS, 0&, seldir, StartInfo, Proces)
             If rc Then
                 TwainWndFound = False
                 ' This pumps messages so the launcher keeps painting while the tool runs.
@@ -322,29 +322,29 @@ Partial Friend Class frmStart
         '   If something went wrong, show the error.
         If Result <= 32 Then
             Select Case Result
-                Case 2
+                Case SE_ERR_FNF
                     Msg = "File " & URL & " was not found."
-                Case 3
+                Case SE_ERR_PNF
                     Msg = "The specified path was not found."
-                Case 5
+                Case SE_ERR_ACCESSDENIED
                     Msg = "The operating system denied access to the specified file."
-                Case 8
+                Case SE_ERR_OOM
                     Msg = "There was not enough memory to complete the operation."
-                Case 32
+                Case SE_ERR_DLLNOTFOUND
                     Msg = "The specified dynamic-link library was not found."
-                Case 26
+                Case SE_ERR_SHARE
                     Msg = "A sharing violation occurred."
-                Case 27
+                Case SE_ERR_ASSOCINCOMPLETE
                     Msg = "The file name association is incomplete or invalid."
-                Case 28
+                Case SE_ERR_DDETIMEOUT
                     Msg = "The DDE transaction could not be completed because the request timed out."
-                Case 29
+                Case SE_ERR_DDEFAIL
                     Msg = "The DDE transaction failed."
-                Case 30
+                Case SE_ERR_DDEBUSY
                     Msg = "The DDE transaction could not be completed because other DDE transactions were being processed."
-                Case 31
+                Case SE_ERR_NOASSOC
                     Msg = "There is no application associated with the given file name extension. (or you attempted to print a file that is not printable)."
-                Case 11
+                Case ERROR_BAD_FORMAT
                     Msg = "The .exe file is invalid."
                 Case Else
                     Msg = "Unknown error."
