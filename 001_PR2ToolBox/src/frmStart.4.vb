@@ -417,9 +417,9 @@ Partial Friend Class frmStart
         Dim IndexPrtMan As Short
         Dim IndexScn2File As Short
         Dim IndexSettings As Short
-        Dim ButtonClick As Short
+        Dim iconUnderPointer As Short
         Dim Port As String
-        Dim APIRtrn As Integer
+        Dim windowUnderPointer As Integer
         Dim TOpen As T_open
         Dim rdo As RadioButton
         Dim pos As POINTAPI
@@ -427,11 +427,11 @@ Partial Friend Class frmStart
         Dim TOpenOut As T_open_out
         Dim W_State As Short
         Dim PortLast As Short
-        Dim Temp As Single
+        Dim tickStart As Single
         Dim WindowHandle As IntPtr
         Dim section As String
-        Dim file As String
-        Dim key As String
+        Dim keyName As String
+        Dim defaultValue As String
 
         ' The timer is stopped first because the DoEvents loop below could otherwise dispatch
         ' another Tick into this handler. It is turned back on only when no device is found; after
@@ -440,14 +440,14 @@ Partial Friend Class frmStart
 
         lblDevState.Text = GetCustomResource("DEV_STATE_STR") & GetCustomResource("DETECTING_STR")
         lblDevState.Refresh()
-        ' Temp marks the start of the tick for the minimum wait below. The window under the cursor
+        ' tickStart marks the start of the tick for the minimum wait below. The window under the cursor
         ' is recorded so SelPicIcon can redraw whichever icon the pointer is over.
-        Temp = VB.Timer
+        tickStart = VB.Timer
         GetCursorPos(pos)
-        APIRtrn = WindowFromPoint(pos.X, pos.Y)
+        windowUnderPointer = WindowFromPoint(pos.X, pos.Y)
 
-        ' ButtonClick stays -1 when the pointer is not over any icon.
-        ButtonClick = -1
+        ' iconUnderPointer stays -1 when the pointer is not over any icon.
+        iconUnderPointer = -1
         ' The icon indexes are found by Tag. If a tag is absent, its index stays 0.
         For X = picIcon.LBound To picIcon.UBound
             Select Case picIcon(X).Tag
@@ -459,8 +459,8 @@ Partial Friend Class frmStart
                     IndexSettings = X
             End Select
             WindowHandle = picIcon(X).Handle
-            If WindowHandle.ToInt32 = APIRtrn Then
-                ButtonClick = X
+            If WindowHandle.ToInt32 = windowUnderPointer Then
+                iconUnderPointer = X
             End If
         Next
         For Each rdo In BaudRate
@@ -484,28 +484,28 @@ Partial Friend Class frmStart
         If Port = "LAN" Then
             Port = Space(128)
             section = "LAN_SETTING"
-            file = "TCP_ADDR"
-            key = ""
-            PortLast = GetPrivateProfileString(section, file, key, Port, Len(Port), MyPath & My.Application.Info.AssemblyName & ".INI")
+            keyName = "TCP_ADDR"
+            defaultValue = ""
+            PortLast = GetPrivateProfileString(section, keyName, defaultValue, Port, Len(Port), MyPath & My.Application.Info.AssemblyName & ".INI")
             If PortLast > 0 Then
                 Port = VB.Left(Port, PortLast)
             End If
             RtrnBufr = Space(128)
             section = "LAN_SETTING"
-            file = "TCP_PORT"
-            key = "9100"
-            PortLast = GetPrivateProfileString(section, file, key, RtrnBufr, Len(RtrnBufr), MyPath & My.Application.Info.AssemblyName & ".INI")
+            keyName = "TCP_PORT"
+            defaultValue = "9100"
+            PortLast = GetPrivateProfileString(section, keyName, defaultValue, RtrnBufr, Len(RtrnBufr), MyPath & My.Application.Info.AssemblyName & ".INI")
             If PortLast > 0 Then
                 RtrnBufr = VB.Left(RtrnBufr, PortLast)
             End If
             Port = "IP_" & Port & "," & RtrnBufr
         End If
         W_State = DrvOpenSilent(Port, TOpen, TOpenOut)
-        ' The tick lasts at least 0.5 s, measured from Temp, so the "detecting" text stays
+        ' The tick lasts at least 0.5 s, measured from tickStart, so the "detecting" text stays
         ' visible. Messages keep being processed during the wait.
         Do
             Application.DoEvents()
-        Loop Until VB.Timer - Temp >= 0.5
+        Loop Until VB.Timer - tickStart >= 0.5
 
         If W_State = 0 Then
             PrtGetstatus(Port, W_Status)
@@ -516,10 +516,10 @@ Partial Friend Class frmStart
             ' COMPONENTS.
             If (TOpenOut.typ = 4 Or TOpenOut.typ = 7) AndAlso (TOpenOut.optp And 64) <> 0 Then
                 section = "COMPONENTS"
-                file = "Scan2File"
-                If GetPrivateProfileInt(section, file, 0, InstallToolkitINIPath) Then
+                keyName = "Scan2File"
+                If GetPrivateProfileInt(section, keyName, 0, InstallToolkitINIPath) Then
                     PicIconInfo(IndexScn2File).Enabled_Renamed = True
-                    SelPicIcon(ButtonClick)
+                    SelPicIcon(iconUnderPointer)
                     ' The port is closed on every path that follows a successful DrvOpenSilent.
                     DrvCloseAndRestoreMode(Port)
                     Exit Sub
@@ -537,7 +537,7 @@ Partial Friend Class frmStart
         PicIconInfo(IndexScn2File).Enabled_Renamed = False
         PicIconInfo(IndexSettings).Enabled_Renamed = False
         If PicIconInfo(IndexScn2File).ResPicLoaded <> picIcon(IndexScn2File).Tag & "_GRAY" Or PicIconInfo(IndexSettings).ResPicLoaded <> picIcon(IndexSettings).Tag & "_GRAY" Then
-            SelPicIcon(ButtonClick)
+            SelPicIcon(iconUnderPointer)
         End If
 
     End Sub
@@ -559,34 +559,34 @@ Partial Friend Class frmStart
     Private Sub GetPortSettings(ByRef TBPort As String, ByRef TBComBaudrate As Integer, ByRef TBComParity As String, ByRef TBComSize As Integer, ByRef TBComStop As Integer)
         Dim PortLast As Integer
         Dim section As String
-        Dim file As String
-        Dim key As String
+        Dim keyName As String
+        Dim defaultValue As String
 
         TBPort = Space(128)
         section = "PORT SETTING"
-        file = "PORT"
-        key = "COM1"
-        PortLast = GetPrivateProfileString(section, file, key, TBPort, Len(TBPort), MyPath & My.Application.Info.AssemblyName & ".INI")
+        keyName = "PORT"
+        defaultValue = "COM1"
+        PortLast = GetPrivateProfileString(section, keyName, defaultValue, TBPort, Len(TBPort), MyPath & My.Application.Info.AssemblyName & ".INI")
         If PortLast > 0 Then
             TBPort = VB.Left(TBPort, PortLast)
         End If
         section = "PORT SETTING"
-        file = "BAUD"
-        TBComBaudrate = GetPrivateProfileInt(section, file, 9600, MyPath & My.Application.Info.AssemblyName & ".INI")
+        keyName = "BAUD"
+        TBComBaudrate = GetPrivateProfileInt(section, keyName, 9600, MyPath & My.Application.Info.AssemblyName & ".INI")
         TBComParity = Space(128)
         section = "PORT SETTING"
-        file = "PARITY"
-        key = "N"
-        PortLast = GetPrivateProfileString(section, file, key, TBComParity, Len(TBComParity), MyPath & My.Application.Info.AssemblyName & ".INI")
+        keyName = "PARITY"
+        defaultValue = "N"
+        PortLast = GetPrivateProfileString(section, keyName, defaultValue, TBComParity, Len(TBComParity), MyPath & My.Application.Info.AssemblyName & ".INI")
         If PortLast > 0 Then
             TBComParity = VB.Left(TBComParity, PortLast)
         End If
         section = "PORT SETTING"
-        file = "SIZE"
-        TBComSize = GetPrivateProfileInt(section, file, 8, MyPath & My.Application.Info.AssemblyName & ".INI")
+        keyName = "SIZE"
+        TBComSize = GetPrivateProfileInt(section, keyName, 8, MyPath & My.Application.Info.AssemblyName & ".INI")
         section = "PORT SETTING"
-        file = "STOP"
-        TBComStop = GetPrivateProfileInt(section, file, 1, MyPath & My.Application.Info.AssemblyName & ".INI")
+        keyName = "STOP"
+        TBComStop = GetPrivateProfileInt(section, keyName, 1, MyPath & My.Application.Info.AssemblyName & ".INI")
 
     End Sub
 
