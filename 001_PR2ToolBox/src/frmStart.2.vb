@@ -339,30 +339,30 @@ Partial Friend Class frmStart
             componentInstalled = PublicVar.GetPrivateProfileInt("COMPONENTS", "ResourceKit", 0, InstallToolkitINIPath)
             If componentInstalled Then
                 Dim ret As Integer
-                Dim S1 As String
-                S1 = Space(200)
-                ret = PublicVar.GetPrivateProfileString("COMPONENTS", "ResourceKitInstallPath", "", S1, Len(S1), InstallToolkitINIPath)
+                Dim installPath As String
+                installPath = Space(200)
+                ret = PublicVar.GetPrivateProfileString("COMPONENTS", "ResourceKitInstallPath", "", installPath, Len(installPath), InstallToolkitINIPath)
                 If ret > 0 Then
-                    S1 = VB.Left(S1, ret)
+                    installPath = VB.Left(installPath, ret)
 
                     'save the setting to Flash_micr\flash_micr.ini
                     If TBPort.IndexOf("IP_") < 0 Then
-                        WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, S1 & "\Flash_micr\flash_micr.ini")
+                        WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, installPath & "\Flash_micr\flash_micr.ini")
                     End If
 
                     'save the setting to Macro\macro.ini
                     If TBPort.IndexOf("IP_") < 0 Then
-                        WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, S1 & "\Macro\macro.ini")
+                        WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, installPath & "\Macro\macro.ini")
                     End If
 
                     'save the setting to Flash\flash.ini
-                    WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, S1 & "\Flash\flash.ini")
+                    WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, installPath & "\Flash\flash.ini")
 
                     'save the setting to Setup+\setup.ini
-                    WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, S1 & "\Setup+\setup.ini")
+                    WritePortSettingsToForeignINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, installPath & "\Setup+\setup.ini")
 
                     'save the setting to PR2MaintTool.INI
-                    WritePortSettingsToINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, S1 & "\MAINT\PR2MaintTool.INI")
+                    WritePortSettingsToINI(TBPort, TBComBaudrate, TBComParity, TBComSize, TBComStop, installPath & "\MAINT\PR2MaintTool.INI")
                 Else
                     PublicFunc.ShowMsg("KeyName ""ResourceKitInstallPath"" error.", Me, MsgBoxStyle.OkOnly)
                 End If
