@@ -61,7 +61,7 @@ Friend Class frmMsg
                 Me.cmdYes.Visible = False
                 Me.cmdNo.Visible = False
                 Me.txtInput.BackColor = FromOle(RGB(252, 252, 253))
-                SendMessage(Me.txtInput.Handle, &HCC, 42, 0) ' password character "*"
+                SendMessage(Me.txtInput.Handle, EM_SETPASSWORDCHAR, 42, 0) ' password character "*"
                 Me.txtInput.PasswordChar = "*"c ' the same where no native message reaches the box (Mono)
                 Me.txtInput.Visible = True
 
