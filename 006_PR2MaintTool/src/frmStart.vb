@@ -254,7 +254,7 @@ Friend Class frmStart
 
     Private Sub frmStart_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim i As Short
-        Dim k As Integer
+        Dim primaryLangId As Integer
         Dim RetMsg As String
         Dim BmpLogo As Bitmap
 
@@ -274,10 +274,10 @@ Friend Class frmStart
         Me.Text = My.Application.Info.Title
 
         ' ------------------------------ Lib. multilingua
-        k = GetUserDefaultUILanguage() And &H3FF
+        primaryLangId = GetUserDefaultUILanguage() And &H3FF
         ' The mask keeps the primary language ID. Any language other than Italian loads
         ' USALang.dll.
-        If k = &H10 Then ' LANG_ITALIAN
+        If primaryLangId = &H10 Then ' LANG_ITALIAN
             hLangLibInst = LoadLibrary(MyPath & "ITALang.dll")
         Else
             hLangLibInst = LoadLibrary(MyPath & "USALang.dll")
