@@ -277,7 +277,7 @@ Friend Class frmStart
         primaryLangId = GetUserDefaultUILanguage() And &H3FF
         ' The mask keeps the primary language ID. Any language other than Italian loads
         ' USALang.dll.
-        If primaryLangId = &H10 Then ' LANG_ITALIAN
+        If primaryLangId = LANG_ITALIAN Then
             hLangLibInst = LoadLibrary(MyPath & "ITALang.dll")
         Else
             hLangLibInst = LoadLibrary(MyPath & "USALang.dll")
