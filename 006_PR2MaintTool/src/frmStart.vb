@@ -24,7 +24,7 @@ Friend Class frmStart
         MsgForm.MsgStyle = vbOKCancel
         MsgForm.Msg = "Enter password:"
 
-        VB6.ShowForm(MsgForm, 1, Me)
+        VB6.ShowForm(MsgForm, VB6.FormShowConstants.Modal, Me)
 
         If MsgForm.MsgResult = vbOK Then
             ' Cancel or a wrong entry returns before any port traffic.
@@ -179,7 +179,7 @@ Friend Class frmStart
         MsgForm.MsgStyle = vbOKCancel
         MsgForm.Msg = "Enter password:"
 
-        VB6.ShowForm(MsgForm, 1, Me)
+        VB6.ShowForm(MsgForm, VB6.FormShowConstants.Modal, Me)
 
         If MsgForm.MsgResult = vbOK Then
             If MsgForm.InputMsg <> "1B571B57" Then
@@ -214,7 +214,7 @@ Friend Class frmStart
         MsgForm.MsgStyle = vbOKCancel
         MsgForm.Msg = "Enter password:"
 
-        VB6.ShowForm(MsgForm, 1, Me)
+        VB6.ShowForm(MsgForm, VB6.FormShowConstants.Modal, Me)
 
         If MsgForm.MsgResult = vbOK Then
             If MsgForm.InputMsg <> "1B571B57" Then
