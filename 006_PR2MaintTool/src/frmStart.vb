@@ -313,7 +313,6 @@ Friend Class frmStart
     End Sub
 
     Private Sub GetCtlCaption(ByRef Ctl As Control)
-        Dim a As String
         Dim MyCtl As Control
 
         Select Case Ctl.GetType.ToString
@@ -324,8 +323,7 @@ Friend Class frmStart
                     ' "CMD_READ_STR". The designer text is passed as the fallback. Every GroupBox,
                     ' Button or Label with text needs a Tag, since ToString on a missing Tag
                     ' throws.
-                    a = GetCustomResource(Ctl.Tag.ToString.ToUpper & "_STR", Ctl.Text)
-                    Ctl.Text = a
+                    Ctl.Text = GetCustomResource(Ctl.Tag.ToString.ToUpper & "_STR", Ctl.Text)
                 End If
         End Select
 
