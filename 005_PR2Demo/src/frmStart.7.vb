@@ -171,7 +171,7 @@ Partial Friend Class frmStart
                             ' The file names come from fixed character buffers, cut at the first
                             ' Chr(0). A buffer with no Chr(0) makes IndexOf return -1, and
                             ' Substring then throws.
-                            Case SCAN_MODE.PR_DUPLEX 'scanner a due lati
+                            Case SCAN_MODE_TYPE.PR_DUPLEX 'scanner a due lati
                                 '-------------------------
                                 'Immagine fronte degli scanner a duplex
                                 '-------------------------
@@ -207,7 +207,7 @@ Partial Friend Class frmStart
 
                             ' Selects the rear tab before loading, so the new image goes to the
                             ' visible tab.
-                            Case SCAN_MODE.PR_SINGLE_REAR 'scanner lato posteriore
+                            Case SCAN_MODE_TYPE.PR_SINGLE_REAR 'scanner lato posteriore
                                 '-------------------------
                                 'Immagine retro degli scanner a duplex
                                 '-------------------------
@@ -226,7 +226,7 @@ Partial Friend Class frmStart
                                     MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbRear)) = True ' Enable MouseCrop
                                 End If
 
-                            Case SCAN_MODE.PR_SINGLE_FRONT 'scanner lato anteriore
+                            Case SCAN_MODE_TYPE.PR_SINGLE_FRONT 'scanner lato anteriore
                                 '-------------------------
                                 'Immagine fronte degli scanner a duplex
                                 '-------------------------
@@ -255,7 +255,7 @@ Partial Friend Class frmStart
                         '----------------------------
                         Select Case Scan_Mode
 
-                            Case SCAN_MODE.PR_DUPLEX 'scanner a due lati
+                            Case SCAN_MODE_TYPE.PR_DUPLEX 'scanner a due lati
                                 'Carica Fronte e Retro
                                 LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbFront), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameF).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameF, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbFront)) = True ' Enable MouseCrop
@@ -272,14 +272,14 @@ Partial Friend Class frmStart
                                     sbStart.Items.Item("sbLAST").Text = "File: " & New String(Pr2E_Scan.rdscaFR.fin.nameF)
                                 End If
 
-                            Case SCAN_MODE.PR_SINGLE_REAR 'scanner lato posteriore
+                            Case SCAN_MODE_TYPE.PR_SINGLE_REAR 'scanner lato posteriore
                                 LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbRear), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameR).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameR, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbRear)) = True ' Enable MouseCrop
 
                                 'seleziona il TAB da processare come primario
                                 tsImgAcq.SelectedTab = tbRear
 
-                            Case SCAN_MODE.PR_SINGLE_FRONT 'scanner lato anteriore
+                            Case SCAN_MODE_TYPE.PR_SINGLE_FRONT 'scanner lato anteriore
                                 LoadAcqImg(0, tsImgAcq.TabPages.IndexOf(tbFront), CStr(New String(Pr2E_Scan.rdscaFR.fin.nameF).Substring(0, Array.IndexOf(Pr2E_Scan.rdscaFR.fin.nameF, Chr(0)))))
                                 MouseCropEnabled(tsImgAcq.TabPages.IndexOf(tbFront)) = True ' Enable MouseCrop
 
