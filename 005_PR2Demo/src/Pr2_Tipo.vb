@@ -49,7 +49,7 @@ Module Pr2_Tipo
         Select Case Scan_Error
 
             Case 816
-                If Scan_Mode = 3 Then 'Front and Rear Scan Option
+                If Scan_Mode = SCAN_MODE_TYPE.PR_DUPLEX Then 'Front and Rear Scan Option
                     Document_Width_Front = rdscaFR.fin.sx 'x 
                     Document_Width_Rear = rdscaFR.fin.sx 'x
                     Front_Width = rdscaFR.fin.ex 'dx - width
@@ -207,7 +207,7 @@ Module Pr2_Tipo
                         Loop
                     End If
                     'AllINEAMENTO SINISTRO
-                    If Scan_Mode = 1 Then
+                    If Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_FRONT Then
                         If rdscaFR.scF = 0 Then 'Binary - Soglia
                             kk = rdscaFR.fin.sx Mod 8
                             While kk <> 0
@@ -221,7 +221,7 @@ Module Pr2_Tipo
                                 kk = rdscaFR.fin.sx Mod 2
                             End While
                         End If
-                    ElseIf Scan_Mode = 2 Then
+                    ElseIf Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR Then
                         If rdscaFR.scR = 0 Then 'Binary - Soglia
                             kk = rdscaFR.fin.sx Mod 8
                             While kk <> 0
@@ -266,7 +266,7 @@ Module Pr2_Tipo
                         Do While Cicla <> 0
                             rdscaFR.fin.ex -= 1
                             Cicla = (rdscaFR.fin.ex - rdscaFR.fin.sx) Mod 32
-                            If Scan_Mode <> 3 Then
+                            If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                                 Txt_Width.Text = ((rdscaFR.fin.ex / Sca_Resolution) * 25.4) / 10
                             End If
                         Loop
@@ -274,7 +274,7 @@ Module Pr2_Tipo
                         '##########################################################################
 
                     Else
-                        If Scan_Mode <> 3 Then
+                        If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                             Txt_Width.Text = ((rdscaFR.fin.ex / Sca_Resolution) * 25.4) / 10
                         End If
                     End If
@@ -301,7 +301,7 @@ Module Pr2_Tipo
                     Loop
                 End If
                 '*******************************************************
-                If Scan_Mode = 2 Then
+                If Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR Then
                     'Calcolo del margine sinistro per la corretta area di taglio della immagine anteriore.
                     If (Document_Width + Left_Margin) > Max_Page_Width Then
                         rdscaFR.fin.sx = (Document_Width + Left_Margin) - (Max_Page_Width - 40)
@@ -313,7 +313,7 @@ Module Pr2_Tipo
                 End If
 
                 '*******************************************************
-                If Scan_Mode = 1 Then
+                If Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_FRONT Then
                     If rdscaFR.scF = 0 Then 'Binary - Soglia
                         kk = rdscaFR.fin.sx Mod 8
                         While kk <> 0
@@ -327,7 +327,7 @@ Module Pr2_Tipo
                             kk = rdscaFR.fin.sx Mod 2
                         End While
                     End If
-                ElseIf Scan_Mode = 2 Then
+                ElseIf Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR Then
                     If rdscaFR.scR = 0 Then 'Binary - Soglia
                         kk = rdscaFR.fin.sx Mod 8
                         While kk <> 0
@@ -360,12 +360,12 @@ Module Pr2_Tipo
                         Cicla = (rdscaFR.fin.ex - rdscaFR.fin.sx) Mod 32
                         ' In a both-sides scan Txt_Width is not touched here. The caller fills it
                         ' after the read.
-                        If Scan_Mode <> 3 Then
+                        If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                             Txt_Width.Text = ((rdscaFR.fin.ex / Sca_Resolution) * 25.4) / 10
                         End If
                     Loop
                 Else
-                    If Scan_Mode <> 3 Then
+                    If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                         Txt_Width.Text = ((rdscaFR.fin.ex / Sca_Resolution) * 25.4) / 10
                     End If
                 End If
@@ -399,12 +399,12 @@ Module Pr2_Tipo
                     Do While Cicla <> 0
                         rdscaFR.fin.ex -= 1
                         Cicla = (rdscaFR.fin.ex - rdscaFR.fin.sx) Mod 32
-                        If Scan_Mode <> 3 Then
+                        If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                             Txt_Width.Text = ((rdscaFR.fin.ex / Sca_Resolution) * 25.4) / 10
                         End If
                     Loop
                 Else
-                    If Scan_Mode <> 3 Then
+                    If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                         Txt_Width.Text = ((rdscaFR.fin.ex / Sca_Resolution) * 25.4) / 10
                     End If
                 End If
@@ -424,7 +424,7 @@ Module Pr2_Tipo
 
         Select Case Scan_Error
             Case 816
-                If Scan_Mode = 3 Then 'Front and Rear Scan Option
+                If Scan_Mode = SCAN_MODE_TYPE.PR_DUPLEX Then 'Front and Rear Scan Option
                     Document_Width_Front = rdscaFR_PLUS.sx 'x 
                     Document_Width_Rear = rdscaFR_PLUS.sx 'x
                     Front_Width = rdscaFR_PLUS.ex 'dx - width
@@ -581,7 +581,7 @@ Module Pr2_Tipo
                     End If
 
                     'AllINEAMENTO SINISTRO
-                    If Scan_Mode = 1 Then
+                    If Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_FRONT Then
                         If rdscaFR_PLUS.BitsPerPixelF = 1 Then 'Black and White
                             kk = rdscaFR_PLUS.sx Mod 8
                             While kk <> 0
@@ -595,7 +595,7 @@ Module Pr2_Tipo
                                 kk = rdscaFR_PLUS.sx Mod 2
                             End While
                         End If
-                    ElseIf Scan_Mode = 2 Then
+                    ElseIf Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR Then
                         If rdscaFR_PLUS.BitsPerPixelR = 1 Then 'Black and White
                             kk = rdscaFR_PLUS.sx Mod 8
                             While kk <> 0
@@ -641,12 +641,12 @@ Module Pr2_Tipo
                         Do While Cicla <> 0
                             rdscaFR_PLUS.ex -= 1
                             Cicla = (rdscaFR_PLUS.ex - rdscaFR_PLUS.sx) Mod 32
-                            If Scan_Mode <> 3 Then
+                            If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                                 Txt_Width.Text = ((rdscaFR_PLUS.ex / Sca_Resolution) * 25.4) / 10
                             End If
                         Loop
                     Else
-                        If Scan_Mode <> 3 Then
+                        If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                             Txt_Width.Text = ((rdscaFR_PLUS.ex / Sca_Resolution) * 25.4) / 10
                         End If
                     End If
@@ -675,7 +675,7 @@ Module Pr2_Tipo
                     Loop
                 End If
                 '*******************************************************
-                If Scan_Mode = 2 Then
+                If Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR Then
                     'Calcolo del margine sinistro per la corretta area di taglio della immagine anteriore.
                     If (Document_Width + Left_Margin) > Max_Page_Width Then
                         rdscaFR_PLUS.sx = (Document_Width + Left_Margin) - (Max_Page_Width - 40)
@@ -686,7 +686,7 @@ Module Pr2_Tipo
                 End If
 
                 '*******************************************************
-                If Scan_Mode = 1 Then
+                If Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_FRONT Then
                     If rdscaFR_PLUS.BitsPerPixelF = 1 Then
                         kk = rdscaFR_PLUS.sx Mod 8
                         While kk <> 0
@@ -700,7 +700,7 @@ Module Pr2_Tipo
                             kk = rdscaFR_PLUS.sx Mod 2
                         End While
                     End If
-                ElseIf Scan_Mode = 2 Then
+                ElseIf Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR Then
                     If rdscaFR_PLUS.BitsPerPixelR = 1 Then
                         kk = rdscaFR_PLUS.sx Mod 8
                         While kk <> 0
@@ -731,12 +731,12 @@ Module Pr2_Tipo
                     Do While Cicla <> 0
                         rdscaFR_PLUS.ex -= 1
                         Cicla = (rdscaFR_PLUS.ex - rdscaFR_PLUS.sx) Mod 32
-                        If Scan_Mode <> 3 Then
+                        If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                             Txt_Width.Text = ((rdscaFR_PLUS.ex / Sca_Resolution) * 25.4) / 10
                         End If
                     Loop
                 Else
-                    If Scan_Mode <> 3 Then
+                    If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                         Txt_Width.Text = ((rdscaFR_PLUS.ex / Sca_Resolution) * 25.4) / 10
                     End If
                 End If
@@ -767,12 +767,12 @@ Module Pr2_Tipo
                     Do While Cicla <> 0
                         rdscaFR_PLUS.ex -= 1
                         Cicla = (rdscaFR_PLUS.ex - rdscaFR_PLUS.sx) Mod 32
-                        If Scan_Mode <> 3 Then
+                        If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                             Txt_Width.Text = ((rdscaFR_PLUS.ex / Sca_Resolution) * 25.4) / 10
                         End If
                     Loop
                 Else
-                    If Scan_Mode <> 3 Then
+                    If Scan_Mode <> SCAN_MODE_TYPE.PR_DUPLEX Then
                         Txt_Width.Text = ((rdscaFR_PLUS.ex / Sca_Resolution) * 25.4) / 10
                     End If
                 End If
@@ -823,7 +823,7 @@ Module Pr2_Tipo
         Dim Document_WidthInt As Integer
 
         Select Case Scan_Mode
-            Case 1
+            Case SCAN_MODE_TYPE.PR_SINGLE_FRONT
                 ' The name ends with vbNullChar so the char array passed to the device is
                 ' NUL-terminated.
                 rdscaFR.fin.nameF = (MyPath & "ScanFront.bmp" & vbNullChar).ToCharArray
@@ -849,7 +849,7 @@ Module Pr2_Tipo
                     Case 4 'Toned Bilevel
                         rdscaFR.scF = 2
                 End Select
-            Case 2
+            Case SCAN_MODE_TYPE.PR_SINGLE_REAR
                 rdscaFR.fin.nameR = (MyPath & "ScanRear.bmp" & vbNullChar).ToCharArray
                 If User_Brightness_R <> 100 Then
                     rdscaFR.luR = User_Brightness_R
@@ -872,7 +872,7 @@ Module Pr2_Tipo
                     Case 4 'Toned Bilevel
                         rdscaFR.scR = 2
                 End Select
-            Case 3
+            Case SCAN_MODE_TYPE.PR_DUPLEX
                 rdscaFR.fin.nameF = (MyPath & "ScanFront.bmp" & vbNullChar).ToCharArray
                 rdscaFR.fin.nameR = (MyPath & "ScanRear.bmp" & vbNullChar).ToCharArray
                 If User_Brightness_F <> 100 Then
@@ -1276,7 +1276,7 @@ Module Pr2_Tipo
                                 Scan_Reply.Items("sbINFO").Text = "Waiting..."
                                 Scan_Reply.Refresh()
                                 'End information functionality
-                                If Scan_Mode = 3 Then
+                                If Scan_Mode = SCAN_MODE_TYPE.PR_DUPLEX Then
                                     Check_Alignement_32(Txt_Width, 816)
                                     'Start information functionality
                                     Scan_Reply.Items("sbINFO").Text = ""
@@ -1385,7 +1385,7 @@ Module Pr2_Tipo
         Dim Document_WidthInt As Integer
 
         Select Case Scan_Mode
-            Case 1
+            Case SCAN_MODE_TYPE.PR_SINGLE_FRONT
                 FreeFileName = GetFreeFileName("ScanFront")
                 ' The name buffer is exactly 512 chars: the path followed by NULs. A path longer
                 ' than 512 chars makes the Append count negative, which throws
@@ -1424,7 +1424,7 @@ Module Pr2_Tipo
                         rdscaFR_PLUS.BitsPerPixelF = 24
                         scsetplus.ColorOrder = 2
                 End Select
-            Case 2
+            Case SCAN_MODE_TYPE.PR_SINGLE_REAR
                 FreeFileName = GetFreeFileName("ScanRear")
                 TKBufR.EnsureCapacity(512)
                 TKBufR.Insert(0, FreeFileName, 1)
@@ -1459,7 +1459,7 @@ Module Pr2_Tipo
                         rdscaFR_PLUS.BitsPerPixelR = 24
                         scsetplus.ColorOrder = 2
                 End Select
-            Case 3
+            Case SCAN_MODE_TYPE.PR_DUPLEX
                 FreeFileName = GetFreeFileName("ScanFront")
                 TKBufF.EnsureCapacity(512)
                 TKBufF.Insert(0, FreeFileName, 1)
@@ -1933,7 +1933,7 @@ Module Pr2_Tipo
                                 Scan_Reply.Items("sbINFO").Text = "Waiting ...."
                                 Scan_Reply.Refresh()
                                 'End information functionality
-                                If Scan_Mode = 3 Then
+                                If Scan_Mode = SCAN_MODE_TYPE.PR_DUPLEX Then
                                     Check_Alignement_32_Plus(Txt_Width, 816)
                                     'Start information functionality
                                     Scan_Reply.Items("sbINFO").Text = ""

@@ -67,11 +67,11 @@ Partial Friend Class frmStart
 		' An unknown mode keeps the previous Scan_Mode.
 		Select Case sReturnedString
 			Case "FR"
-				Scan_Mode = 3
+				Scan_Mode = SCAN_MODE_TYPE.PR_DUPLEX
 			Case "R"
-				Scan_Mode = 2
+				Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_REAR
 			Case "F"
-				Scan_Mode = 1
+				Scan_Mode = SCAN_MODE_TYPE.PR_SINGLE_FRONT
 		End Select
 
 		'controlla come e' stata impostata l'acquisizione
