@@ -41,16 +41,16 @@ Partial Friend Class frmStart
 		' for example 300 / 2.54 = 118.11024.
 		Select Case sReturnedString
 			Case "200"
-				Sca_Resolution = 200
+				Sca_Resolution = RESOLUTION_200
 				ScaleRes = 78.74016 '200DPI/pix*cm
 			Case "203"
-				Sca_Resolution = 203.2
+				Sca_Resolution = RESOLUTION_203
 				ScaleRes = 79.92126 '203DPI/pix*cm
 			Case "300"
-				Sca_Resolution = 300
+				Sca_Resolution = RESOLUTION_300
 				ScaleRes = 118.11024 '300DPI/pix*cm
 			Case "600"
-				Sca_Resolution = 600
+				Sca_Resolution = RESOLUTION_600
 				ScaleRes = 236.22047 '600DPI/pix*cm
 		End Select
 
