@@ -252,11 +252,11 @@ Scan_Continua:
 			If PR2Model = PR2_MODEL.PR2M_PR2PLUS Then
 				' Codes follow the F_COLOR table: the PLUS model previews in 24-bit colour (5),
 				' others in black and white (1).
-				Scan_Img_Type = 5S
-				Scan_Img_Type_Rear = 5S
+				Scan_Img_Type = COLOR_TRUECOLOR
+				Scan_Img_Type_Rear = COLOR_TRUECOLOR
 			Else
-				Scan_Img_Type = 1S
-				Scan_Img_Type_Rear = 1S
+				Scan_Img_Type = COLOR_BW
+				Scan_Img_Type_Rear = COLOR_BW
 			End If
 		Else
 			sReturnedString = Space(32)
@@ -269,13 +269,13 @@ Scan_Continua:
 			sReturnedString = VB.Left(sReturnedString, RetVal)
 			Select Case sReturnedString
 				Case "BW"
-					Scan_Img_Type = 1S
+					Scan_Img_Type = COLOR_BW
 				Case "G16"
-					Scan_Img_Type = 2S
+					Scan_Img_Type = COLOR_16
 				Case "G256"
-					Scan_Img_Type = 4S
+					Scan_Img_Type = COLOR_256
 				Case "C24"
-					Scan_Img_Type = 5S
+					Scan_Img_Type = COLOR_TRUECOLOR
 			End Select
 			sReturnedString = Space(32)
 			FileName = PublicVar.MyPath & My.Application.Info.AssemblyName & ".INI"
@@ -287,13 +287,13 @@ Scan_Continua:
 			sReturnedString = VB.Left(sReturnedString, RetVal)
 			Select Case sReturnedString
 				Case "BW"
-					Scan_Img_Type_Rear = 1S
+					Scan_Img_Type_Rear = COLOR_BW
 				Case "G16"
-					Scan_Img_Type_Rear = 2S
+					Scan_Img_Type_Rear = COLOR_16
 				Case "G256"
-					Scan_Img_Type_Rear = 4S
+					Scan_Img_Type_Rear = COLOR_256
 				Case "C24"
-					Scan_Img_Type_Rear = 5S
+					Scan_Img_Type_Rear = COLOR_TRUECOLOR
 			End Select
 		End If
 
