@@ -102,7 +102,7 @@ Module Pr2_Tipo
                     rdscaFR.fin.sx = Document_Width_Front
                     rdscaFR.fin.ex = Front_Width
 
-                    rdscaFR.Mode = 0 : 'front
+                    rdscaFR.Mode = Scan_Front : 'front
                     ' The front read uses Mode 0 and passes 1 as the last argument. Its rc is
                     ' written to the trace only, and the rear read below overwrites rc.
                     rc = ScanReadFR(cha, 2, rdscaFR, 1)
@@ -156,7 +156,7 @@ Module Pr2_Tipo
                     rdscaFR.fin.sx = Document_Width_Rear
                     rdscaFR.fin.ex = Width
 
-                    rdscaFR.Mode = 1 'rear
+                    rdscaFR.Mode = Scan_Rear 'rear
                     Dim jj As Integer
                     ' Before the rear read both edges are rounded down to multiples of 8, whatever
                     ' scR is. Example: a gray start of 194 becomes 192 and an edge of 1518 becomes
@@ -185,7 +185,7 @@ Module Pr2_Tipo
                     ' Mode goes back to 2 so the structure again describes both sides.
                     ' Scan_Exit_Error follows only the rear read's rc, because the front rc is
                     ' only traced.
-                    rdscaFR.Mode = 2 'both
+                    rdscaFR.Mode = SCAN_FRONT_REAR 'both
                     If rc <> 0 Then : Scan_Exit_Error = True : Exit Sub
                     Else : Scan_Exit_Error = False : End If
 
@@ -472,7 +472,7 @@ Module Pr2_Tipo
 
                     rdscaFR_PLUS.sx = Document_Width_Front
                     rdscaFR_PLUS.ex = Front_Width
-                    rdscaFR_PLUS.ScanMode = 0 'front
+                    rdscaFR_PLUS.ScanMode = Scan_Front 'front
                     ' The front read passes 1 as the last argument and the rear read passes 0. The
                     ' front rc only reaches the trace.
                     rc = ScanRead_Plus(cha, rdscaFR_PLUS, rdscaFR_BmpName_PLUS, 2, 1, 1)
@@ -529,7 +529,7 @@ Module Pr2_Tipo
 
                     rdscaFR_PLUS.sx = Document_Width_Rear
                     rdscaFR_PLUS.ex = Width
-                    rdscaFR_PLUS.ScanMode = 1 'rear
+                    rdscaFR_PLUS.ScanMode = Scan_Rear 'rear
                     Dim jj As Integer
                     ' Both edges are rounded down to multiples of 8 whatever the rear depth.
                     ' Example: 194 becomes 192. This can undo the Mod 32 width set above.
@@ -557,7 +557,7 @@ Module Pr2_Tipo
 
                     ' ScanMode goes back to 2 (both). Only the rear read's rc decides
                     ' Scan_Exit_Error.
-                    rdscaFR_PLUS.ScanMode = 2 'both
+                    rdscaFR_PLUS.ScanMode = SCAN_FRONT_REAR 'both
                     If rc <> 0 Then
                         Scan_Exit_Error = True
                         Exit Sub
@@ -837,7 +837,7 @@ Module Pr2_Tipo
                 ElseIf User_Threshold_F = 128 Then
                     rdscaFR.soF = 128
                 End If
-                rdscaFR.Mode = 0
+                rdscaFR.Mode = Scan_Front
                 ' Types 1 and 3 both give scF 0.
                 Select Case Scan_Img_Type
                     Case 1 'Binary Image
@@ -861,7 +861,7 @@ Module Pr2_Tipo
                 ElseIf User_Threshold_R = 128 Then
                     rdscaFR.soR = 128
                 End If
-                rdscaFR.Mode = 1
+                rdscaFR.Mode = Scan_Rear
                 Select Case Scan_Img_Type_Rear
                     Case 1 'Binary Image
                         rdscaFR.scR = 0
@@ -885,7 +885,7 @@ Module Pr2_Tipo
                 ElseIf User_Threshold_F = 128 Then
                     rdscaFR.soF = 128
                 End If
-                rdscaFR.Mode = 2
+                rdscaFR.Mode = SCAN_FRONT_REAR
                 ' Front -----------------------------------------------------------------------------------------------
                 Select Case Scan_Img_Type
                     ' There is no Case 3 in a both-sides scan, so type 3 leaves scF and scR as an
@@ -1405,7 +1405,7 @@ Module Pr2_Tipo
                 ElseIf User_Threshold_F = 128 Then
                     rdscaFR_PLUS.SogliaF = 128
                 End If
-                rdscaFR_PLUS.ScanMode = 0
+                rdscaFR_PLUS.ScanMode = Scan_Front
                 Select Case Scan_Img_Type
                     Case 1 'Binary Black and White
                         rdscaFR_PLUS.BitsPerPixelF = 1
@@ -1441,7 +1441,7 @@ Module Pr2_Tipo
                 ElseIf User_Threshold_R = 128 Then
                     rdscaFR_PLUS.SogliaR = 128
                 End If
-                rdscaFR_PLUS.ScanMode = 1
+                rdscaFR_PLUS.ScanMode = Scan_Rear
                 Select Case Scan_Img_Type_Rear
                     Case 1 'Binary Image
                         rdscaFR_PLUS.BitsPerPixelR = 1
@@ -1481,7 +1481,7 @@ Module Pr2_Tipo
                 ElseIf User_Threshold_F = 128 Then
                     rdscaFR_PLUS.SogliaF = 128
                 End If
-                rdscaFR_PLUS.ScanMode = 2
+                rdscaFR_PLUS.ScanMode = SCAN_FRONT_REAR
                 ' Front -----------------------------------------------------------------------------------------------
                 Select Case Scan_Img_Type
                     Case 1 'Binary Image
