@@ -1676,9 +1676,9 @@ Module Pr2_Tipo
                     rdscaFR_FULL_PLUS.llImageR = 0
                     rdscaFR_FULL_PLUS.Reserved = 0
                     rc = ScanReadFull_Plus(cha, rdscaFR_FULL_PLUS, 0, 1)
-                    ' For 815 the status shows the PrtTestDoc message when that call returns 0,
+                    ' For PR_NO_DOC the status shows the PrtTestDoc message when that call returns 0,
                     ' and the plain code text otherwise.
-                    If rc = 815 Then
+                    If rc = PR_NO_DOC Then
                         If PrtTestDoc(cha, NrTestDoc) = 0 Then
                             Scan_Reply.Items("sbREPLY").Text = GetTestDocMsg(NrTestDoc)
                         Else
