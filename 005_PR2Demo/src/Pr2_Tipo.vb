@@ -793,7 +793,7 @@ Module Pr2_Tipo
                 Trace_Msg = Trace_Msg + "- ManageError Error - (Scan_Exit_Error = True)" & vbCrLf
                 Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
             End If
-            rc = PrtOutput(cha, 1)
+            rc = PrtOutput(cha, FRONT_SLOT)
             Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1001)
             Scan_Reply.Refresh()
             Close_Application = True
@@ -1025,7 +1025,7 @@ Module Pr2_Tipo
                     Scan_Reply.Refresh()
                     If rc <> 0 Then
                         Response = MsgBox("Document error, please check a document.", MsgBoxStyle.Information)
-                        rc = PrtOutput(cha, 1)
+                        rc = PrtOutput(cha, FRONT_SLOT)
                         Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1001)
                         Scan_Reply.Refresh()
                         Close_Application = True
@@ -1112,7 +1112,7 @@ Module Pr2_Tipo
         Reply_Pos = InStr(1, bufr.buf, "S")
         If Reply_Pos = 0 Then
             Response = MsgBox("Printer reply wrong, please turn off/on the printer.", MsgBoxStyle.Information)
-            rc = PrtOutput(cha, 1)
+            rc = PrtOutput(cha, FRONT_SLOT)
             Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1001)
             Scan_Reply.Refresh()
             Close_Application = True
@@ -1145,7 +1145,7 @@ Module Pr2_Tipo
                     Trace_Msg = Trace_Msg + bufr.buf & vbCrLf
                     Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
                 End If
-                rc = PrtOutput(cha, 1)
+                rc = PrtOutput(cha, FRONT_SLOT)
                 Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1001)
                 Scan_Reply.Refresh()
                 Close_Application = True
@@ -1239,7 +1239,7 @@ Module Pr2_Tipo
                             ' routine then ends through ManageError whatever the outcome.
                             Response = MsgBox("The document is wider than the maximum acquireable area." & Chr(13) & "Continue ?", MsgBoxStyle.Information + MsgBoxStyle.OkCancel)
                             If Response = MsgBoxResult.Cancel Then
-                                rc = PrtOutput(cha, 1)
+                                rc = PrtOutput(cha, FRONT_SLOT)
                                 Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1000)
                                 Scan_Reply.Refresh()
                                 Close_Application = True
@@ -1254,7 +1254,7 @@ Module Pr2_Tipo
                                 'Start information functionality
                                 Scan_Reply.Items("sbINFO").Text = ""
                                 If Scan_Exit_Error = True Then
-                                    rc = PrtOutput(cha, 1)
+                                    rc = PrtOutput(cha, FRONT_SLOT)
                                     ManageError(Scan_Reply, Form_Used, Close_Application, Scan_Exit_Error)
                                     Exit Sub
                                 ElseIf Scan_Exit_Error = False Then
@@ -1265,7 +1265,7 @@ Module Pr2_Tipo
                         ElseIf rc = 841 Then
                             Response = MsgBox("The document is not aligned or is wider than the maximum acquireable area." & Chr(13) & "Continue ?", MsgBoxStyle.Information + MsgBoxStyle.OkCancel)
                             If Response = MsgBoxResult.Cancel Then
-                                rc = PrtOutput(cha, 1)
+                                rc = PrtOutput(cha, FRONT_SLOT)
                                 Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1000)
                                 Scan_Reply.Refresh()
                                 Close_Application = True
@@ -1693,7 +1693,7 @@ Module Pr2_Tipo
                     ' Any failure ejects the document and closes. Width and Height are read only
                     ' after success.
                     If rc <> 0 Then
-                        rc = PrtOutput(cha, 1) 'Fa uscire il documento dalla stampante
+                        rc = PrtOutput(cha, FRONT_SLOT) 'Fa uscire il documento dalla stampante
                         Close_Application = True
                         Exit Sub
                     End If
@@ -1763,7 +1763,7 @@ Module Pr2_Tipo
         Reply_Pos = InStr(1, bufr.buf, "S")
         If Reply_Pos = 0 Then
             Response = MsgBox("Printer reply wrong, please turn off/on the printer.", MsgBoxStyle.Information)
-            rc = PrtOutput(cha, 1)
+            rc = PrtOutput(cha, FRONT_SLOT)
             Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1001)
             Scan_Reply.Refresh()
             Close_Application = True
@@ -1795,7 +1795,7 @@ Module Pr2_Tipo
                     Trace_Msg = Trace_Msg + bufr.buf & vbCrLf
                     Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
                 End If
-                rc = PrtOutput(cha, 1)
+                rc = PrtOutput(cha, FRONT_SLOT)
                 Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1001)
                 Scan_Reply.Refresh()
                 Close_Application = True
@@ -1890,7 +1890,7 @@ Module Pr2_Tipo
                         ElseIf rc = 816 Then
                             Response = MsgBox("The document is wider than the maximum acquireable area." & Chr(13) & "Continue ?", MsgBoxStyle.Information + MsgBoxStyle.OkCancel)
                             If Response = MsgBoxResult.Cancel Then
-                                rc = PrtOutput(cha, 1)
+                                rc = PrtOutput(cha, FRONT_SLOT)
                                 Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1000)
                                 Scan_Reply.Refresh()
                                 Close_Application = True
@@ -1907,7 +1907,7 @@ Module Pr2_Tipo
                                 'Start information functionality
                                 Scan_Reply.Items("sbINFO").Text = ""
                                 If Scan_Exit_Error = True Then
-                                    rc = PrtOutput(cha, 1)
+                                    rc = PrtOutput(cha, FRONT_SLOT)
                                     ManageError(Scan_Reply, Form_Used, Close_Application, Scan_Exit_Error)
                                     Form_Used.Cursor = Cursors.Default
                                     Exit Sub
@@ -1920,7 +1920,7 @@ Module Pr2_Tipo
                         ElseIf rc = 841 Then
                             Response = MsgBox("The document is not aligned or is wider than the maximum acquireable area." & Chr(13) & "Continue ?", MsgBoxStyle.Information + MsgBoxStyle.OkCancel)
                             If Response = MsgBoxResult.Cancel Then
-                                rc = PrtOutput(cha, 1)
+                                rc = PrtOutput(cha, FRONT_SLOT)
                                 Scan_Reply.Items("sbREPLY").Text = Demo_Getrc(1000)
                                 Scan_Reply.Refresh()
                                 Close_Application = True

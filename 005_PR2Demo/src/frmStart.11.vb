@@ -140,7 +140,7 @@ Partial Friend Class frmStart
             If rc <> 0 Then
                 ' si e' verificato un errore
                 ' scrive il buffer su stampante
-                rc = PrtOutput(cha, 1)
+                rc = PrtOutput(cha, FRONT_SLOT)
                 Me.Cursor = Cursors.Default
                 Exit Sub
             Else
@@ -155,7 +155,7 @@ Partial Friend Class frmStart
                 Variabili.Write_File(Output_File, sbStart.Items("sbLAST").Text)
 
                 ' scrive il buffer su stampante
-                rc = PrtOutput(cha, 1)
+                rc = PrtOutput(cha, FRONT_SLOT)
                 ' In RFID mode, the same trimmed result is also shown in a message box after the
                 ' print output.
                 If vertical = "RFID" Then
@@ -301,7 +301,7 @@ Partial Friend Class frmStart
 
 
             ' scrive il buffer su stampante
-            rc = PrtOutput(cha, 1)
+            rc = PrtOutput(cha, FRONT_SLOT)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If

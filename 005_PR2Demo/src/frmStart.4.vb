@@ -246,7 +246,7 @@ Partial Friend Class frmStart
                         CheckCommErr(rc)
 
                         If eventSender Is cmdPrint Then 'Don't output paper when we are in Print and Scan mode
-                            rc = PrtOutput(cha, 1) 'always front output
+                            rc = PrtOutput(cha, FRONT_SLOT) 'always front output
                             '5th, sept 2000 it seems that the PrtOutput is unuseful, but...
                             '...no effect with simple document!!
                             CheckCommErr(rc)

@@ -460,7 +460,7 @@ StartMicrRead:
                 If frmADF.Enabled Then
                     rc = PrtOutput(cha, 8)  ' eject document to ADF stacker.
                 Else
-                    rc = PrtOutput(cha, 1)  ' eject document.
+                    rc = PrtOutput(cha, FRONT_SLOT)  ' eject document.
                 End If
             End If
 

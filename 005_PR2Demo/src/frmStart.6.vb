@@ -124,14 +124,14 @@ Partial Friend Class frmStart
         If rc Then
             sbStart.Items("sbINFO").Text = ""
             sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)
-            rc = PrtOutput(cha, 1)     'output form feed
+            rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
         Else
 
             rc = PrtPosMetricH(cha, 76, 35)
             If rc Then
                 sbStart.Items("sbINFO").Text = ""
                 sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)
-                rc = PrtOutput(cha, 1)     'output form feed
+                rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
             Else
 
                 '****************************************************** Write ******************************************************
@@ -147,7 +147,7 @@ Partial Friend Class frmStart
                 rc = PrtWrite(cha, (Convert_String + vbCrLf), Len(Convert_String) + 2)
                 sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)
                 sbStart.Items("sbINFO").Text = ""
-                rc = PrtOutput(cha, 1)     'output form feed
+                rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
             End If
 
 
@@ -275,7 +275,7 @@ Partial Friend Class frmStart
 
         If rc = 813 Then
             If ShowMsg("The passbook is new. Do you want to initialize?", Me, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-                rc = PrtOutput(cha, 1)
+                rc = PrtOutput(cha, FRONT_SLOT)
                 Me.Cursor = Cursors.Default
                 Exit Sub
             End If
@@ -321,7 +321,7 @@ Partial Friend Class frmStart
                 rc = MagnWrite(cha, Value_Write, WriteLen)
             ElseIf appo_Write <> 3 Then
                 If ShowMsg("Invalid magnetic value. Do you want to initialize the Passbook?", Me, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
-                    rc = PrtOutput(cha, 1)
+                    rc = PrtOutput(cha, FRONT_SLOT)
                     Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
@@ -341,7 +341,7 @@ Partial Friend Class frmStart
         ' success the written value is passed to Write_File.
         If rc Then
             sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)
-            rc = PrtOutput(cha, 1)     'output form feed
+            rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
             Me.Cursor = Cursors.Default
 
             Exit Sub
@@ -373,7 +373,7 @@ Partial Friend Class frmStart
 
         If rc <> 0 Then
             sbStart.Items("sbREPLY").Text = "Error"
-            rc = PrtOutput(cha, 1)     'output form feed
+            rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -389,7 +389,7 @@ Partial Friend Class frmStart
 
         If rc <> 0 Then
             sbStart.Items("sbREPLY").Text = "Error"
-            rc = PrtOutput(cha, 1)     'output form feed
+            rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -399,7 +399,7 @@ Partial Friend Class frmStart
         sbStart.Items("sbINFO").Text = "Ejecting..."
         sbStart.Refresh()
 
-        rc = PrtOutput(cha, 1)     'output form feed
+        rc = PrtOutput(cha, FRONT_SLOT)     'output form feed
         sbStart.Items("sbINFO").Text = ""
         Me.Cursor = Cursors.Default
         Exit Sub
