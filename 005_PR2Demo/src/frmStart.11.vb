@@ -42,7 +42,7 @@ Partial Friend Class frmStart
             End If
 
             ' Set print mode (passbook)
-            PrtADF(cha, 0)
+            PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET)
             ' chiede lo stato del carrello
             If PrtGetADFStatus(cha, status) = 0 Then
                 ' c'e' stipso
@@ -201,7 +201,7 @@ Partial Friend Class frmStart
             End If
 
             ' Set print mode (passbook)
-            PrtADF(cha, 0)
+            PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET)
             ' chiede lo stato del carrello
             If PrtGetADFStatus(cha, status) = 0 Then
                 ' c'e' stipso

@@ -200,7 +200,7 @@ Partial Friend Class frmStart
                         ' After the ADF is disabled, its status is read back. If it still reports
                         ' 1, or the read fails, the macro is not printed.
                         If frmADF.Enabled Then
-                            PrtADF(cha, 0) 'Disable ADF for printing...
+                            PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET) 'Disable ADF for printing...
                             rc = PrtGetADFStatus(cha, test)
                             ' CheckCommErr returns 0 when there is no error. Any nonzero result is
                             ' treated as a failure.
@@ -224,14 +224,14 @@ Partial Friend Class frmStart
                         ' to 1. An INI value of 1 sends 0 to PrtSetSorter, and any other value
                         ' sends 1.
                         If GetPrivateProfileInt("SETTINGS", "ADF", 0, MyPath & My.Application.Info.AssemblyName & ".INI") = 1 Then
-                            Call PrtADF(cha, 1)
+                            Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_SET)
                             If GetPrivateProfileInt("SETTINGS", "SORTER", 1, MyPath & My.Application.Info.AssemblyName & ".INI") = 1 Then
                                 Call PrtSetSorter(cha, 0)
                             Else
                                 Call PrtSetSorter(cha, 1)
                             End If
                         Else
-                            Call PrtADF(cha, 0)
+                            Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET)
                         End If
                 End Select
             End If
@@ -528,7 +528,7 @@ Partial Friend Class frmStart
         ' The ADF is disabled and its status is checked before printing. If it still reports 1,
         ' the job is refused, because printing and scanning share a single document.
         If frmADF.Enabled Then
-            Call PrtADF(cha, 0) 'Disable ADF for printing...
+            Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET) 'Disable ADF for printing...
             rc = PrtGetADFStatus(cha, test)
             If CheckCommErr(rc) = 0 Then
                 If test = 1 Then

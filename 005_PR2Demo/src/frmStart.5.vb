@@ -63,9 +63,9 @@ Partial Friend Class frmStart
 
             ' Only the value 1 enables the ADF, and a missing key counts as 0.
             If GetPrivateProfileInt("SETTINGS", "ADF", 0, MyPath & My.Application.Info.AssemblyName & ".INI") = 1 Then
-                PrtADF(cha, 1) 'Enable ADF control.
+                PrtADF(cha, DOC_FEEDER_TYPE.ADF_SET) 'Enable ADF control.
             Else
-                PrtADF(cha, 0) 'Disable ADF control.
+                PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET) 'Disable ADF control.
             End If
 
 StartMicrRead:

@@ -195,7 +195,7 @@ Partial Friend Class frmStart
         sbStart.Refresh()
 
 
-        Call PrtADF(cha, 0)
+        Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET)
 
         ' A nonzero page count from a successful status read is treated as an ADF error. If the
         ' status call itself fails, the check is skipped.
