@@ -221,14 +221,14 @@ Partial Friend Class frmStart
                         End If
                     Case Else
                         ' The INI ADF key defaults to 0, meaning the ADF is off. SORTER defaults
-                        ' to 1. An INI value of 1 sends 0 to PrtSetSorter, and any other value
-                        ' sends 1.
+                        ' to 1. An INI value of 1 sends SET_Sorter1 to PrtSetSorter, and any other
+                        ' value sends SET_Sorter2.
                         If GetPrivateProfileInt("SETTINGS", "ADF", 0, MyPath & My.Application.Info.AssemblyName & ".INI") = 1 Then
                             Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_SET)
                             If GetPrivateProfileInt("SETTINGS", "SORTER", 1, MyPath & My.Application.Info.AssemblyName & ".INI") = 1 Then
-                                Call PrtSetSorter(cha, 0)
+                                Call PrtSetSorter(cha, SET_Sorter1)
                             Else
-                                Call PrtSetSorter(cha, 1)
+                                Call PrtSetSorter(cha, SET_Sorter2)
                             End If
                         Else
                             Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET)
