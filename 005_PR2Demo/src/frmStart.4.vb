@@ -170,7 +170,7 @@ Partial Friend Class frmStart
         Dim PrintedChars As Short
         Dim BCTypeStr As String
         Dim BCStr As String
-        Dim test As Integer
+        Dim adfStatus As Integer
 
         ' The wait cursor works as a busy flag, so a second click during a job does nothing. Every
         ' exit path restores the default cursor.
@@ -201,11 +201,11 @@ Partial Friend Class frmStart
                         ' 1, or the read fails, the macro is not printed.
                         If frmADF.Enabled Then
                             PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET) 'Disable ADF for printing...
-                            rc = PrtGetADFStatus(cha, test)
+                            rc = PrtGetADFStatus(cha, adfStatus)
                             ' CheckCommErr returns 0 when there is no error. Any nonzero result is
                             ' treated as a failure.
                             If CheckCommErr(rc) = 0 Then
-                                If test = 1 Then
+                                If adfStatus = 1 Then
                                     sbStart.Items("sbINFO").Text = "Task not manageable with ADF"
                                     sbStart.Refresh()
                                     cmdPrintFailed = True
@@ -299,10 +299,10 @@ Partial Friend Class frmStart
                             Dim OrrIn As Integer
                             'check the document sensor (if there is a document)
                             OrrIn = 1 'default if error
-                            r = PrtGetADFStatus(cha, test)
+                            r = PrtGetADFStatus(cha, adfStatus)
                             ' Output 1 is used unless the ADF status is read without error and
                             ' reports 1, in which case 7 is used.
-                            If r = 0 And test = 1 Then
+                            If r = 0 And adfStatus = 1 Then
                                 OrrIn = 7
                             End If
                             rc = PrtOutput(cha, OrrIn) 'auto select output
@@ -339,8 +339,8 @@ Partial Friend Class frmStart
                             'check the document sensor (if there is a document)
                             Dim OrrIn As Integer
                             OrrIn = 1 'default if error
-                            r = PrtGetADFStatus(cha, test)
-                            If r = 0 And test = 1 Then
+                            r = PrtGetADFStatus(cha, adfStatus)
+                            If r = 0 And adfStatus = 1 Then
                                 OrrIn = 7
                             End If
                             rc = PrtOutput(cha, OrrIn) 'auto select output
@@ -456,8 +456,8 @@ Partial Friend Class frmStart
                             'check the document sensor (if there is a document)
                             Dim OrrIn As Integer
                             OrrIn = 1 'default if error
-                            r = PrtGetADFStatus(cha, test)
-                            If r = 0 And test = 1 Then
+                            r = PrtGetADFStatus(cha, adfStatus)
+                            If r = 0 And adfStatus = 1 Then
                                 OrrIn = 7
                             End If
                             rc = PrtOutput(cha, OrrIn) 'auto select output
@@ -469,8 +469,8 @@ Partial Friend Class frmStart
                 ' PrtTestDoc reports a nonzero count. Any status error, ADF off, or a Print and
                 ' Scan call ends the loop after one pass.
                 If eventSender Is cmdPrint Then 'Don't output paper when we are in Print and Scan mode
-                    If PrtGetADFStatus(cha, test) = 0 Then
-                        If test = 1 Then 'ADF Mode Enabled
+                    If PrtGetADFStatus(cha, adfStatus) = 0 Then
+                        If adfStatus = 1 Then 'ADF Mode Enabled
                             If PrtTestDoc(cha, PrintedChars) = 0 Then
                                 If PrintedChars = 0 Then 'whole document printed, so it's the end of printing
                                     Exit Do
@@ -522,16 +522,16 @@ Partial Friend Class frmStart
     '			Runs the printing and then the scanning..
     '******************************************************************************
     Private Sub cmdPrintScan_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPrintScan.Click
-        Dim test As Integer
+        Dim adfStatus As Integer
         Dim PrintedChars As Short
         Dim rc As Short
         ' The ADF is disabled and its status is checked before printing. If it still reports 1,
         ' the job is refused, because printing and scanning share a single document.
         If frmADF.Enabled Then
             Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET) 'Disable ADF for printing...
-            rc = PrtGetADFStatus(cha, test)
+            rc = PrtGetADFStatus(cha, adfStatus)
             If CheckCommErr(rc) = 0 Then
-                If test = 1 Then
+                If adfStatus = 1 Then
                     sbStart.Items("sbINFO").Text = "Task not manageable with ADF"
                     sbStart.Refresh()
                     Exit Sub
