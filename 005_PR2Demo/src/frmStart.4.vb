@@ -205,7 +205,7 @@ Partial Friend Class frmStart
                             ' CheckCommErr returns 0 when there is no error. Any nonzero result is
                             ' treated as a failure.
                             If CheckCommErr(rc) = 0 Then
-                                If adfStatus = 1 Then
+                                If adfStatus = ADF_Enabled Then
                                     sbStart.Items("sbINFO").Text = "Task not manageable with ADF"
                                     sbStart.Refresh()
                                     cmdPrintFailed = True
@@ -302,7 +302,7 @@ Partial Friend Class frmStart
                             r = PrtGetADFStatus(cha, adfStatus)
                             ' Output 1 is used unless the ADF status is read without error and
                             ' reports 1, in which case 7 is used.
-                            If r = 0 And adfStatus = 1 Then
+                            If r = 0 And adfStatus = ADF_Enabled Then
                                 OrrIn = 7
                             End If
                             rc = PrtOutput(cha, OrrIn) 'auto select output
@@ -340,7 +340,7 @@ Partial Friend Class frmStart
                             Dim OrrIn As Integer
                             OrrIn = 1 'default if error
                             r = PrtGetADFStatus(cha, adfStatus)
-                            If r = 0 And adfStatus = 1 Then
+                            If r = 0 And adfStatus = ADF_Enabled Then
                                 OrrIn = 7
                             End If
                             rc = PrtOutput(cha, OrrIn) 'auto select output
@@ -457,7 +457,7 @@ Partial Friend Class frmStart
                             Dim OrrIn As Integer
                             OrrIn = 1 'default if error
                             r = PrtGetADFStatus(cha, adfStatus)
-                            If r = 0 And adfStatus = 1 Then
+                            If r = 0 And adfStatus = ADF_Enabled Then
                                 OrrIn = 7
                             End If
                             rc = PrtOutput(cha, OrrIn) 'auto select output
@@ -470,7 +470,7 @@ Partial Friend Class frmStart
                 ' Scan call ends the loop after one pass.
                 If eventSender Is cmdPrint Then 'Don't output paper when we are in Print and Scan mode
                     If PrtGetADFStatus(cha, adfStatus) = 0 Then
-                        If adfStatus = 1 Then 'ADF Mode Enabled
+                        If adfStatus = ADF_Enabled Then 'ADF Mode Enabled
                             If PrtTestDoc(cha, PrintedChars) = 0 Then
                                 If PrintedChars = 0 Then 'whole document printed, so it's the end of printing
                                     Exit Do
@@ -531,7 +531,7 @@ Partial Friend Class frmStart
             Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET) 'Disable ADF for printing...
             rc = PrtGetADFStatus(cha, adfStatus)
             If CheckCommErr(rc) = 0 Then
-                If adfStatus = 1 Then
+                If adfStatus = ADF_Enabled Then
                     sbStart.Items("sbINFO").Text = "Task not manageable with ADF"
                     sbStart.Refresh()
                     Exit Sub
