@@ -163,7 +163,7 @@ Partial Friend Class frmStart
     End Sub
 
     Private Sub cmdRun_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRun.Click
-        Dim maxPage As Integer
+        Dim adfStatus As Integer
         Dim ValoreLetto As String
         Dim Ch_Read As String
         Dim CharSequence As Short
@@ -197,10 +197,10 @@ Partial Friend Class frmStart
 
         Call PrtADF(cha, DOC_FEEDER_TYPE.ADF_RESET)
 
-        ' A nonzero page count from a successful status read is treated as an ADF error. If the
+        ' A nonzero ADF status from a successful status read is treated as an ADF error. If the
         ' status call itself fails, the check is skipped.
-        If PrtGetADFStatus(cha, maxPage) = 0 Then
-            If maxPage Then
+        If PrtGetADFStatus(cha, adfStatus) = 0 Then
+            If adfStatus Then
 
                 sbStart.Items("sbINFO").Text = "ADF error"
                 Me.Cursor = Cursors.Default
