@@ -5,7 +5,7 @@ Imports System.IO
 Partial Friend Class frmStart
     Inherits System.Windows.Forms.Form
 
-    Private d As System.Windows.Forms.FormWindowState
+    Private previousWindowState As System.Windows.Forms.FormWindowState
 
     'Event procedure for cmdProcess control.
     Private Sub cmdProcess_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdProcess.Click

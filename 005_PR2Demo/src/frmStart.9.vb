@@ -358,9 +358,9 @@ Partial Friend Class frmStart
     Private Sub frmStart_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Resize
         Dim i As Short
         If frmStartLoaded = True Then
-            ' d holds the previous window state, so layout is skipped while minimized and also on
+            ' With the state before this resize, layout is skipped while minimized and also on
             ' the restore from minimized.
-            If Me.WindowState <> FormWindowState.Minimized And d <> FormWindowState.Minimized Then
+            If Me.WindowState <> FormWindowState.Minimized And previousWindowState <> FormWindowState.Minimized Then
                 tsIcons.SetBounds(0, 0, tsIcons.Width, Me.ClientRectangle.Height)
                 tsInfo.SetBounds(Me.ClientRectangle.Width - tsInfo.Width, 0, tsInfo.Width, Me.ClientRectangle.Height)
 
@@ -383,7 +383,7 @@ Partial Friend Class frmStart
                     picSettings(i).SetBounds(tsIcons.Width + 8, 8, Me.ClientRectangle.Width - tsIcons.Width - tsInfo.Width - 16, Me.ClientRectangle.Height - 16)
                 Next
             End If
-            d = Me.WindowState
+            previousWindowState = Me.WindowState
         End If
     End Sub
 
