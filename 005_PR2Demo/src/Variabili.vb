@@ -119,10 +119,10 @@ Module Variabili
 	''' </summary>
 	Public Function Write_File(ByVal file_name As String, ByRef result As String) As String
 		Dim ObjFso As Object
-		Dim ShopLog
+		Dim outFile
 		ObjFso = CreateObject("Scripting.FileSystemObject")
-		ShopLog = ObjFso.CreateTextFile(file_name, True)
-		ShopLog.Write(result)
-		ShopLog.Close()
+		outFile = ObjFso.CreateTextFile(file_name, True)
+		outFile.Write(result)
+		outFile.Close()
 	End Function
 End Module
