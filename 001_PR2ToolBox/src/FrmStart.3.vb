@@ -83,7 +83,9 @@ Partial Class frmStart
             ' The title is padded with an "H" on each side to leave room for the group box's inset
             ' border. picLayer3 must have frmPort's font first, so that the measurement matches
             ' what the group box draws.
-            sizeF = Me.picLayer3.CreateGraphics.MeasureString("H" & frmPort.Text & "H", picLayer3.Font)
+            Using gMeasure As System.Drawing.Graphics = Me.picLayer3.CreateGraphics
+                sizeF = gMeasure.MeasureString("H" & frmPort.Text & "H", picLayer3.Font)
+            End Using
 
             If sizeF.Width >= frmPort.Width Then
                 ' The title font shrinks to 8 points only when the padded title is at least as
@@ -269,7 +271,9 @@ Partial Class frmStart
                                 ' rather than replacing it.
                                 g = System.Drawing.Graphics.FromImage(picIcon.Item(i).Image)
                                 g.Clear(picIcon.Item(i).BackColor)
-                                g.DrawString(TmpPicName, picIcon.Item(i).Font, New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(236, 0, 5))), 0, 0)
+                                Using brText As New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(236, 0, 5)))
+                                    g.DrawString(TmpPicName, picIcon.Item(i).Font, brText, 0, 0)
+                                End Using
                                 g.Dispose()
                             Case Else
                                 bmp = My.Resources.ResourceManager.GetObject("bmp" & picIcon.Item(i).Tag)
