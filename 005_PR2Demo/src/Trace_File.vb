@@ -39,11 +39,12 @@ Module Trace_File
 	Public Structure MyType
 		Dim value As Short
 	End Structure
-    Declare Function ReadFile Lib "kernel32" (ByVal hFile As Integer, ByRef anArray() As MyType, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As Integer) As Integer
+    Declare Function ReadFile Lib "kernel32" (ByVal hFile As Integer, ByVal anArray() As MyType, ByVal nNumberOfBytesToRead As Integer, ByRef lpNumberOfBytesRead As Integer, ByVal lpOverlapped As Integer) As Integer
     Declare Function CloseHandle Lib "kernel32" (ByVal hObject As Integer) As Integer
     Declare Function WriteFile Lib "kernel32" (ByVal hFile As Integer, ByVal lpBuffer As String, ByVal nNumberOfBytesToWrite As Integer, ByRef lpNumberOfBytesWritten As Integer, ByVal lpOverlapped As Integer) As Integer
     Declare Function CreateFile Lib "kernel32" Alias "CreateFileA" (ByVal lpFileName As String, ByVal dwDesiredAccess As Integer, ByVal dwShareMode As Integer, ByVal lpSecurityAttributes As Integer, ByVal dwCreationDisposition As Integer, ByVal dwFlagsAndAttributes As Integer, ByVal hTemplateFile As Integer) As Integer
     Private Declare Function WriteFileEx Lib "kernel32" (ByVal hFile As Integer, ByRef anArray() As MyType, ByVal nNumberOfBytesToWrite As Integer, ByRef lpOverlapped As Integer, ByVal lpCompletionRoutine As Integer) As Integer
+    Private Declare Function WriteFileArray Lib "kernel32" Alias "WriteFile" (ByVal hFile As Integer, ByVal anArray() As MyType, ByVal nNumberOfBytesToWrite As Integer, ByRef lpNumberOfBytesWritten As Integer, ByVal lpOverlapped As Integer) As Integer
     Declare Function FlushFileBuffers Lib "kernel32" (ByVal hFile As Integer) As Integer
 
 	Public Sub fillArray(ByRef anArray() As MyType)
@@ -95,6 +96,7 @@ Module Trace_File
 
 	Sub writearray(ByRef Fname As String, ByRef anArray() As MyType)
 		Dim anArraylen As Integer
+		Dim lpWritten As Integer
 		Dim fHandle As Integer
 
 		Dim outcome As Integer
@@ -106,7 +108,7 @@ Module Trace_File
 		fHandle = CreateFile(Fname, GENERIC_READ Or GENERIC_WRITE, 0, 0, OPEN_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
 
 		If fHandle <> INVALID_HANDLE_VALUE Then
-			outcome = WriteFileEx(fHandle, anArray, anArraylen, 0, 0)
+			outcome = WriteFileArray(fHandle, anArray, anArraylen, lpWritten, 0)
 			outcome = FlushFileBuffers(fHandle)
 			outcome = CloseHandle(fHandle)
 		End If
