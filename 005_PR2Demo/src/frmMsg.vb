@@ -62,6 +62,8 @@ Friend Class frmMsg
             ' This keeps 9 px above the buttons, and the panel and form grow by the same dY.
             dY = lblMsg.Top + lblMsg.Height + 9 - cmdOK.Top
             cmdOK.Top = cmdOK.Top + dY
+            cmdYes.Top = cmdYes.Top + dY
+            cmdNo.Top = cmdNo.Top + dY
             picLayer.Height = picLayer.Height + dY
             Me.Height = Me.Height + dY
         End If
