@@ -104,7 +104,7 @@ Partial Friend Class frmStart
                 ' si e' verificato un errore
                 ' scrive sulla statusbar
                 sbStart.Items("sbINFO").Text = ""
-                sbStart.Items("sbREPLY").Text = Demo_Getrc(1001)
+                sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)
                 Me.Cursor = Cursors.Default
                 ' esce
                 Exit Sub
