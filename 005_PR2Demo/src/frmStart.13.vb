@@ -244,11 +244,13 @@ next_mode_info:
 		' Measures only the text after the last line break plus a space and NewStr, in
 		' picFrameInfo's font. If that is narrower than TextMaxW, NewStr joins the same line.
 		' Otherwise it starts a new line indented by three spaces.
-		If picFrameInfo.CreateGraphics.MeasureString(LastLine & Space(1) & NewStr, picFrameInfo.Font).Width < TextMaxW Then
-			FormatText = TxtStr & Space(1) & NewStr
-		Else
-			FormatText = TxtStr & vbCrLf & Space(3) & NewStr
-		End If
+		Using g As System.Drawing.Graphics = picFrameInfo.CreateGraphics
+			If g.MeasureString(LastLine & Space(1) & NewStr, picFrameInfo.Font).Width < TextMaxW Then
+				FormatText = TxtStr & Space(1) & NewStr
+			Else
+				FormatText = TxtStr & vbCrLf & Space(3) & NewStr
+			End If
+		End Using
 	End Function
 	
 	Private Sub picIcon_MouseMove(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles picIcon.MouseMove
