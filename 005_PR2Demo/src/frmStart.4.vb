@@ -243,7 +243,12 @@ Partial Friend Class frmStart
                         sbStart.Items("sbINFO").Text = "Printing..."
                         sbStart.Refresh()
                         rc = PrtPrintMacro(cha, 256)
-                        CheckCommErr(rc)
+                        If CheckCommErr(rc) Then
+                            cmdPrintFailed = True
+                            sbStart.Items("sbINFO").Text = ""
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        End If
 
                         If eventSender Is cmdPrint Then 'Don't output paper when we are in Print and Scan mode
                             rc = PrtOutput(cha, FRONT_SLOT) 'always front output
@@ -268,6 +273,7 @@ Partial Friend Class frmStart
                         Catch
                             PrintStr = PrintFileName & ": file not found or empty."
                             PublicFunc.ShowMsg(PrintStr, Me, MsgBoxStyle.OkOnly)
+                            cmdPrintFailed = True
                             sbStart.Items("sbINFO").Text = ""
                             Me.Cursor = Cursors.Default
                             Exit Sub
@@ -449,7 +455,7 @@ Partial Friend Class frmStart
                         sbStart.Items("sbINFO").Text = ""
                         If FInfo.Trace = 1 Then
                             Trace_Msg = "- BARWRITE Function exit with value = "
-                            Trace_Msg = Trace_Msg & Val(CStr(Pr2E_Scan.rc)) & vbCrLf
+                            Trace_Msg = Trace_Msg & Val(CStr(rc)) & vbCrLf
                             Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
                         End If
                         If eventSender Is cmdPrint Then 'Don't output paper when we are in Print and Scan mode
