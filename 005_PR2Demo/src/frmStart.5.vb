@@ -190,6 +190,7 @@ StartMicrRead:
 
                     If rc Then
                         Printer_Reset()
+                        Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
 
@@ -390,7 +391,7 @@ StartMicrRead:
 
                         rc = PrtSetAttrib(cha, 100, 0)
 
-                        MICR_kStr = "INVALIDATED"
+                        MICR_kStr = "VALIDATED"
                         Ksize = Len(MICR_kStr)
                         ' The length passed counts the text plus the two characters of vbCrLf.
                         rc = PrtWrite(cha, MICR_kStr & vbCrLf, Ksize + 2)

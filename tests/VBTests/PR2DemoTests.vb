@@ -463,7 +463,7 @@ Public Class PR2DemoTests
         Dim code As String = File.ReadAllText(Path.Combine(Tmp, "MICR Result.txt"))
         Assert.NotEmpty(code)
         Assert.Equal(code, Status("sbLAST"))
-        Assert.Contains("str=""INVALIDATED\r\n""", j)
+        Assert.Contains("str=""VALIDATED\r\n""", j)
         Assert.Contains("str=""" & code & "\r\n""", j)
     End Sub
 
