@@ -324,10 +324,13 @@ Partial Friend Class frmStart
 
             ' Line count is the text width divided by the usable label width, rounded up. Example:
             ' width 250 in 78 pixels gives 3 remainder 16, so 4 lines.
-            h = Me.CreateGraphics.MeasureString(tmpStr, Me.Font).Width \ (tbIcons.Width - 2)
-            If Me.CreateGraphics.MeasureString(tmpStr, Me.Font).Width Mod (tbIcons.Width - 2) <> 0 Then h = h + 1
+            Using g As Graphics = Me.CreateGraphics()
+                Dim sz As SizeF = g.MeasureString(tmpStr, Me.Font)
+                h = sz.Width \ (tbIcons.Width - 2)
+                If sz.Width Mod (tbIcons.Width - 2) <> 0 Then h = h + 1
 
-            lblIcon(i).SetBounds(1, y, tbIcons.Width - 2, Me.CreateGraphics.MeasureString(tmpStr, Me.Font).Height * h)
+                lblIcon(i).SetBounds(1, y, tbIcons.Width - 2, sz.Height * h)
+            End Using
             y = y + lblIcon(i).Height + 18
 
         Next
