@@ -26,8 +26,22 @@ Friend Class M_Progress
 		rc1.Text = ""
 		' Repaint now so the cleared reply box shows before the driver call runs on this thread.
 		Me.Refresh()
-		' CInt throws if any box holds non-numeric text; the brush passed is solid red.
-		rc = DrvProgressBar(cha, CInt(hwnd1.Text), CInt(xx.Text), CInt(yy.Text), CInt(wi.Text), CInt(he.Text), CreateSolidBrush(RGB(255, 0, 0)))
+		' Boxes holding non-numeric text are reported and the call is skipped; the brush passed is solid red.
+		Dim hw, px, py, pw, ph As Integer
+		Try
+			hw = CInt(hwnd1.Text)
+			px = CInt(xx.Text)
+			py = CInt(yy.Text)
+			pw = CInt(wi.Text)
+			ph = CInt(he.Text)
+		Catch ex As InvalidCastException
+			MsgBox(ex.Message)
+			Exit Sub
+		Catch ex As OverflowException
+			MsgBox(ex.Message)
+			Exit Sub
+		End Try
+		rc = DrvProgressBar(cha, hw, px, py, pw, ph, CreateSolidBrush(RGB(255, 0, 0)))
 		Dim vberror As New String(" "c, 20)
 		vberror = CStr(rc)
         rc1.Text = vberror & "  " & Getrc(rc) ' Richiama l'errore
