@@ -42,6 +42,7 @@ Friend Class M_PrtSet
 	Private Sub OK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OK.Click
 		rc1.Text = ""
 		Me.Refresh()
+		If td.Text = "" Or cp.Text = "" Then Exit Sub
 		set1.doc = Asc(td.Text)
 
         Dim buff2 As String
