@@ -38,20 +38,20 @@ Friend Class m_ScanSet
 			rc1.Text = ""
 			
 			' Any value other than 2 sends 1.
-			If E_Type.Text = 2 Then
+			If Val(E_Type.Text) = 2 Then
                 scset.EjectType = 2
 			Else
                 scset.EjectType = 1 '              //21/06/02 da 2 a 1
 			End If
 			
-			' Only 2, 3 or 4 are kept; anything else sends 1, and non-numeric text throws.
-			If CDbl(Txt_Scanner_Res.Text) = 2 Then
+			' Only 2, 3 or 4 are kept; anything else, including non-numeric text, sends 1.
+			If Val(Txt_Scanner_Res.Text) = 2 Then
 				scset.ResolutionType = 2
 				Scanner_DPI = 2
-			ElseIf CDbl(Txt_Scanner_Res.Text) = 3 Then 
+			ElseIf Val(Txt_Scanner_Res.Text) = 3 Then 
 				scset.ResolutionType = 3
 				Scanner_DPI = 3
-			ElseIf CDbl(Txt_Scanner_Res.Text) = 4 Then 
+			ElseIf Val(Txt_Scanner_Res.Text) = 4 Then 
 				scset.ResolutionType = 4
 				Scanner_DPI = 4
 			Else
