@@ -49,7 +49,7 @@ Friend Class m_ScanSetPlus
         rc1.Text = ""
 
         ' Any eject value other than 2 is sent as 1 (by command).
-        If E_Type.Text = 2 Then scsetplus.EjectType = 2 Else scsetplus.EjectType = 1
+        If Val(E_Type.Text) = 2 Then scsetplus.EjectType = 2 Else scsetplus.EjectType = 1
 
         ' Resolution list index 0, 1, 2 maps to type 2, 3, 4; no selection falls back to 2.
         ' Scanner_DPI must stay equal to it.
