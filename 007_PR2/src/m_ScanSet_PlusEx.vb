@@ -9,8 +9,8 @@ Public Class m_ScanSet_PlusEx
 		rc1.Text = ""
 		scsetplusex.Version = 1
 		
-		' Any number but 2 gives 1; empty or non-numeric text throws.
-		If CDbl(E_Type.Text) = 2 Then
+		' Any number but 2 gives 1; empty or non-numeric text also gives 1.
+		If Val(E_Type.Text) = 2 Then
 			scsetplusex.EjectType = 2
 		Else
 			scsetplusex.EjectType = 1
