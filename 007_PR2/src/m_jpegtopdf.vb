@@ -5,8 +5,18 @@ Public Class m_jpegtopdf
         rc1.Text = ""
         ' Repaint now so the cleared reply shows while the conversion blocks.
         Me.Refresh()
-        ' CInt throws on non-numeric page size text.
-        rc = Jpeg2Pdf(TxtJpegFolder.Text, TxtPDFName.Text, CInt(TxtPDFSize.Text))
+        ' CInt throws on non-numeric page size text; report it and stop.
+        Dim pdfSize As Integer
+        Try
+            pdfSize = CInt(TxtPDFSize.Text)
+        Catch ex As InvalidCastException
+            rc1.Text = "Invalid page size"
+            Exit Sub
+        Catch ex As OverflowException
+            rc1.Text = "Invalid page size"
+            Exit Sub
+        End Try
+        rc = Jpeg2Pdf(TxtJpegFolder.Text, TxtPDFName.Text, pdfSize)
         str = New String(" ", 20)
         str = rc
         rc1.Text = str & "  " & Pr2E_Scan.Getrc(rc)
