@@ -21,9 +21,19 @@ Friend Class m_mode
         ' Clear and repaint now, or the old reply stays visible until the driver call returns.
         rc1.Text = ""
         Me.Refresh()
-        ' CInt throws if the mode box is empty or not numeric, and any integer is passed on
+        ' An empty or non-numeric mode box is reported here; any integer is passed on
         ' unchecked.
-        rc = PrtMode(cha, CInt(mo.Text))
+        Dim modeVal As Integer
+        Try
+            modeVal = CInt(mo.Text)
+        Catch ex As InvalidCastException
+            rc1.Text = "Invalid mode"
+            Exit Sub
+        Catch ex As OverflowException
+            rc1.Text = "Invalid mode"
+            Exit Sub
+        End Try
+        rc = PrtMode(cha, modeVal)
         rcs = New String(CChar(" "), 20)
         rcs = CStr(rc)
         rc1.Text = rcs & "  " & Getrc(rc)
