@@ -23,7 +23,11 @@ Friend Class m_overscan
         rc1.Text = ""
         ' Repaints now, so the cleared reply shows while the device call runs.
         Me.Refresh()
-        ' CInt throws on empty or non-numeric text, so the call is never made.
+        ' Empty or non-numeric text is not sent, so the call is never made.
+        If Not IsNumeric(sett.Text) Then
+            sett.Focus()
+            Exit Sub
+        End If
         rc = ScanSetOverscan_Plus(cha, 0, CInt(sett.Text))
         Dim str As String
         str = Space(20)
