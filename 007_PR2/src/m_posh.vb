@@ -36,8 +36,12 @@ Partial Friend Class m_posh
 		Me.Refresh()
 		
 		
-		' Only the first character's code is sent, so "L" and "l" differ, and an empty box makes
-		' Asc throw.
+		' Only the first character's code is sent, so "L" and "l" differ, and an empty box is
+		' reported without sending.
+		If pos.Text = "" Then
+			rc1.Text = "Position type missing"
+			Exit Sub
+		End If
 		rc = PrtPositionH(cha, Asc(pos.Text), colo.Text)
 		Dim sp As String = New String(" "c, 20)
 		sp = rc

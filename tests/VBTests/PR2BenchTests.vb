@@ -81,6 +81,9 @@ Public Class PR2BenchTests
 		Click(f)
 		Xunit.Assert.Equal("0  PR_OK", Bx(f, "rc1").Text)
 		Xunit.Assert.Matches("PrtPositionH\(cha=""USB01"".*76.*12", Logged())
+		Bx(f, "pos").Text = ""
+		Click(f)
+		Xunit.Assert.Equal("Position type missing", Bx(f, "rc1").Text)
 	End Sub
 
 	<Xunit.Fact> Public Sub ReadWidth_OK_ShowsTheWidthInStepsAndMillimetres()
