@@ -21,8 +21,9 @@ Friend Class m_posmh
 		rc1.Text = ""
 		' Repaint so the cleared reply shows before the printer call runs.
 		Me.Refresh()
-		' Only the first character's code is sent as the mode; an empty positioning box makes Asc
-		' throw.
+		' Only the first character's code is sent as the mode; an empty positioning box sends
+		' nothing.
+		If pos.Text = "" Then Exit Sub
 		rc = PrtPosMetricH(cha, Asc(pos.Text), colo.Text)
 		Dim stri As String
 		stri = New String(" ", 20)
