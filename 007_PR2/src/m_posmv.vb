@@ -24,7 +24,8 @@ Friend Class m_posmv
 		rc1.Text = ""
 		' Repaint so the cleared reply shows before the printer call blocks.
 		Me.Refresh()
-		' Asc sends only the first character's code, and an empty mode box raises an error.
+		' Asc sends only the first character's code, and an empty mode box sends nothing.
+		If pos.Text = "" Then Exit Sub
 		rc = PrtPosMetricV(cha, Asc(pos.Text), lin.Text)
 		S = Space(20)
 		S = rc
