@@ -208,4 +208,31 @@ Module Pr2E_Bench
 		Next i
 		MsgBox(s, , "test_loop")
 	End Sub
+	''' <summary>
+	''' The image of a file, copied into memory: the file is not held open while the image shows,
+	''' and no stream has to stay open behind it.
+	''' </summary>
+	Public Function ImageCopy(ByVal fileName As String) As Image
+		Using src As Image = Image.FromFile(fileName)
+			Return New Bitmap(src)
+		End Using
+	End Function
+
+	''' <summary>The image read from the stream, copied into memory; the stream is closed.</summary>
+	Public Function ImageCopy(ByVal stream As System.IO.Stream) As Image
+		Try
+			Using src As Image = Image.FromStream(stream)
+				Return New Bitmap(src)
+			End Using
+		Finally
+			stream.Close()
+		End Try
+	End Function
+
+	''' <summary>Shows the file's image in the viewer and frees the one shown before.</summary>
+	Public Sub ShowBitmap(ByVal fileName As String)
+		Dim old As Image = visua.Image1.Image
+		visua.Image1.Image = ImageCopy(fileName)
+		If old IsNot Nothing Then old.Dispose()
+	End Sub
 End Module

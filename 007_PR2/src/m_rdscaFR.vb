@@ -161,8 +161,8 @@ Friend Class m_rdscaFR
 			If (fils = "") Then
 				MsgBox("File not found")
 			Else
-				' Image.FromFile keeps the file locked while the image is held.
-				visua.Image1.Image = Image.FromFile(nomefile)
+				' The bitmap is copied into memory, so the file is not left locked.
+				ShowBitmap(nomefile)
 				visua.Show()
 			End If
 		Else
@@ -180,7 +180,7 @@ Friend Class m_rdscaFR
 			If (fils = "") Then
 				MsgBox("File not found")
 			Else
-				visua.Image1.Image = Image.FromFile(nomefile)
+				ShowBitmap(nomefile)
 				visua.Show()
 			End If
 		Else
