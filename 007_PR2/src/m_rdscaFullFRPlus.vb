@@ -187,15 +187,15 @@ Friend Class m_rdscaFullFRPlus
             ' The byte count is the length the driver returned. pathF receives the number of bytes
             ' written.
             wrt = WriteFile(handle, memh1Ftemp, limg1F.Text, pathF, 0)
-            If wrt = -1 Then
+            If wrt = 0 Then
                 MsgBox("Error on WriteFile(1)")
             End If
             ris = CloseHandle(handle)
-            If ris = -1 Then
+            If ris = 0 Then
                 MsgBox("Error on CloseHandle(1)")
             End If
             rit = GlobalUnlock(memh1F.Text)
-            If rit = 0 Then
+            If rit = 0 AndAlso Err.LastDllError <> 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
             limg1Ftemp = GlobalFree(memh1F.Text)
@@ -216,15 +216,15 @@ Friend Class m_rdscaFullFRPlus
                 MsgBox("Error on CreateFile(1)")
             End If
             wrt = WriteFile(handle, memh1Ftemp, limg1R.Text, pathF, 0)
-            If wrt = -1 Then
+            If wrt = 0 Then
                 MsgBox("Error on WriteFile(1)")
             End If
             ris = CloseHandle(handle)
-            If ris = -1 Then
+            If ris = 0 Then
                 MsgBox("Error on CloseHandle(1)")
             End If
             rit = GlobalUnlock(memh1R.Text)
-            If rit = 0 Then
+            If rit = 0 AndAlso Err.LastDllError <> 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
             limg1Ftemp = GlobalFree(memh1R.Text)
@@ -256,10 +256,9 @@ Friend Class m_rdscaFullFRPlus
                     fs.Close()
                     Exit Sub
                 End If
-                visua.Image1.BackgroundImage = Image.FromStream(fs)
+                visua.Image1.BackgroundImage = ImageCopy(fs)
                 visua.Image1.BackgroundImageLayout = ImageLayout.Stretch
                 visua.Show()
-                fs.Close()
 
 
             End If
@@ -286,10 +285,9 @@ Friend Class m_rdscaFullFRPlus
                     fs.Close()
                     Exit Sub
                 End If
-                visua.Image1.BackgroundImage = Image.FromStream(fs)
+                visua.Image1.BackgroundImage = ImageCopy(fs)
                 visua.Image1.BackgroundImageLayout = ImageLayout.Stretch
                 visua.Show()
-                fs.Close()
 
 
             End If
