@@ -24,8 +24,14 @@ Friend Class m_readm
 		' Repaint the cleared fields before MagnRead, which runs on the UI thread, so old results
 		' don't stay on screen during the read.
 		Me.Refresh()
-		' CShort throws if the count is empty, non-numeric or above 32767.
-		ream.ll = CShort(llw.Text)
+		' CShort throws if the count is empty, non-numeric or above 32767; the read is then skipped.
+		Try
+			ream.ll = CShort(llw.Text)
+		Catch ex As InvalidCastException
+			Exit Sub
+		Catch ex As OverflowException
+			Exit Sub
+		End Try
 		rc = MagnRead(cha, buffpo, ream)
 		' ream.ll is read back here as the received count.
 		llr.Text = CStr(ream.ll)
