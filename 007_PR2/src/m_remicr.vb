@@ -28,8 +28,8 @@ Private Sub OK_Click(ByVal eventSender As System.Object, ByVal eventArgs As Syst
     
     ' Repaints now, so the cleared fields show before the device call runs.
     Me.Refresh() 'clears the form
-    ' Sized to 110 characters, the same as the default length set on load.
-    Dim b As New String(" ", 110) 'will read informations from RemIC
+    ' Sized to at least 110 characters (the default length set on load), or to the requested length if larger.
+    Dim b As New String(" ", Math.Max(110, CInt(llw.Text))) 'will read informations from RemIC
     Dim s As String
     
     ' MicrRead overwrites ream.ll with the count received, so it must be reset from the box before
