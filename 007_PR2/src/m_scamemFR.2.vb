@@ -371,13 +371,13 @@ Partial Friend Class m_scamemFR
                 ' Exactly limg1F bytes are copied from the block. No bitmap header is added
                 ' here, so the file holds whatever bytes the block contains.
                 ret2 = WriteFile(hf, lpBuffer, limg1F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(1)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(1)")
                 ' The file handle is closed before the memory is released. Closing it does not
                 ' depend on the memory block.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(1)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(1)")
                 ret3 = GlobalUnlock(memh1F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(1)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(1)")
                 ' GlobalFree returns NULL on success, so a nonzero result means the block was
                 ' not freed. After this the handle in memh1F is no longer valid, even though
                 ' the box still shows it, until a new scan replaces it.
@@ -395,11 +395,11 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(1)")
                 ret2 = WriteFile(hf, lpBuffer, limg1R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(1)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(1)")
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(1)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(1)")
                 ret3 = GlobalUnlock(memh1R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(1)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(1)")
                 freeResult = GlobalFree(memh1R.Text)
                 If freeResult <> 0 Then MsgBox("Error on GlobalFree(1)")
             End If
@@ -414,11 +414,11 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
                 ret2 = WriteFile(hf, lpBuffer, limg2F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(2)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(2)")
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(2)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(2)")
                 ret3 = GlobalUnlock(memh2F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(2)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(2)")
                 freeResult = GlobalFree(memh2F.Text)
                 If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
             End If
@@ -431,11 +431,11 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
                 ret2 = WriteFile(hf, lpBuffer, limg2R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(2)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(2)")
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(2)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(2)")
                 ret3 = GlobalUnlock(memh2R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(2)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(2)")
                 freeResult = GlobalFree(memh2R.Text)
                 If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
             End If
@@ -448,13 +448,13 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
                 ret2 = WriteFile(hf, lpBuffer, limg3F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(3)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(3)")
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(3)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(3)")
                 ' The unlock comes after the file is closed and before the free, the same as
                 ' for every slot.
                 ret3 = GlobalUnlock(memh3F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(3)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(3)")
                 freeResult = GlobalFree(memh3F.Text)
                 If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
             End If
@@ -467,11 +467,11 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
                 ret2 = WriteFile(hf, lpBuffer, limg3R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(3)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(3)")
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(3)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(3)")
                 ret3 = GlobalUnlock(memh3R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(3)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(3)")
                 freeResult = GlobalFree(memh3R.Text)
                 If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
             End If
@@ -486,14 +486,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
                 ret2 = WriteFile(hf, lpBuffer, limg4F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(4)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(4)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(4)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(4)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh4F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(4)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(4)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh4F.Text)
@@ -508,14 +508,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
                 ret2 = WriteFile(hf, lpBuffer, limg4R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(4)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(4)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(4)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(4)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh4R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(4)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(4)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh4R.Text)
@@ -530,14 +530,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
                 ret2 = WriteFile(hf, lpBuffer, limg5F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(5)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(5)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(5)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(5)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh5F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(5)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(5)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh5F.Text)
@@ -552,14 +552,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
                 ret2 = WriteFile(hf, lpBuffer, limg5R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(5)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(5)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(5)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(5)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh5R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(5)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(5)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh5R.Text)
@@ -574,14 +574,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
                 ret2 = WriteFile(hf, lpBuffer, limg6F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(6)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(6)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(6)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(6)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh6F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(6)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(6)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh6F.Text)
@@ -596,14 +596,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
                 ret2 = WriteFile(hf, lpBuffer, limg6R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(6)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(6)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(6)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(6)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh6R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(6)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(6)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh6R.Text)
@@ -618,14 +618,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
                 ret2 = WriteFile(hf, lpBuffer, limg7F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(7)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(7)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(7)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(7)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh7F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(7)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(7)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh7F.Text)
@@ -640,14 +640,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
                 ret2 = WriteFile(hf, lpBuffer, limg7R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(7)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(7)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(7)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(7)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh7R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(7)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(7)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh7R.Text)
@@ -662,14 +662,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
                 ret2 = WriteFile(hf, lpBuffer, limg8F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(8)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(8)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(8)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(8)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh8F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(8)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(8)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh8F.Text)
@@ -684,14 +684,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
                 ret2 = WriteFile(hf, lpBuffer, limg8R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(8)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(8)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(8)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(8)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh8R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(8)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(8)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh8R.Text)
@@ -709,14 +709,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
                 ret2 = WriteFile(hf, lpBuffer, limg9F.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(9)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(9)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(9)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(9)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh9F.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(9)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(9)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh9F.Text)
@@ -731,14 +731,14 @@ Partial Friend Class m_scamemFR
                         CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                 If hf = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
                 ret2 = WriteFile(hf, lpBuffer, limg9R.Text, NumberOfBytesWritten, 0)
-                If ret2 = -1 Then MsgBox("Error on WriteFile(9)")
+                If ret2 = 0 Then MsgBox("Error on WriteFile(9)")
                 ' Close the .BMP file.
                 ret1 = CloseHandle(hf)
-                If ret1 = -1 Then MsgBox("Error on CloseHandle(9)")
+                If ret1 = 0 Then MsgBox("Error on CloseHandle(9)")
 
                 ' Unlock the image memory block.
                 ret3 = GlobalUnlock(memh9R.Text)
-                If ret3 = 0 Then MsgBox("Error on GlobalUnlock(9)")
+                If ret3 = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(9)")
 
                 ' Release the image memory block.
                 freeResult = GlobalFree(memh9R.Text)
