@@ -18,7 +18,7 @@ Partial Friend Class m_scamemFR
                 MsgBox("File not found")
                 Exit Sub
             End If
-            visua.Image1.Image = Image.FromFile(p)
+            ShowBitmap(p)
             visua.Show()
         Else
             MsgBox("File not defined")
