@@ -22,8 +22,15 @@ Friend Class m_setpin
         rc1.Text = ""
         ' Repaint so the cleared reply shows before PrtSetPins runs.
         Me.Refresh()
-        ' CInt throws on empty or non-numeric pin text.
-        rc = PrtSetPins(cha, CInt(pin.Text))
+        ' Empty or non-numeric pin text is reported and nothing is sent.
+        Dim pinValue As Integer
+        Try
+            pinValue = CInt(pin.Text)
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
+            rc1.Text = "Invalid pin"
+            Exit Sub
+        End Try
+        rc = PrtSetPins(cha, pinValue)
         Dim s As String = New String(" "c, 20)
         s = CStr(rc)
         rc1.Text = s & "  " & Getrc(rc)
