@@ -28,10 +28,23 @@ Partial Friend Class m_setwr
         Me.Refresh()
         ' CByte throws if a box is empty, not numeric, or outside 0 to 255, so no value reaches
         ' the driver.
-        barwr.ty = CByte(fon.Text)
-        barwr.he = CByte(re.Text)
-        barwr.wi = CByte(sta.Text)
-        barwr.ba = CByte(end1.Text)
+        Dim nty, nhe, nwi, nba As Byte
+        Try
+            nty = CByte(fon.Text)
+            nhe = CByte(re.Text)
+            nwi = CByte(sta.Text)
+            nba = CByte(end1.Text)
+        Catch ex As InvalidCastException
+            rc1.Text = ex.Message
+            Exit Sub
+        Catch ex As OverflowException
+            rc1.Text = ex.Message
+            Exit Sub
+        End Try
+        barwr.ty = nty
+        barwr.he = nhe
+        barwr.wi = nwi
+        barwr.ba = nba
         rc = BarSetWr(cha, barwr)
         Dim ss As String
         ss = New String(" "c, 20)
