@@ -242,13 +242,13 @@ Friend Class M_ScanReadFull_PlusEx
 
             Written = WriteFile(hDestFile, Result, limg1F.Text, j, 0)
 
-            If Written = -1 Then
+            If Written = 0 Then
                 MsgBox("Error on WriteFile(1)")
             End If
 
             Result = CloseHandle(hDestFile)
 
-            If Result = -1 Then
+            If Result = 0 Then
                 MsgBox("Error on CloseHandle(1)")
             End If
 
@@ -258,7 +258,7 @@ Friend Class M_ScanReadFull_PlusEx
             '
             '
             Result = GlobalUnlock(memh1F.Text)
-            If Result = 0 Then
+            If Result = 0 AndAlso Err.LastDllError <> 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
 
@@ -287,13 +287,13 @@ Friend Class M_ScanReadFull_PlusEx
 
             Written = WriteFile(hDestFile, Result, limg1R.Text, j, 0)
 
-            If Written = -1 Then
+            If Written = 0 Then
                 MsgBox("Error on WriteFile(1)")
             End If
 
             Result = CloseHandle(hDestFile)
 
-            If Result = -1 Then
+            If Result = 0 Then
                 MsgBox("Error on CloseHandle(1)")
             End If
 
@@ -303,7 +303,7 @@ Friend Class M_ScanReadFull_PlusEx
             '
             '
             Result = GlobalUnlock(memh1R.Text)
-            If Result = 0 Then
+            If Result = 0 AndAlso Err.LastDllError <> 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
 

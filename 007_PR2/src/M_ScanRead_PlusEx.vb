@@ -245,17 +245,17 @@ Friend Class M_ScanRead_PlusEx
       ' The pointer returned by GlobalLock is the source buffer. The byte count is the size the
       ' driver reported.
       res = WriteFile(hFile, res, CInt(limg1F.Text), i, 0)
-      If res = -1 Then
+      If res = 0 Then
         MsgBox("Error on WriteFile(1)")
       End If
 
       res = CloseHandle(hFile)
-      If res = -1 Then
+      If res = 0 Then
         MsgBox("Error on CloseHandle(1)")
       End If
 
       res = GlobalUnlock(CType(memh1F.Text, Integer))
-      If res = 0 Then
+      If res = 0 AndAlso Err.LastDllError <> 0 Then
         MsgBox("Error on GlobalUnlock(1)")
       End If
 
@@ -281,17 +281,17 @@ Friend Class M_ScanRead_PlusEx
       End If
 
       res = WriteFile(hFile, res, CInt(limg1R.Text), i, 0)
-      If res = -1 Then
+      If res = 0 Then
         MsgBox("Error on WriteFile(1)")
       End If
 
       res = CloseHandle(hFile)
-      If res = -1 Then
+      If res = 0 Then
         MsgBox("Error on CloseHandle(1)")
       End If
 
       res = GlobalUnlock(memh1R.Text)
-      If res = 0 Then
+      If res = 0 AndAlso Err.LastDllError <> 0 Then
         MsgBox("Error on GlobalUnlock(1)")
       End If
 

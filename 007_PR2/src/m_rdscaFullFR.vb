@@ -154,20 +154,20 @@ Partial Friend Class m_rdscaFullFR
 
             swrc = WriteFile(hFile, lockedPtr, llImageF, bytesWritten, 0)
 
-            If swrc = -1 Then
+            If swrc = 0 Then
                 MsgBox("Error on WriteFile(1)")
             End If
 
             returnValue = CloseHandle(hFile)
 
-            If returnValue = INVALID_HANDLE_VALUE Then
+            If returnValue = 0 Then
                 MsgBox("Error on CloseHandle(1)")
             End If
 
             unlockResult = GlobalUnlock(pImageF)
 
 
-            If unlockResult = 0 Then
+            If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
 
@@ -194,18 +194,18 @@ Partial Friend Class m_rdscaFullFR
 
             swrc = WriteFile(hFile, lockedPtr, llImageR, bytesWritten, 0)
 
-            If swrc = -1 Then
+            If swrc = 0 Then
                 MsgBox("Error on WriteFile(1)")
             End If
 
             returnValue = CloseHandle(hFile)
 
-            If returnValue = INVALID_HANDLE_VALUE Then
+            If returnValue = 0 Then
                 MsgBox("Error on CloseHandle(1)")
             End If
 
             unlockResult = GlobalUnlock(pImageR)
-            If unlockResult = 0 Then
+            If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then
                 MsgBox("Error on GlobalUnlock(1)")
             End If
 

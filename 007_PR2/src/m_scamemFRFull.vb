@@ -123,17 +123,17 @@ Friend Class m_scamemFRFull
 				End If
 				
                 writeResult = WriteFile(CInt(hFileF), CInt(lockedPtr), CInt(limg1F.Text), bytesWritten, 0)
-				If writeResult = -1 Then
+				If writeResult = 0 Then
 					MsgBox("Error on WriteFile(1)")
 				End If
 				
 				closeResult = CloseHandle(CInt(hFileF))
-				If closeResult = -1 Then
+				If closeResult = 0 Then
 					MsgBox("Error on CloseHandle(1)")
 				End If
 				
 				unlockResult = GlobalUnlock(CInt(memh1F.Text))
-				If unlockResult = 0 Then
+				If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then
 					MsgBox("Error on GlobalUnlock(1)")
 				End If
 				
@@ -160,17 +160,17 @@ Friend Class m_scamemFRFull
                 End If
 				
 				writeResult = WriteFile(CInt(hFileR), CInt(lockedPtr), CInt(limg1R.Text), bytesWritten, 0)
-				If writeResult = -1 Then
+				If writeResult = 0 Then
 					MsgBox("Error on WriteFile(1)")
 				End If
 				
 				closeResult = CloseHandle(CInt(hFileR))
-				If closeResult = -1 Then
+				If closeResult = 0 Then
 					MsgBox("Error on CloseHandle(1)")
 				End If
 				
 				unlockResult = GlobalUnlock(CInt(memh1R.Text))
-				If unlockResult = 0 Then
+				If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then
 					MsgBox("Error on GlobalUnlock(1)")
 				End If
 				

@@ -864,13 +864,13 @@ Partial Friend Class m_scanPlus
                     ' Writes llImage bytes, taken from the box text, starting at the locked
                     ' pointer.
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg1F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(1)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(1)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(1)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(1)")
                     ' The block must be unlocked before it is freed, and not used again once
                     ' unlocked.
                     unlockResult = GlobalUnlock(CInt(memh1F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(1)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(1)")
                     ' GlobalFree returns 0 on success. After this call, the handle still shown in
                     ' the box and held in the struct no longer refers to valid memory, so any
                     ' second copy must happen before this line.
@@ -887,14 +887,14 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(1)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg1R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(1)")
 
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(1)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(1)")
                     unlockResult = GlobalUnlock(CInt(memh1R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(1)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(1)")
                     freeResult = GlobalFree(CInt(memh1R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(1)")
                 End If
@@ -910,11 +910,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(2)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg2F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(2)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(2)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(2)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(2)")
                     unlockResult = GlobalUnlock(CInt(memh2F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(2)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(2)")
                     freeResult = GlobalFree(CInt(memh2F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
                 End If
@@ -930,14 +930,14 @@ Partial Friend Class m_scanPlus
 
 
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg2R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(2)")
                     End If
 
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(2)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(2)")
                     unlockResult = GlobalUnlock(CInt(memh2R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(2)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(2)")
                     freeResult = GlobalFree(CInt(memh2R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(2)")
                 End If
@@ -952,11 +952,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(3)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg3F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(3)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(3)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(3)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(3)")
                     unlockResult = GlobalUnlock(CInt(memh3F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(3)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(3)")
                     freeResult = GlobalFree(CInt(memh3F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
                 End If
@@ -969,13 +969,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(3)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg3R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(3)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(3)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(3)")
                     unlockResult = GlobalUnlock(CInt(memh3R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(3)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(3)")
                     freeResult = GlobalFree(CInt(memh3R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(3)")
                 End If
@@ -990,11 +990,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(4)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg4F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(4)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(4)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(4)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(4)")
                     unlockResult = GlobalUnlock(CInt(memh4F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(4)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(4)")
                     freeResult = GlobalFree(CInt(memh4F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(4)")
                 End If
@@ -1007,13 +1007,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(4)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg4R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(4)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(4)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(4)")
                     unlockResult = GlobalUnlock(CInt(memh4R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(4)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(4)")
                     freeResult = GlobalFree(CInt(memh4R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(4)")
                 End If
@@ -1026,11 +1026,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(5)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg5F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(5)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(5)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(5)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(5)")
                     unlockResult = GlobalUnlock(CInt(memh5F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(5)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(5)")
                     freeResult = GlobalFree(CInt(memh5F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(5)")
                 End If
@@ -1043,13 +1043,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(5)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg5R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(5)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(5)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(5)")
                     unlockResult = GlobalUnlock(CInt(memh5R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(5)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(5)")
                     freeResult = GlobalFree(CInt(memh5R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(5)")
                 End If
@@ -1061,11 +1061,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(6)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg6F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(6)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(6)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(6)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(6)")
                     unlockResult = GlobalUnlock(CInt(memh6F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(6)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(6)")
                     freeResult = GlobalFree(CInt(memh6F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(6)")
                 End If
@@ -1078,13 +1078,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(6)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg6R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(6)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(6)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(6)")
                     unlockResult = GlobalUnlock(CInt(memh6R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(6)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(6)")
                     freeResult = GlobalFree(CInt(memh6R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(6)")
                 End If
@@ -1097,11 +1097,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(7)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg7F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(7)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(7)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(7)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(7)")
                     unlockResult = GlobalUnlock(CInt(memh7F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(7)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(7)")
                     freeResult = GlobalFree(CInt(memh7F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(7)")
                 End If
@@ -1114,13 +1114,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(7)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg7R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(7)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(7)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(7)")
                     unlockResult = GlobalUnlock(CInt(memh7R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(7)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(7)")
                     freeResult = GlobalFree(CInt(memh7R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(7)")
                 End If
@@ -1134,11 +1134,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(8)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg8F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(8)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(8)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(8)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(8)")
                     unlockResult = GlobalUnlock(CInt(memh8F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(8)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(8)")
                     freeResult = GlobalFree(CInt(memh8F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(8)")
                 End If
@@ -1151,13 +1151,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(8)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg8R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(8)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(8)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(8)")
                     unlockResult = GlobalUnlock(CInt(memh8R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(8)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(8)")
                     freeResult = GlobalFree(CInt(memh8R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(8)")
                 End If
@@ -1171,11 +1171,11 @@ Partial Friend Class m_scanPlus
                     hFile = CreateFile(memFileName, GENERIC_WRITE, 0, 0, CREATE_ALWAYS, FILE_ATTRIBUTE_NORMAL, 0)
                     If hFile = INVALID_HANDLE_VALUE Then MsgBox("Error on CreateFile(9)")
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg9F.Text), bytesWritten, 0)
-                    If writeResult = -1 Then MsgBox("Error on WriteFile(9)")
+                    If writeResult = 0 Then MsgBox("Error on WriteFile(9)")
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(9)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(9)")
                     unlockResult = GlobalUnlock(CInt(memh9F.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(9)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(9)")
                     freeResult = GlobalFree(CInt(memh9F.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(9)")
                 End If
@@ -1188,13 +1188,13 @@ Partial Friend Class m_scanPlus
                         MsgBox("Error on CreateFile(9)")
                     End If
                     writeResult = WriteFile(hFile, lockedPtr, CInt(limg9R.Text), bytesWritten, 0)
-                    If writeResult = -1 Then
+                    If writeResult = 0 Then
                         MsgBox("Error on WriteFile(9)")
                     End If
                     closeResult = CloseHandle(hFile)
-                    If closeResult = -1 Then MsgBox("Error on CloseHandle(9)")
+                    If closeResult = 0 Then MsgBox("Error on CloseHandle(9)")
                     unlockResult = GlobalUnlock(CInt(memh9R.Text))
-                    If unlockResult = 0 Then MsgBox("Error on GlobalUnlock(9)")
+                    If unlockResult = 0 AndAlso Err.LastDllError <> 0 Then MsgBox("Error on GlobalUnlock(9)")
                     freeResult = GlobalFree(CInt(memh9R.Text))
                     If freeResult <> 0 Then MsgBox("Error on GlobalFree(9)")
                 End If

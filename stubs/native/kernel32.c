@@ -449,8 +449,11 @@ void *GlobalLock(void *h)
 int GlobalUnlock(void *h)
 {
     int i = gmem_find(h);
-    if (i < 0 || gmem[i].locks == 0)
+    if (i < 0 || gmem[i].locks == 0) {
+        errno = i < 0 ? ERROR_INVALID_HANDLE : 158; /* ERROR_NOT_LOCKED */
         return 0;
+    }
+    errno = 0; /* a count down to nothing is no error */
     return --gmem[i].locks;
 }
 
