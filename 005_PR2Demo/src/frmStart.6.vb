@@ -248,7 +248,7 @@ Partial Friend Class frmStart
         End If
 
         If rc <> 0 Then
-            sbStart.Items("sbREPLY").Text = Demo_Getrc(CShort(1001))
+            sbStart.Items("sbREPLY").Text = Demo_Getrc(rc)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
