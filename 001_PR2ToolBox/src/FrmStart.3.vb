@@ -201,7 +201,9 @@ Partial Class frmStart
                         picIcon.Item(Idx).Image = New System.Drawing.Bitmap(picIcon.Item(Idx).Width, picIcon.Item(Idx).Height)
                         g = Graphics.FromImage(picIcon.Item(Idx).Image)
                         g.Clear(picIcon.Item(Idx).BackColor)
-                        g.DrawString(TmpPicIconName, picIcon.Item(Idx).Font, New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(236, 0, 5))), 0, 0)
+                        Using brText As New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(236, 0, 5)))
+                            g.DrawString(TmpPicIconName, picIcon.Item(Idx).Font, brText, 0, 0)
+                        End Using
                         g.Dispose()
                     Case Else
                         lblIcon.Item(Idx).Text = TmpPicIconName
@@ -290,7 +292,9 @@ Partial Class frmStart
                                 TmpPicName = GetCustomResource(ButName)
                                 g = System.Drawing.Graphics.FromImage(picIcon.Item(i).Image)
                                 g.Clear(picIcon.Item(i).BackColor)
-                                g.DrawString(TmpPicName, picIcon.Item(i).Font, New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(192, 192, 192))), 0, 0)
+                                Using brText As New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(192, 192, 192)))
+                                    g.DrawString(TmpPicName, picIcon.Item(i).Font, brText, 0, 0)
+                                End Using
                                 g.Dispose()
                             Case Else
                                 bmp = My.Resources.ResourceManager.GetObject("bmp" & picIcon.Item(i).Tag & "_GRAY")
@@ -315,7 +319,9 @@ Partial Class frmStart
                                         TmpPicName = GetCustomResource(ButName)
                                         g = System.Drawing.Graphics.FromImage(picIcon.Item(i).Image)
                                         g.Clear(picIcon.Item(i).BackColor)
-                                        g.DrawString(TmpPicName, picIcon.Item(i).Font, New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(236, 0, 5))), 0, 0)
+                                        Using brText As New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(236, 0, 5)))
+                                            g.DrawString(TmpPicName, picIcon.Item(i).Font, brText, 0, 0)
+                                        End Using
                                         g.Dispose()
                                     Case Else
                                         bmp = My.Resources.ResourceManager.GetObject("bmp" & picIcon.Item(i).Tag)
@@ -332,7 +338,9 @@ Partial Class frmStart
                                         TmpPicName = GetCustomResource(ButName)
                                         g = System.Drawing.Graphics.FromImage(picIcon.Item(i).Image)
                                         g.Clear(picIcon.Item(i).BackColor)
-                                        g.DrawString(TmpPicName, picIcon.Item(i).Font, New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(192, 192, 192))), 0, 0)
+                                        Using brText As New System.Drawing.SolidBrush(System.Drawing.ColorTranslator.FromOle(RGB(192, 192, 192)))
+                                            g.DrawString(TmpPicName, picIcon.Item(i).Font, brText, 0, 0)
+                                        End Using
                                         g.Dispose()
                                     Case Else
                                         bmp = My.Resources.ResourceManager.GetObject("bmp" & picIcon.Item(i).Tag & "_GRAY")
