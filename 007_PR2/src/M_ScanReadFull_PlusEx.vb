@@ -370,9 +370,7 @@ Friend Class M_ScanReadFull_PlusEx
                     MsgBox("Use Adobe Reader to view PDF file.", MsgBoxStyle.OkOnly, "Warning")
                     Exit Sub
                 End If
-                ' Image.FromFile keeps the file open until the image is disposed, so CreateFile on
-                ' the same name fails while it is displayed.
-                VisualNew.PictureBox1.BackgroundImage = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
+                VisualNew.PictureBox1.BackgroundImage = ImageCopy(OpenFileDialog1.FileName)
                 VisualNew.PictureBox1.BackgroundImageLayout = ImageLayout.Zoom
 
                 VisualNew.Show()

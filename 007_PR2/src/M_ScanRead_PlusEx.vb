@@ -363,13 +363,12 @@ Friend Class M_ScanRead_PlusEx
       FileMode.Open, FileAccess.Read)
 
       VisualNew.PictureBox1.BackgroundImage = _
-      System.Drawing.Image.FromStream(stm1)
+      ImageCopy(stm1)
 
       VisualNew.PictureBox1.BackgroundImageLayout = _
       ImageLayout.Zoom
 
       VisualNew.Show()
-      stm1.Close()
     End If
 
   End Sub

@@ -236,8 +236,7 @@ Partial Friend Class m_rdscaFullFR
                 Exit Sub
             End If
 
-            ' Image.FromFile keeps the bitmap file open while the image is in use.
-            visua.Image1.Image = Image.FromFile(CStr(fname1))
+            ShowBitmap(CStr(fname1))
             visua.Show()
         Else
             MsgBox("File front not defined")
@@ -259,7 +258,7 @@ Partial Friend Class m_rdscaFullFR
                 Exit Sub
             End If
 
-            visua.Image1.Image = Image.FromFile(CStr(fname1))
+            ShowBitmap(CStr(fname1))
             visua.Show()
         Else
             MsgBox("File rear not defined")

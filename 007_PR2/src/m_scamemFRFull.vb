@@ -194,9 +194,7 @@ Friend Class m_scamemFRFull
 				MsgBox("File not found")
 				Exit Sub
 			End If
-            ' Image.FromFile keeps the file open while the image lives, so a later scan cannot
-            ' recreate it until then.
-            visua.Image1.Image = System.Drawing.Image.FromFile(lpNBFFF)
+            ShowBitmap(lpNBFFF)
             visua.Show()
         Else
             MsgBox("File not defined")
@@ -213,7 +211,7 @@ Friend Class m_scamemFRFull
 				MsgBox("File not found")
 				Exit Sub
             End If
-            visua.Image1.Image = System.Drawing.Image.FromFile(lpNBFFR)
+            ShowBitmap(lpNBFFR)
             visua.Show()
         Else
             MsgBox("File not defined")

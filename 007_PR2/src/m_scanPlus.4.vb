@@ -29,10 +29,9 @@ Partial Friend Class m_scanPlus
 					MsgBox("Use Adobe Reader to view PDF file.", MsgBoxStyle.OkOnly, "Warning")
 					Return
 				End If
-				visua.Image1.BackgroundImage = System.Drawing.Image.FromStream(myStream)
+				visua.Image1.BackgroundImage = ImageCopy(myStream)
 				visua.Image1.BackgroundImageLayout = ImageLayout.Stretch
 				visua.Show()
-				myStream.Close()
 			End If
 		End If
 	End Sub
@@ -94,10 +93,9 @@ Partial Friend Class m_scanPlus
 				End If
 
 
-				visua.Image1.BackgroundImage = System.Drawing.Image.FromStream(myStream)
+				visua.Image1.BackgroundImage = ImageCopy(myStream)
 				visua.Image1.BackgroundImageLayout = ImageLayout.Stretch
 				visua.Show()
-				myStream.Close()
 			End If
 		End If
 	End Sub
