@@ -16,11 +16,20 @@ Public Class m_SetupDoubleFeed
         Refresh()
 
 
-        ' CByte throws on empty, non-numeric or out-of-range (0 to 255) input, so nothing is sent.
-        Dim vEnable As Byte = CByte(TextEnable.Text)
-        Dim vMode As Byte = CByte(TextMode.Text)
-        Dim vThreshold As Byte = CByte(TextThreshold.Text)
-        Dim vPaperThickness As Byte = CByte(TextPaperThickness.Text)
+        ' Empty, non-numeric or out-of-range (0 to 255) input is reported, so nothing is sent.
+        Dim vEnable, vMode, vThreshold, vPaperThickness As Byte
+        Try
+            vEnable = CByte(TextEnable.Text)
+            vMode = CByte(TextMode.Text)
+            vThreshold = CByte(TextThreshold.Text)
+            vPaperThickness = CByte(TextPaperThickness.Text)
+        Catch ex As InvalidCastException
+            rc1.Text = ex.Message
+            Exit Sub
+        Catch ex As OverflowException
+            rc1.Text = ex.Message
+            Exit Sub
+        End Try
         rc = PrtSetupDoubleFeed(cha, vEnable, vMode, vThreshold, vPaperThickness)
 
         a = New String(" "c, 20)

@@ -23,7 +23,17 @@ Friend Class m_output
         rc1.Text = ""
         ' Repaints now, so the cleared reply shows while the device call runs.
         Me.Refresh()
-        rc = PrtOutput(cha, CInt(od.Text))
+        Dim outputVal As Integer
+        Try
+            outputVal = CInt(od.Text)
+        Catch ex As InvalidCastException
+            rc1.Text = ex.Message
+            Exit Sub
+        Catch ex As OverflowException
+            rc1.Text = ex.Message
+            Exit Sub
+        End Try
+        rc = PrtOutput(cha, outputVal)
         Dim str As String
         str = Space(20)
         str = CStr(rc)

@@ -27,8 +27,12 @@ Friend Class m_posv
         rc1.Text = ""
         ' Repaint now so the cleared reply shows before the printer call.
         Me.Refresh()
-        ' Only the first character's code is sent, so "L" gives 76; an empty type field makes Asc
-        ' raise an error.
+        ' Only the first character's code is sent, so "L" gives 76; an empty type field is
+        ' reported without sending.
+        If pos.Text = "" Then
+            rc1.Text = "Position type missing"
+            Exit Sub
+        End If
         rc = PrtPositionV(cha, Asc(pos.Text), lin.Text)
         Dim appo As String = New String(" ", 20)
         appo = rc

@@ -9,8 +9,18 @@ Partial Public Class m_prtadf
         rc1.Text = ""
         ' Repaint now so the cleared reply is visible while the device call runs on the UI thread.
         Me.Refresh()
-        ' CInt throws if the mode box is empty or not numeric.
-        rc = PrtADF(cha, CInt(mo.Text))
+        ' An empty or non-numeric mode box is reported here.
+        Dim modeVal As Integer
+        Try
+            modeVal = CInt(mo.Text)
+        Catch ex As InvalidCastException
+            rc1.Text = "Invalid mode"
+            Exit Sub
+        Catch ex As OverflowException
+            rc1.Text = "Invalid mode"
+            Exit Sub
+        End Try
+        rc = PrtADF(cha, modeVal)
         Dim dataChar As String = New String(" ", 20)
 
         dataChar = CStr(rc)
