@@ -276,6 +276,18 @@ Public Class PR2DemoTests
         Assert.NotNull(CType(Member("AcqImgLoad"), Bitmap(,))(0, 0))
     End Sub
 
+    <Fact>
+    Public Sub PrintScan_FailedPrint_ScansNothing()
+        Stub_SetFail("PrtPrintMacro", 713)
+        PrintTab("CHRONOPOST", False)
+        Handler("cmdPrintScan_Click", Member("cmdPrintScan"))
+        File.Delete(Path.Combine(Tmp, "Ecma.txt"))
+        CType(Member("tsDocPrint"), TabControl).SelectedIndex = 0
+        Handler("cmdPrintScan_Click", Member("cmdPrintScan"))
+        Assert.Equal(2, Messages.Count)
+        Assert.DoesNotContain("PrtTestDoc", Journal())
+    End Sub
+
     Private Sub Scan()
         Detect()
         SelectMode("IMG_ACQ")
@@ -468,6 +480,18 @@ Public Class PR2DemoTests
     End Sub
 
     <Fact>
+    Public Sub Micr_BpuVerticalReadError_LeavesProcessUsable()
+        File.AppendAllText(Path.Combine(Tmp, "PR2Demo.INI"), "[PNS_SETTINGS]" & vbCrLf & "PNS_SELECTED=BPU" & vbCrLf)
+        SetIni("MICR_POS", "V")
+        Detect()
+        SelectMode("MICR_REC")
+        Stub_SetFail("DrvEscape", 713)
+        Handler("cmdProcess_Click", Member("cmdProcess"))
+        Assert.Equal("Printer answer: Error Paper Jam", Status("sbREPLY"))
+        Assert.Same(Cursors.Default, Frm.Cursor)
+    End Sub
+
+    <Fact>
     Public Sub Micr_DataReadWritesTheVectorBytesToTheMasFile()
         File.AppendAllText(Path.Combine(Tmp, "PR2Demo.INI"), "[MICR_READ]" & vbCrLf & "DATA_READ=Y" & vbCrLf)
         Detect()
@@ -503,6 +527,18 @@ Public Class PR2DemoTests
         CType(Member("Magn_Numbers"), TextBox).Text = ""
         Handler("Magnetic_Write_Click", Member("Magnetic_Write"))
         Assert.Contains("MagnWrite(cha=""USB01"", str=""01>4711""", Journal())
+    End Sub
+
+    <Fact>
+    Public Sub Magnetic_SetupError_ShowsTheDeviceAnswer()
+        Detect()
+        SelectMode("MAG_REC")
+        Stub_SetFail("MagnSetH", 713)
+        Handler("Magnetic_Read_Click", Member("Magnetic_Read"))
+        Assert.Equal("Printer answer: Error Paper Jam", Status("sbREPLY"))
+        CType(Member("sbStart"), StatusStrip).Items("sbREPLY").Text = ""
+        Handler("cmdRun_Click", Member("cmdRun"))
+        Assert.Equal("Printer answer: Error Paper Jam", Status("sbREPLY"))
     End Sub
 
     <Fact>
