@@ -34,10 +34,7 @@ Friend Class M_Progress
 			py = CInt(yy.Text)
 			pw = CInt(wi.Text)
 			ph = CInt(he.Text)
-		Catch ex As InvalidCastException
-			MsgBox(ex.Message)
-			Exit Sub
-		Catch ex As OverflowException
+		Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
 			MsgBox(ex.Message)
 			Exit Sub
 		End Try

@@ -23,10 +23,7 @@ Public Class m_SetupDoubleFeed
             vMode = CByte(TextMode.Text)
             vThreshold = CByte(TextThreshold.Text)
             vPaperThickness = CByte(TextPaperThickness.Text)
-        Catch ex As InvalidCastException
-            rc1.Text = ex.Message
-            Exit Sub
-        Catch ex As OverflowException
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
             rc1.Text = ex.Message
             Exit Sub
         End Try

@@ -9,10 +9,7 @@ Public Class m_jpegtopdf
         Dim pdfSize As Integer
         Try
             pdfSize = CInt(TxtPDFSize.Text)
-        Catch ex As InvalidCastException
-            rc1.Text = "Invalid page size"
-            Exit Sub
-        Catch ex As OverflowException
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
             rc1.Text = "Invalid page size"
             Exit Sub
         End Try

@@ -26,10 +26,7 @@ Friend Class m_output
         Dim outputVal As Integer
         Try
             outputVal = CInt(od.Text)
-        Catch ex As InvalidCastException
-            rc1.Text = ex.Message
-            Exit Sub
-        Catch ex As OverflowException
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
             rc1.Text = ex.Message
             Exit Sub
         End Try

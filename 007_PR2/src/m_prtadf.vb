@@ -13,10 +13,7 @@ Partial Public Class m_prtadf
         Dim modeVal As Integer
         Try
             modeVal = CInt(mo.Text)
-        Catch ex As InvalidCastException
-            rc1.Text = "Invalid mode"
-            Exit Sub
-        Catch ex As OverflowException
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
             rc1.Text = "Invalid mode"
             Exit Sub
         End Try

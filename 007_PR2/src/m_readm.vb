@@ -27,9 +27,7 @@ Friend Class m_readm
 		' CShort throws if the count is empty, non-numeric or above 32767; the read is then skipped.
 		Try
 			ream.ll = CShort(llw.Text)
-		Catch ex As InvalidCastException
-			Exit Sub
-		Catch ex As OverflowException
+		Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
 			Exit Sub
 		End Try
 		rc = MagnRead(cha, buffpo, ream)

@@ -34,10 +34,7 @@ Partial Friend Class m_setwr
             nhe = CByte(re.Text)
             nwi = CByte(sta.Text)
             nba = CByte(end1.Text)
-        Catch ex As InvalidCastException
-            rc1.Text = ex.Message
-            Exit Sub
-        Catch ex As OverflowException
+        Catch ex As Exception When TypeOf ex Is InvalidCastException OrElse TypeOf ex Is OverflowException
             rc1.Text = ex.Message
             Exit Sub
         End Try
