@@ -658,7 +658,7 @@ namespace NetworkDiscoveryPrinter
 				return;
 			}
 			//Check if Printer Already Exist
-			bool bFindPrinter = GetPrinterInfo("Midetia PR2");
+			bool bFindPrinter = GetPrinterInfo("Midetia PR2 Lan");
 			if (bFindPrinter)
             {
 				MessageBox.Show("Printer Already exist, please remove it.", "Important Message");
@@ -818,6 +818,12 @@ namespace NetworkDiscoveryPrinter
 				toolStripStatusLabel1.Text = "Invalid IP Address";
 				return;
 			}
+			if (NetDataGridView.CurrentRow == null)
+			{
+				toolStripStatusLabel1.BackColor = System.Drawing.Color.Red;
+				toolStripStatusLabel1.Text = "No printer selected";
+				return;
+			}
 			string number = txtIPAdd.Text;
 			string validation = "^(([0-9]|[1-9][0-9]|1[0-9]{2}|2[0-4][0-9]|25[0-5])\\.){3}([0-9]|[1-9][0-9]|1[0-9\u200C\u200B]{2}|2[0-4][0-9]|25[0-5])$";
 			Regex reg = new Regex(validation, RegexOptions.IgnoreCase | RegexOptions.Singleline);
@@ -959,7 +965,13 @@ namespace NetworkDiscoveryPrinter
 			IPAddress subnetMask = IPAddress.Parse(cmbSubnetMask.Text);
 			IPAddress BroadCast = UtilityClass.GetBroadcastAddress(myNetClass.TCPAdd, subnetMask);
 			toolStripStatusLabel1.Text = myNetClass.WriteIPAdd(IPAddress.Parse(txtIPAdd_1.Text), MacAddr, BroadCast);
-			toolStripStatusLabel1.Text = "Configuration written";
+			// A failed setup record write, or WriteIPAdd's own failure text, stays on the status bar.
+			if (!bRet)
+				toolStripStatusLabel1.Text = "Error occurs during configuration";
+			if (bRet && toolStripStatusLabel1.Text.EndsWith(" written"))
+				toolStripStatusLabel1.Text = "Configuration written";
+			else
+				toolStripStatusLabel1.BackColor = System.Drawing.Color.Red;
 		}
 		bool Gw_Change = false;
 		void txtGatevay_textChange(object sender, EventArgs e)

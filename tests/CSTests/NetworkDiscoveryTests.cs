@@ -120,6 +120,7 @@ namespace CSTests
                 Discover();
                 Select(b);
                 Assert.Equal("Printer added", MessageOf(() => Click("bttAddPrinter_Click"), Path.Combine(bin, "PR2.inf")));
+                Assert.Equal("Printer Already exist, please remove it.", MessageOf(() => Click("bttAddPrinter_Click"), Path.Combine(bin, "PR2.inf")));
             }
             finally
             {
@@ -194,6 +195,10 @@ namespace CSTests
         [Fact]
         public void SetIpAloneTakesDhcpAndRefusesAnAddressInUse()
         {
+            Get<TextBox>("txtIPAdd").Text = "0.0.0.0";
+            Click("bttIPAddApply_Click");
+            Assert.Equal("No printer selected", Status);
+
             Discover();
             Select(a);
             Get<TextBox>("txtIPAdd").Text = "127.0.0.9";
@@ -249,7 +254,7 @@ namespace CSTests
         }
 
         [Fact]
-        public void LanSetupRefusesReservedPortsAndMalformedAddresses()
+        public void LanSetupRefusesBadValuesAndReportsAnUnansweredWrite()
         {
             Discover();
             Select(b);
@@ -261,6 +266,13 @@ namespace CSTests
             Get<TextBox>("txtIPAdd_1").Text = "127.0.0.256";
             Assert.Equal("Insert a valid IP Address", MessageOf(() => Click("bttConfApply_Click")));
             Assert.Equal(IPAddress.Parse("127.0.0.3"), b.Ip);
+
+            // The printer no longer answers to the MAC in the list: the address write goes unanswered.
+            string mac = BitConverter.ToString(b.Mac);
+            Get<TextBox>("txtIPAdd_1").Text = "127.0.0.3";
+            b.Mac = new byte[6];
+            Click("bttConfApply_Click");
+            Assert.Equal("No answer from printer " + mac, Status);
         }
     }
 }
