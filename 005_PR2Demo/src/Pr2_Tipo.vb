@@ -103,14 +103,15 @@ Module Pr2_Tipo
                     rdscaFR.fin.ex = Front_Width
 
                     rdscaFR.Mode = Scan_Front : 'front
-                    ' The front read uses Mode 0 and passes 1 as the last argument. Its rc is
-                    ' written to the trace only, and the rear read below overwrites rc.
+                    ' The front read uses Mode 0 and passes 1 as the last argument. A failed front
+                    ' read ends the routine with Scan_Exit_Error set, before the rear read.
                     rc = ScanReadFR(cha, 2, rdscaFR, 1)
                     If FInfo.Trace = 1 Then
                         Trace_Msg = "CHECK_ALIGNEMENT Error 816, ScanReadFR (Front) Function exit with value = "
                         Trace_Msg = Trace_Msg & Val(rc) & vbCrLf
                         Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
                     End If
+                    If rc <> 0 Then : rdscaFR.Mode = SCAN_FRONT_REAR : Scan_Exit_Error = True : Exit Sub : End If
 
                     '## Check Alignement Rear.. ##############################################################################
                     If (Document_Width + Left_Margin) > Max_Page_Width Then
@@ -183,8 +184,7 @@ Module Pr2_Tipo
                     End If
 
                     ' Mode goes back to 2 so the structure again describes both sides.
-                    ' Scan_Exit_Error follows only the rear read's rc, because the front rc is
-                    ' only traced.
+                    ' Scan_Exit_Error follows the rear read's rc, the front one having passed.
                     rdscaFR.Mode = SCAN_FRONT_REAR 'both
                     If rc <> 0 Then : Scan_Exit_Error = True : Exit Sub
                     Else : Scan_Exit_Error = False : End If
@@ -473,14 +473,19 @@ Module Pr2_Tipo
                     rdscaFR_PLUS.sx = Document_Width_Front
                     rdscaFR_PLUS.ex = Front_Width
                     rdscaFR_PLUS.ScanMode = Scan_Front 'front
-                    ' The front read passes 1 as the last argument and the rear read passes 0. The
-                    ' front rc only reaches the trace.
+                    ' The front read passes 1 as the last argument and the rear read passes 0. A
+                    ' failed front read ends the routine, as a failed rear read does.
                     rc = ScanRead_Plus(cha, rdscaFR_PLUS, rdscaFR_BmpName_PLUS, 2, 1, 1)
 
                     If FInfo.Trace = 1 Then
                         Trace_Msg = "CHECK_ALIGNEMENT Error 816, ScanReadFR (Front) Function exit with value = "
                         Trace_Msg = Trace_Msg & Val(rc) & vbCrLf
                         Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
+                    End If
+                    If rc <> 0 Then
+                        rdscaFR_PLUS.ScanMode = SCAN_FRONT_REAR
+                        Scan_Exit_Error = True
+                        Exit Sub
                     End If
 
                     '## Check Alignement Rear.. ##############################################################################
@@ -555,8 +560,8 @@ Module Pr2_Tipo
                         Write_TraceFile("Pr2E_Demo_TraceFile.dbg", Trace_Msg)
                     End If
 
-                    ' ScanMode goes back to 2 (both). Only the rear read's rc decides
-                    ' Scan_Exit_Error.
+                    ' ScanMode goes back to 2 (both). The rear read's rc decides Scan_Exit_Error,
+                    ' the front one having passed.
                     rdscaFR_PLUS.ScanMode = SCAN_FRONT_REAR 'both
                     If rc <> 0 Then
                         Scan_Exit_Error = True

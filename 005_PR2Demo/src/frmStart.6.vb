@@ -302,9 +302,9 @@ Partial Friend Class frmStart
 
             appo_Write = CShort(InStr(1, ValoreLetto, ">", CompareMethod.Text))
             ' A valid stripe holds a two-digit counter, ">", then data, so ">" must sit at
-            ' position 3. Example: "07>1234567890" is rewritten as "08>1234567890" and
-            ' CharSequence becomes 8.
-            If appo_Write = 3 Then
+            ' position 3 after a number. Example: "07>1234567890" is rewritten as "08>1234567890"
+            ' and CharSequence becomes 8.
+            If appo_Write = 3 AndAlso IsNumeric(Mid(ValoreLetto, 1, 2)) Then
                 appo = CShort(Mid(ValoreLetto, 1, 2))
                 CharSequence = CShort(appo + 1)
                 If CharSequence < 10 Then
@@ -319,7 +319,7 @@ Partial Friend Class frmStart
                 Value_Write = Value_Write & ">" & "1234567890"
                 WriteLen = Len(Value_Write)
                 rc = MagnWrite(cha, Value_Write, WriteLen)
-            ElseIf appo_Write <> 3 Then
+            Else
                 If ShowMsg("Invalid magnetic value. Do you want to initialize the Passbook?", Me, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                     rc = PrtOutput(cha, FRONT_SLOT)
                     Me.Cursor = Cursors.Default
@@ -369,7 +369,7 @@ Partial Friend Class frmStart
         '****************************************************** Left Value *****************************************************
         '***********************************************************************************************************************
 
-        rc = PrtPosMetricH(cha, 76, 35)
+        If rc = 0 Then rc = PrtPosMetricH(cha, 76, 35)
 
         If rc <> 0 Then
             sbStart.Items("sbREPLY").Text = "Error"

@@ -551,6 +551,24 @@ Public Class PR2DemoTests
     End Sub
 
     <Fact>
+    Public Sub Passbook_StripeCounterNotANumberOrPositionError_StopsAndFreesTheButtons()
+        Detect()
+        SelectMode("MAG_REC")
+        CType(Member("Magn_Numbers"), TextBox).Text = "AB>1234567890"
+        Handler("Magnetic_Write_Click", Member("Magnetic_Write"))
+        Handler("cmdRun_Click", Member("cmdRun"))
+        Assert.Contains("Invalid magnetic value. Do you want to initialize the Passbook?", Messages)
+        Assert.Equal(Cursors.Default, Frm.Cursor)
+
+        CType(Member("Magn_Numbers"), TextBox).Text = "07>1234567890"
+        Handler("Magnetic_Write_Click", Member("Magnetic_Write"))
+        Stub_SetFail("PrtPosMetricV", 713)
+        Handler("cmdRun_Click", Member("cmdRun"))
+        Assert.Equal("Error", Status("sbREPLY"))
+        Assert.DoesNotContain("PrtWrite(", Journal())
+    End Sub
+
+    <Fact>
     Public Sub Passbook_NoStripeSendsTheComputedLinePosition()
         Detect()
         SelectMode("MAG_REC")
