@@ -112,12 +112,17 @@ Friend Class M_ScanRead_PlusEx
     rdscanf_PLUS_EX.pUV_ImageRear = 0
 
 
-    ' CType throws on empty or non-numeric text. The same holds for the brightness and threshold
-    ' boxes below.
-    rdscanf_PLUS_EX.dwStartX = CType(sx.Text, Integer)       ' X location of scan area in pixels
-    rdscanf_PLUS_EX.dwStartY = CType(sy.Text, Integer)       ' Y location of scan area in pixels
-    rdscanf_PLUS_EX.dwEndX = CType(ex.Text, Integer)     ' X end of scan area in pixels
-    rdscanf_PLUS_EX.dwEndY = CType(ey.Text, Integer)
+    ' CType throws on empty or non-numeric text: the message goes to rc1 and nothing is scanned.
+    ' The same holds for the brightness and threshold boxes below.
+    Try
+      rdscanf_PLUS_EX.dwStartX = CType(sx.Text, Integer)       ' X location of scan area in pixels
+      rdscanf_PLUS_EX.dwStartY = CType(sy.Text, Integer)       ' Y location of scan area in pixels
+      rdscanf_PLUS_EX.dwEndX = CType(ex.Text, Integer)     ' X end of scan area in pixels
+      rdscanf_PLUS_EX.dwEndY = CType(ey.Text, Integer)
+    Catch e As Exception When TypeOf e Is InvalidCastException OrElse TypeOf e Is OverflowException
+      rc1.Text = e.Message
+      Exit Sub
+    End Try
 
     If CType(CheckF.CheckState, Integer) Then
 
@@ -126,8 +131,13 @@ Friend Class M_ScanRead_PlusEx
       If CmbBPPFront.SelectedIndex = 2 Then rdscanf_PLUS_EX.BitsPerPixel = 4  '  bits per pixel: 4 = 16 grey levels
       If CmbBPPFront.SelectedIndex = 3 Then rdscanf_PLUS_EX.BitsPerPixel = 1  '  bits per pixel: 1 = Black & White
 
-      rdscanf_PLUS_EX.BrightnessFront = CType(luF.Text, Integer)       ' brightness level: 1(min) ... 255(max)
-      rdscanf_PLUS_EX.ThresholdFront = CType(soF.Text, Integer)        ' threshold level: 1(Soglia min) ... 255(Soglia max)
+      Try
+        rdscanf_PLUS_EX.BrightnessFront = CType(luF.Text, Integer)       ' brightness level: 1(min) ... 255(max)
+        rdscanf_PLUS_EX.ThresholdFront = CType(soF.Text, Integer)        ' threshold level: 1(Soglia min) ... 255(Soglia max)
+      Catch e As Exception When TypeOf e Is InvalidCastException OrElse TypeOf e Is OverflowException
+        rc1.Text = e.Message
+        Exit Sub
+      End Try
 
 
       If flm Then
@@ -171,8 +181,13 @@ Friend Class M_ScanRead_PlusEx
       If CmbBPPRear.SelectedIndex = 2 Then rdscanf_PLUS_EX.BitsPerPixel = 4  '  bits per pixel: 4 = 16 grey levels
       If CmbBPPRear.SelectedIndex = 3 Then rdscanf_PLUS_EX.BitsPerPixel = 1  '  bits per pixel: 1 = Black & White
 
-      rdscanf_PLUS_EX.BrightnessRear = CType(luR.Text, Integer)       ' brightness level: 1(min) ... 255(max)
-      rdscanf_PLUS_EX.ThresholdRear = CType(soR.Text, Integer)        ' threshold level: 1(Soglia min) ... 255(Soglia max)
+      Try
+        rdscanf_PLUS_EX.BrightnessRear = CType(luR.Text, Integer)       ' brightness level: 1(min) ... 255(max)
+        rdscanf_PLUS_EX.ThresholdRear = CType(soR.Text, Integer)        ' threshold level: 1(Soglia min) ... 255(Soglia max)
+      Catch e As Exception When TypeOf e Is InvalidCastException OrElse TypeOf e Is OverflowException
+        rc1.Text = e.Message
+        Exit Sub
+      End Try
 
       If flm Then
         Dim MyImageNameBuilder As New System.Text.StringBuilder

@@ -207,6 +207,9 @@ Public Class PR2BenchTests
 		Using b As New System.Drawing.Bitmap(front)
 			Xunit.Assert.Equal(1400, b.Width)
 		End Using
+		Bx(f, "luF").Text = ""
+		Click(f)
+		Xunit.Assert.StartsWith("Conversion from string", Bx(f, "rc1").Text)
 	End Sub
 
 	<Xunit.Fact> Public Sub ScanReadPlus_ThreeDocuments_WriteThreeFilePairs()
