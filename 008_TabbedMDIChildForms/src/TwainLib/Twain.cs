@@ -313,10 +313,11 @@ public class Twain {
                 hwnd = hwndp; // Memorizzare una maniglia per quando avvia la sorgente
                 DebugWrite("OpenDSM success");
             } else {
-                // If no default source can be obtained, the DSM is closed again so the instance is
-                // not left half-initialised.
+                // If no default source can be obtained, the DSM is closed again and appid.Id reset,
+                // so the instance is not left half-initialised.
                 res = DSMparent(appid,IntPtr.Zero,
                        TwDG.Control,   TwDAT.Parent, TwMSG.CloseDSM, ref hwndp);
+                appid.Id = 0;
                 DebugWrite("OpenDSM KO - CloseDSM");
             }
         }
@@ -773,10 +774,15 @@ public class Twain {
                 return false;
             }
             
-            // The file name and format must be set on the source before each file transfer. The
-            // return code here is overwritten by the transfer call.
+            // The file name and format must be set on the source before each file transfer.
             rc = DSpSetxfer(appid, srcds, TwDG.Control, 
                             TwDAT.SetupFileXfer, TwMSG.Set, setuppic);
+            if (TwRC.SUCCESS != rc)
+            {
+                DebugWrite("TransferPicture - DSpSetxfer KO");
+                CloseSrc();
+                return false;
+            }
             rc = DSixfer(appid, srcds, TwDG.Image, TwDAT.ImageFileXfer, TwMSG.Get, ref hbitmap);
             if (TwRC.XferDone != rc)
             {
@@ -886,9 +892,11 @@ public class Twain {
                     }
                     else
                     {
-                        // The next strip is placed right after the bytes already written.
-                        IntPtr nextStrip = new IntPtr(imagedata.ToInt64() + imagepic.BytesWritten);
+                        // The next strip is placed right after the bytes already written, in what
+                        // is left of the buffer.
+                        IntPtr nextStrip = new IntPtr(memoria.TheMem.ToInt64() + imagepic.BytesWritten);
                         memoria.TheMem = nextStrip;
+                        memoria.Length -= imagepic.BytesWritten;
                         imagepic.Memory = memoria;
                     }
 
@@ -937,8 +945,8 @@ public class Twain {
             // The buffer can be freed right after this call, because CreateBitmapFromRawDataBuffer
             // copies the bytes into its own array first.
             Bitmap img = CreateBitmapFromRawDataBuffer(imagedata,
-                                                       imagepic.Memory.Length,
-                                                       imagepic.Rows,
+                                                       setuppic.MaxBufSize,
+                                                       imgInfo.ImageLength,
                                                        imagepic.Columns,
                                                        imgInfo.PixelType,
                                                        imgInfo.SamplesPerPixel);
@@ -1051,28 +1059,25 @@ public class Twain {
     private unsafe Bitmap CreateBitmapFromRawDataBuffer(IntPtr img,
             int lenght, int height, int width, int PixelType, int SamplesPerPixel) {
 
-        // lenght bytes are copied into the bitmap in a single block. It must not exceed Stride
-        // times height of the bitmap created below.
+        // lenght bytes are copied into the bitmap in a single block, cut to Stride times height
+        // of the bitmap created below.
         byte[] rawdataBuffer = new byte[lenght];
         Marshal.Copy(img, rawdataBuffer, 0, lenght);
         System.Drawing.Size imgSize = new System.Drawing.Size(width, height);
         PixelFormat pixFormat;
         Bitmap img_r;
-        // Pixel types 0, 1 and 2 all become 24-bit bitmaps. Type 3 and any unknown type become
-        // 8-bit indexed with a grey palette.
+        // Pixel type 0 (black and white) becomes a 1-bit bitmap and type 2 (RGB) a 24-bit one.
+        // Type 1 (grey), type 3 and any unknown type become 8-bit indexed with a grey palette.
         switch (PixelType) {
             case 0:
-            pixFormat = PixelFormat.Format24bppRgb;
-            img_r = new Bitmap(imgSize.Width, imgSize.Height, pixFormat);
-            break;
-            case 1:
-            pixFormat = PixelFormat.Format24bppRgb;
+            pixFormat = PixelFormat.Format1bppIndexed;
             img_r = new Bitmap(imgSize.Width, imgSize.Height, pixFormat);
             break;
             case 2: 
             pixFormat = PixelFormat.Format24bppRgb;
             img_r = new Bitmap(imgSize.Width, imgSize.Height, pixFormat);
             break;
+            case 1:
             case 3:
             default:
             pixFormat = PixelFormat.Format8bppIndexed;
@@ -1089,7 +1094,7 @@ public class Twain {
     
         Rectangle imgRectangle = new Rectangle(0, 0, img_r.Width, img_r.Height);
         BitmapData raw_img_rw = img_r.LockBits(imgRectangle, ImageLockMode.WriteOnly, img_r.PixelFormat);
-        System.Runtime.InteropServices.Marshal.Copy(rawdataBuffer,0, raw_img_rw.Scan0, rawdataBuffer.Length);
+        System.Runtime.InteropServices.Marshal.Copy(rawdataBuffer,0, raw_img_rw.Scan0, Math.Min(rawdataBuffer.Length, raw_img_rw.Stride * img_r.Height));
         int raw_stride = raw_img_rw.Stride;
         IntPtr scan0 = raw_img_rw.Scan0;
         
