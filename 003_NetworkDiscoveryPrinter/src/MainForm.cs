@@ -967,8 +967,11 @@ namespace NetworkDiscoveryPrinter
 			toolStripStatusLabel1.Text = myNetClass.WriteIPAdd(IPAddress.Parse(txtIPAdd_1.Text), MacAddr, BroadCast);
 			// A failed setup record write, or WriteIPAdd's own failure text, stays on the status bar.
 			if (!bRet)
+			{
+				toolStripStatusLabel1.BackColor = System.Drawing.Color.Red;
 				toolStripStatusLabel1.Text = "Error occurs during configuration";
-			if (bRet && toolStripStatusLabel1.Text.EndsWith(" written"))
+			}
+			else if (toolStripStatusLabel1.Text.EndsWith(" written"))
 				toolStripStatusLabel1.Text = "Configuration written";
 			else
 				toolStripStatusLabel1.BackColor = System.Drawing.Color.Red;
